@@ -1,0 +1,440 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GetCasPicture As System.Windows.Forms.PictureBox
+
+    'nastaveni
+
+    ''' <summary>
+    ''' Hides every control on the form, menu and navigation buttons included. Callers must re-show
+    ''' whatever the new screen needs.
+    ''' </summary>
+    Private Sub ShowScreen(ByVal screen As obrazovky)
+        Dim i As Short
+        For i = 0 To CShort(Me.Controls.Count - 1)
+            Me.Controls(i).Visible = False
+        Next
+        _screen = screen
+    End Sub
+
+    Private Sub SwitchScreen(ByVal screen As obrazovky)
+        Dim btn As Button
+        Dim i As Short, topic As Short
+        Try
+            Select Case screen
+                Case obrazovky.hlavni_menu
+                    ShowScreen(screen)
+                    SecondTimer.Enabled = False
+                    TimeRemaining = casMAX
+                    Me.Invalidate()
+                    If SET_VYSLEDKY_ZOBRAZIT Then
+                        LoadResults()
+                    End If
+                    For i = 1 To 5
+                        btn = New Button
+                        ' IndexOfKey returns -1 only on the first visit. After that the buttons
+                        ' are reused, and they must be made visible again because ShowScreen hid
+                        ' every control.
+                        If Me.Controls.IndexOfKey(Localizer.dk(1027664370) & CStr(i)) = -1 Then
+                            Select Case i
+                                Case 1
+                                    btn.Text = Localizer.dk(1027664320)
+                                    btn.Tag = menu_tlacitka.spustit
+                                Case 2
+                                    btn.Text = Localizer.dk(1027664340)
+                                    btn.Tag = menu_tlacitka.temata
+                                Case 3
+                                    btn.Text = Localizer.dk(1027667503)
+                                    btn.Tag = menu_tlacitka.parametry
+                                Case 4
+                                    btn.Text = Localizer.dk(1027667518)
+                                    btn.Tag = menu_tlacitka.o_programu
+                                Case 5
+                                    btn.Text = Localizer.dk(1027667468)
+                                    btn.Tag = menu_tlacitka.konec
+                            End Select
+                            btn.Name = Localizer.dk(1027664370) & CStr(i)
+                            btn.BackgroundImage = Images.cy()
+                            btn.Font = New Font(_buttonFamily, 20 + _buttonSizeOffset, FontStyle.Italic)
+                            btn.AutoSize = True
+                            With btn
+                                .FlatStyle = FlatStyle.Flat
+                                .FlatAppearance.BorderColor = Color.Black
+                                .ForeColor = Color.WhiteSmoke
+                            End With
+                            btn.Left = 20
+                            ' Stacks the buttons downward from the form top. For a 30-pixel
+                            ' button, i = 1 gives 1 * 75 + 150 = 225 and i = 5 gives 525.
+                            btn.Top = i * (btn.Height * 2 + 15) + 150
+                            btn.Visible = True
+                            AddHandler btn.Click, AddressOf MenuButtonClick
+                            AddHandler btn.MouseMove, AddressOf HighlightButton
+                            AddHandler btn.MouseLeave, AddressOf UnhighlightButton
+                            Me.Controls.Add(btn)
+                        Else
+                            btn = CType(Me.Controls(Me.Controls.IndexOfKey(Localizer.dk(1027664370) & CStr(i))), Button)
+                            btn.Visible = True
+                        End If
+                    Next
+                    menu_bled(True)
+                    podobrazovka = menu_tlacitka.None
+                    Redraw()
+                Case obrazovky.testy
+                    menu_bled(False)
+                    podobrazovka = menu_tlacitka._nacitani
+                    Redraw()
+                    ' Lets the loading sub-screen paint before the topic loaders block the UI
+                    ' thread.
+                    Application.DoEvents()
+                    mazani_policek(True)
+                    _isBusy = False
+                    _anyRun = False
+                    For topic = 0 To CShort(arr_temata.GetUpperBound(0))
+                        ' Unless Settings.bx is set, only topics 0 and 1 are considered.
+                        If topic >= 2 And Not Settings.bx Then
+                            Exit For
+                        End If
+                        ' Adds one {0, 0} pair for every topic considered, selected or not.
+                        pocet_vseho_dobe.Add(New Short() {0, 0})
+                        ' Column 1 holds the selection marker. At load the same comparison sets
+                        ' the topic's check box, and only marked topics are loaded here.
+                        If arr_temata(topic, 1) = Localizer.dk(1027653960) Then
+                            Try
+                                ' Each case number must equal the topic's row in arr_temata. A
+                                ' topic index above 26 matches no case and loads nothing, yet
+                                ' still sets _anyRun.
+                                Select Case topic
+                                    Case 0
+                                        _dataLoader.InitializeLevel(topic)
+                                    Case 1
+                                        _dataLoader.InitializeAdvanced(topic)
+                                    Case 2
+                                        _dataLoader.BuildStandardLayout(topic)
+                                    Case 3
+                                        _dataLoader.Initialize(topic)
+                                    Case 4
+                                        _dataLoader.BuildFemaleLayout(topic)
+                                    Case 5
+                                        _dataLoader.BuildAdvancedLayout(topic)
+                                    Case 6
+                                        _dataLoader.BuildSideMenu(topic)
+                                    Case 7
+                                        _dataLoader.Populate(topic)
+                                    Case 8
+                                        _dataLoader.InitSectionTwo(topic)
+                                    Case 9
+                                        _dataLoader.BuildOptionsMenu2(topic)
+                                    Case 10
+                                        _dataLoader.InitSectionOne(topic)
+                                    Case 11
+                                        _dataLoader.BuildContactSection(topic)
+                                    Case 12
+                                        _dataLoader.InitSectionThree(topic)
+                                    Case 13
+                                        _dataLoader.BuildPersonalSection(topic)
+                                    Case 14
+                                        _dataLoader.BuildMainMenu2(topic)
+                                    Case 15
+                                        _dataLoader.BuildStartMenu2(topic)
+                                    Case 16
+                                        _dataLoader.BuildLevelMenu2(topic)
+                                    Case 17
+                                        _dataLoader.BuildResultsMenu(topic)
+                                    Case 18
+                                        _dataLoader.BuildLevelMenu(topic)
+                                    Case 19
+                                        _dataLoader.BuildOptionsMenu(topic)
+                                    Case 20
+                                        _dataLoader.BuildStartMenu(topic)
+                                    Case 21
+                                        _dataLoader.BuildSummarySection(topic)
+                                    Case 22
+                                        _dataLoader.BuildFamilySection(topic)
+                                    Case 23
+                                        _dataLoader.BuildSecondaryMenu(topic)
+                                    Case 24
+                                        _dataLoader.PopulateAdvanced(topic)
+                                    Case 25
+                                        _dataLoader.BuildMainMenu(topic)
+                                    Case 26
+                                        _dataLoader.BuildAuthorEntries(topic)
+                                End Select
+                            Catch loadEx As Exception
+                            End Try
+                            ' An exception from a loader is swallowed and _anyRun is still set, so
+                            ' the test starts with whatever the other topics loaded.
+                            _anyRun = True
+                        End If
+                    Next
+                    ' With no marked topic the screen stays as it is and no test starts. The menu
+                    ' buttons are re-enabled either way.
+                    If _anyRun Then
+                        ShowScreen(screen)
+                        StartTest()
+                    End If
+                    menu_bled(True)
+                    podobrazovka = menu_tlacitka.None
+                    Redraw()
+            End Select
+        Catch ex As Exception
+            ErrorLog.qk(ex.ToString())
+        End Try
+    End Sub
+
+    Private Sub HighlightButton(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim btn As Button = CType(sender, Button)
+        btn.ForeColor = Color.Yellow
+    End Sub
+
+    Private Sub UnhighlightButton(ByVal sender As Object, ByVal e As EventArgs)
+        Dim btn As Button = CType(sender, Button)
+        btn.ForeColor = Color.WhiteSmoke
+    End Sub
+
+    ''' <summary>
+    ''' Looks the five menu buttons up by name, so it needs them to exist. They are created only by
+    ''' SwitchScreen(hlavni_menu), which is why OnFormLoad shows the main menu before anything else
+    ''' calls this.
+    ''' </summary>
+    Public Sub menu_bled(ByVal en_dis As Boolean)
+        Dim i As Short
+        For i = 1 To 5
+            Me.Controls(Localizer.dk(1027664370) & CStr(i)).Enabled = en_dis
+        Next
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub ConfirmClose(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        ' Closing asks for confirmation unless ErrorLog.bj is set. Choosing No cancels the close.
+        If Not ErrorLog.bj AndAlso ShowMessage(Localizer.dk(1027667695), MessageButtons.YesNo) = DialogResult.No Then
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        ' F1 resets the game only while PRACUJE_SE is set.
+        If PRACUJE_SE Then
+            Select Case e.KeyCode
+                Case Keys.F1
+                    ResetGame()
+            End Select
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Restores the one-second timer interval before going back to the menu. The menu case then
+    ''' stops the timer and refills TimeRemaining.
+    ''' </summary>
+    Private Sub ResetGame()
+        SecondTimer.Interval = 1000
+        _isBusy = False
+        _answered = False
+        _currentQuestionIndex = 0
+        ResetScroll(False, False)
+        SwitchScreen(obrazovky.hlavni_menu)
+    End Sub
+
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+        Dim i As Short
+        Try
+            If Helpers.bk(Me, reg, Helpers.RegistryHive.CurrentUser, True, Helpers.RegistryAccess.ReadWrite) = Helpers.RegistryResult.Opened Then
+                ' Only stored values below 2 are accepted. Anything else keeps the current
+                ' difficulty.
+                If reg.GetValue(Localizer.dk(1027667764), 0) < 2 Then
+                    SET_OBTIZNOST = CType(reg.GetValue(Localizer.dk(1027667764), 0), Difficulty)
+                End If
+                SET_VICE_ODPOVEDI = CBool(reg.GetValue(Localizer.dk(1027667723), True))
+                ' These four default to the current field values, so a missing key leaves the
+                ' field unchanged instead of forcing a constant.
+                SET_TYP_AD = CBool(reg.GetValue(Localizer.dk(1027667737), SET_TYP_AD))
+                SET_TYP_DA = CBool(reg.GetValue(Localizer.dk(1027667808), SET_TYP_DA))
+                SET_TYP_OT = CBool(reg.GetValue(Localizer.dk(1027667823), SET_TYP_OT))
+                SET_TYP_HR = CBool(reg.GetValue(Localizer.dk(1027667830), SET_TYP_HR))
+                SET_NA_CAS = CBool(reg.GetValue(Localizer.dk(1027667837), True))
+                SET_POCET_ODPOVEDI_MIN = CShort(reg.GetValue(Localizer.dk(1027667785), 3))
+                ' An upper limit of 7 applies to the maximum answer count only. The minimum is
+                ' taken without a range check.
+                If reg.GetValue(Localizer.dk(1027667801), 5) <= 7 Then
+                    SET_POCET_ODPOVEDI_MAX = CShort(reg.GetValue(Localizer.dk(1027667801), 5))
+                End If
+                ' Accepted only in the range 1 to MAX_POCET_OTAZEK. Otherwise SET_POCET_OTAZEK
+                ' keeps its value.
+                If reg.GetValue(Localizer.dk(1027667881), 30) <= MAX_POCET_OTAZEK And reg.GetValue(Localizer.dk(1027667881), 30) > 0 Then
+                    SET_POCET_OTAZEK = CShort(reg.GetValue(Localizer.dk(1027667881), 30))
+                End If
+                SET_JED_OTAZKY_AUT = CBool(reg.GetValue(Localizer.dk(1027667903), False))
+                SET_JED_OTAZKY_DIL = CBool(reg.GetValue(Localizer.dk(1027667854), False))
+                ' Copied into TimeRemaining each time the main menu is shown.
+                casMAX = CInt(reg.GetValue(Localizer.dk(1027667870), 300))
+                SET_A_DOBY = CBool(reg.GetValue(Localizer.dk(1027667947), True))
+                SET_D_DOBY = CBool(reg.GetValue(Localizer.dk(1027667967), True))
+                SET_VYSLEDKY_UKLADAT = CBool(reg.GetValue(Localizer.dk(1027667916), True))
+                SET_VYSLEDKY_ZOBRAZIT = CBool(reg.GetValue(Localizer.dk(1027666979), True))
+                SET_VYSLEDKY_UKLADAT_NA_NET = CBool(reg.GetValue(Localizer.dk(1027666994), True))
+                ' nacteni_doby runs only for an accepted value, but the background below is chosen
+                ' from _doba in either case.
+                If reg.GetValue(Localizer.dk(1027666948), 0) < 2 Then
+                    SET_VZHLED = CByte(reg.GetValue(Localizer.dk(1027666948), 0))
+                    nacteni_doby()
+                End If
+                If _doba = denni_doba.Night Then
+                    Me.BackgroundImage = Images.da()
+                Else
+                    Me.BackgroundImage = Images.cz()
+                End If
+            End If
+            ' The client size is fixed before centering so CenterToScreen works with the final
+            ' 800x600 size.
+            SetClientSizeCore(800, 600)
+            CenterToScreen()
+            Helpers.bk(_baseFontFamily, _baseFontSize, Localizer.dk(1027657002), Helpers.LoadMode.Base, 0)
+            Helpers.bk(_buttonFamily, _buttonSizeOffset, Localizer.dk(1027655407), Helpers.LoadMode.Button, 0)
+            For i = 0 To CShort(arr_temata.GetUpperBound(0))
+                ' Items are numbered from 1, and numbers below 10 get a prefix string. Index 0
+                ' shows as 1 with the prefix, index 9 as 10 without it.
+                CallByName(TopicsCheckList.Items, Localizer.dk(1027666971), CallType.Method, IIf(i + 1 < 10, Localizer.dk(1027667041) & CStr(i + 1), i + 1) & Localizer.dk(1027667048) & arr_temata(i, 0), IIf(arr_temata(i, 1) = Localizer.dk(1027653960), True, False))
+            Next
+            GetCasPicture.Left = 265
+            GetCasPicture.Top = 10
+            _banner.Points = 265
+            _banner.CorrectAnswers = 10
+            _banner.WrongAnswers = 18
+            _banner.Level = 200
+            SwitchScreen(obrazovky.hlavni_menu)
+            TopicsCheckList.BackColor = Color.Black
+            TopicsCheckList.ForeColor = Color.White
+            ControlStyler.cc(AboutOkButton, ControlStyle.Dialog)
+            ControlStyler.cc(SelectAllTopicsButton, ControlStyle.Dialog)
+            ControlStyler.cc(DeselectAllTopicsButton, ControlStyle.Dialog)
+            ControlStyler.cc(OtherQuestionsButton, ControlStyle.Action)
+            ControlStyler.cc(RestartButton, ControlStyle.Action)
+            ControlStyler.cc(MenuButton, ControlStyle.Action)
+            ControlStyler.cc(BadAnswerButton, ControlStyle.Action)
+            ControlStyler.cc(FirstButton, ControlStyle.Navigation)
+            ControlStyler.cc(LastButton, ControlStyle.Navigation)
+            ControlStyler.cc(PreviousButton, ControlStyle.Navigation)
+            ControlStyler.cc(NextButton, ControlStyle.Navigation)
+            ResetScroll(True, True)
+            _gameState._pulseStep = 0
+        Catch ex As Exception
+            ErrorLog.qk(ex.ToString())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Appearance 0 follows the clock and 1 forces day. Any other value forces night.
+    ''' </summary>
+    Public Sub nacteni_doby()
+        If SET_VZHLED = 0 Then
+            ' And binds tighter than Or, so this reads as hours 20 to 23 or hours 0 to 6. For
+            ' example 06:59 is night and 07:00 is day.
+            If DateTime.Now.Hour >= 20 And DateTime.Now.Hour <= 23 Or DateTime.Now.Hour >= 0 And DateTime.Now.Hour <= 6 Then
+                _doba = denni_doba.Night
+            Else
+                _doba = denni_doba.Day
+            End If
+        ElseIf SET_VZHLED = 1 Then
+            _doba = denni_doba.Day
+        Else
+            _doba = denni_doba.Night
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The collection is accessed late-bound, with its count read through a property named by
+    ''' Localizer. An empty collection yields False. The result is a Boolean returned as Object.
+    ''' </summary>
+    Public Function inArray(ByVal str As String, ByVal pole As Object) As Object
+        Dim found As Boolean = False
+        Dim i As Short
+        If CallByName(pole, Localizer.dk(1027667063), CallType.Get) > 0 Then
+            For i = 0 To CShort(CallByName(pole, Localizer.dk(1027667063), CallType.Get) - 1)
+                If pole(i) = str Then
+                    found = True
+                    Exit For
+                End If
+            Next
+        End If
+        Return found
+    End Function
+
+    ''' <summary>
+    ''' Only text longer than 25 characters is cut. The cut falls at the first separator at or after
+    ''' index 25, and the suffix is appended. A 40-character text with its separator at index 30
+    ''' keeps 30 characters plus the suffix. With no separator the text is returned whole.
+    ''' </summary>
+    Private Function ShortenText(ByVal text As String) As Object
+        Dim result As String = text
+        If text.Length > 25 Then
+            Dim cut As Integer = text.IndexOf(Localizer.dk(1027656365), 25)
+            If cut > -1 Then
+                result = text.Substring(0, cut) & Localizer.dk(1027667246)
+            End If
+        End If
+        Return result
+    End Function
+
+    Public Sub odpoved(ByVal sender As Object, ByVal e As EventArgs)
+        Dim btn As Button = CType(sender, Button)
+        ' The clicked button's Tag becomes the answer for _currentQuestion, which must index into
+        ' _answers.
+        _answers(_currentQuestion) = CStr(btn.Tag)
+        dalsi_otazka(False)
+    End Sub
+
+    Private Sub StartTest()
+        Dim i As Short
+        Try
+            ResetScroll(False, False)
+            If _anyRun Then
+                ' Every loader counter is zeroed before PrepareQuiz, so each run starts from the
+                ' beginning rather than from the previous run's positions.
+                _dataLoader.SelectedIndex = 0
+                _dataLoader.CurrentItem = 0
+                _dataLoader.Phase = 0
+                _dataLoader.TitleCount = 0
+                _dataLoader.PlaceCount = 0
+                _dataLoader.ItemCount = 0
+                _dataLoader.Cursor = 0
+                _dataLoader.CenturyCount = 0
+                _elapsedSeconds = 1
+                PrepareQuiz()
+                ' ReDim with an upper bound of _questionCount - 1 gives exactly _questionCount
+                ' slots. A count of zero gives empty arrays.
+                ReDim _answers(_questionCount - 1)
+                ReDim _answerCounts(_questionCount - 1)
+                For i = 0 To CShort(_answers.Length - 1)
+                    ' Unanswered questions hold String.Empty rather than Nothing.
+                    _answers(i) = String.Empty
+                    _answerCounts(i) = 0
+                Next
+                ' Navigation is shown only when questions were produced. The timer picture depends
+                ' on SET_NA_CAS alone.
+                If _answerList.Count > 0 Then
+                    ShowQuestion()
+                    UpdateNavigation()
+                    PreviousButton.Visible = True
+                    NextButton.Visible = True
+                    FirstButton.Visible = True
+                    LastButton.Visible = True
+                    MenuButton.Visible = True
+                    RestartButton.Visible = True
+                    OtherQuestionsButton.Visible = True
+                    Redraw()
+                    PreviousButton.Enabled = True
+                    NextButton.Enabled = True
+                End If
+                If SET_NA_CAS Then
+                    GetCasPicture.Visible = True
+                End If
+            Else
+                Redraw()
+                PreviousButton.Enabled = False
+                NextButton.Enabled = False
+            End If
+        Catch ex As Exception
+            ErrorLog.qk(ex.ToString())
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,647 @@
+Imports System.Drawing.Drawing2D
+
+Partial Public Class Form1
+    Inherits Form
+
+
+    'velikost hlavniho okna
+
+    'okno displeje na cas
+
+    'okno textu
+
+    'checboxy moznosti
+
+    'latka otazek/odpovedi
+
+
+    'SHOW text
+
+    Public Sub dalsi_otazka(Optional ByVal konec As Boolean = False)
+        ' The checked boxes are saved before the index moves, otherwise they would be stored under
+        ' the next question.
+        SaveCurrentAnswer()
+        If _currentQuestion < _questionCount - 1 Then
+            ' konec jumps straight to the last question; from the last question either call ends
+            ' and scores the quiz.
+            If konec Then
+                _currentQuestion = _questionCount - 1
+            Else
+                _currentQuestion = _currentQuestion + 1
+            End If
+            ShowQuestion()
+            Redraw()
+        Else
+            ' _isBusy has to be set before ShowResults, which otherwise does nothing; it also
+            ' switches PaintBanner to its finished layout.
+            _isBusy = True
+            ShowResults()
+        End If
+    End Sub
+
+    'vyhodnoceni ulohy
+    Private Sub ShowResults()
+        Try
+            ' Does nothing unless _isBusy is set; dalsi_otazka on the last question and
+            ' cas_vyprsel both set it just before calling.
+            If _isBusy Then
+                Dim totalAnswers As Int16 'puvodni pocet odpovedi 
+                Dim correctCount As Int16 'pocet spravnych 
+                Dim wrongCount As Int16 'akutalni pocet tipu
+                Dim missingCount As Int16 'pocet chybejicich odpovedi
+                Dim i As Int16  'pomoc
+                Dim successRate As Single 'uspesnost odpovedi
+                Dim correctAnswers() As String 'spravne odpovedi
+                Dim userAnswers() As String 'odpovedi uzivatele
+
+                totalAnswers = 0
+                correctCount = 0
+                wrongCount = 0
+                missingCount = 0
+                For i = 0 To _answers.Length - 1
+                    ' missingCount is per question, while correctCount and wrongCount add up over
+                    ' the whole quiz.
+                    missingCount = 0
+                    If _answers(i) <> String.Empty Then
+                        userAnswers = _answers(i).Split("|"c)
+                    Else
+                        ' An unanswered question is scored as one empty choice, so every expected
+                        ' answer for it counts as wrong unless one of them is itself empty.
+                        userAnswers = New String() {String.Empty}
+                    End If
+                    correctAnswers = _answerList(i)(3).ToString().Split("|"c)
+                    ' totalAnswers counts expected choices, not questions: two questions with
+                    ' "A|B" and "C" give 3.
+                    totalAnswers = totalAnswers + correctAnswers.Length
+                    ' The longer of the two lists is walked, so a missed choice and an extra pick
+                    ' both add to wrongCount. Expected "A|B" with "A" picked adds one for B;
+                    ' expected "A" with "A|C" picked adds one for C.
+                    If correctAnswers.Length >= userAnswers.Length Then
+                        For x As Int16 = 0 To correctAnswers.Length - 1
+                            Dim found As Boolean = False
+                            For j As Int16 = 0 To userAnswers.Length - 1
+                                If userAnswers(j) = correctAnswers(x) Then
+                                    found = True
+                                    Exit For
+                                End If
+                            Next
+                            If found Then
+                                correctCount = correctCount + 1
+                            Else
+                                wrongCount = wrongCount + 1
+                                missingCount = missingCount + 1
+                            End If
+                        Next
+
+                    Else
+                        For x As Int16 = 0 To userAnswers.Length - 1
+                            Dim found As Boolean = False
+                            For j As Int16 = 0 To correctAnswers.Length - 1
+                                If userAnswers(x) = correctAnswers(j) Then
+                                    found = True
+                                    Exit For
+                                End If
+                            Next
+                            If found Then
+                                correctCount = correctCount + 1
+                            Else
+                                wrongCount = wrongCount + 1
+                                missingCount = missingCount + 1
+                            End If
+                        Next
+
+                    End If
+
+
+                    ' A question is marked 1 only when nothing in it was missed or picked extra.
+                    If missingCount = 0 Then
+                        _answerCounts(i) = 1
+                    Else
+                        _answerCounts(i) = 0
+                    End If
+                Next
+
+                Randomize()
+                ' Example: 10 expected choices with 3 wrong give 100 * 7 / 10 = 70.0; "/" works in
+                ' Double and the result is rounded to one decimal.
+                successRate = Math.Round(100 * (totalAnswers - wrongCount) / totalAnswers, 1)
+
+                _progressState.Title = StringTable.GetString(1027668771) & CStr(totalAnswers - wrongCount) & StringTable.GetString(1027668788) & CStr(totalAnswers)
+                _progressState.Weight = successRate
+
+                If Me.SET_NA_CAS Then
+                    ' Elapsed seconds are casMAX minus TimeRemaining, less one once the clock has
+                    ' moved: casMAX 300 and TimeRemaining 120 give 179.
+                    _progressState.Author = StringTable.GetString(1027668738) & FormatTime((casMAX - TimeRemaining) - IIf(TimeRemaining - casMAX = 0, 0, 1), True)
+                End If
+
+                Redraw()
+                ShowQuestion()
+
+                If wrongCount > 0 Then BadAnswerButton().Visible = True
+
+                Me.GetCasPicture().Visible = False
+
+                Me.SecondTimer().Enabled = False
+
+                If Me.SET_VYSLEDKY_UKLADAT Then
+
+
+                    ' The last stored name is offered as the default, and whatever is entered is
+                    ' written back before the result is saved.
+                    Dim storedName As String = reg.GetValue(StringTable.GetString(1027668753), String.Empty)
+
+                    Dim playerName As String = PromptText(StringTable.GetString(1027668766), storedName)
+
+                    Dim timeText As String
+
+                    reg.SetValue(StringTable.GetString(1027668753), playerName)
+                    Me.SaveResult(playerName, successRate, totalAnswers, totalAnswers - wrongCount)
+                    ' The time text is built even in untimed mode and then cleared, so
+                    ' SubmitResults gets an empty string there.
+                    timeText = CStr(FormatTime((casMAX - TimeRemaining) - IIf(TimeRemaining - casMAX = 0, 0, 1), True))
+
+                    If Not Me.SET_NA_CAS Then timeText = String.Empty
+
+                    If ShowMessage(StringTable.GetString(1027668857), MessageButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+                        SubmitResults(playerName, successRate, totalAnswers, totalAnswers - wrongCount, timeText)
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            ' Any exception is only logged; the steps after the failing one are skipped.
+            Helpers.LogError(ex.ToString())
+        End Try
+    End Sub
+
+    'zjistim zda jsou jakekoliv zatrtky
+    Private Sub SaveCurrentAnswer()
+        Try
+            Dim selectedText As String = String.Empty
+            Dim anyChecked As Boolean = False
+            Dim answerBox As CheckBox
+            ' DrawResultImage adds _answerCount to every word's Y position, so clearing it here
+            ' also resets that shift.
+            _answerCount = 0 'ocistim ceho su zatrzeno 
+
+            If _answerBoxNames.Count > 0 Then
+                ' The named control has to exist and be a CheckBox; if the lookup finds nothing or
+                ' another control type, nothing is stored.
+                If TypeOf Me.Controls(StringTable.GetString(1027668970)) Is CheckBox Then
+                    Dim i As Int16
+                    For i = 0 To _answerBoxNames.Count - 1
+                        answerBox = Me.Controls(_answerBoxNames(i))
+                        If answerBox.Checked Then
+                            ' ShowResults splits stored answers on "|", so the joined checkbox
+                            ' texts have to be separated the same way; a box text that itself
+                            ' contains "|" would count as two choices.
+                            If selectedText <> String.Empty Then selectedText = selectedText & StringTable.GetString(1027667021)
+                            selectedText &= Me.Controls(_answerBoxNames(i)).Text
+                            anyChecked = True
+                        End If
+                    Next
+                    ' With no box checked the earlier answer for this question stays, so
+                    ' unchecking everything does not clear it.
+                    If anyChecked Then _answers(_currentQuestion) = selectedText
+                End If
+            End If
+
+        Catch ex As Exception
+            Helpers.LogError(ex.ToString())
+        End Try
+    End Sub
+
+
+    Public Sub predchozi_otazka(Optional ByVal konec As Boolean = False)
+        ' The answer is saved even on the first question, where the index cannot move and nothing
+        ' is redrawn.
+        SaveCurrentAnswer()
+        If _currentQuestion > 0 Then
+            If konec Then
+                _currentQuestion = 0
+            Else
+                _currentQuestion = _currentQuestion - 1
+            End If
+            ShowQuestion()
+
+            Redraw()
+        End If
+    End Sub
+
+    Private Sub NextButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+        dalsi_otazka()
+    End Sub
+
+    Private Sub PreviousButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+        predchozi_otazka()
+    End Sub
+
+
+    Private Function FormatTime(ByVal seconds As Integer, ByVal keepZero As Boolean) ' prevadi volany cas na vysledny retezec
+        Dim hodiny As Int16 = 0
+        Dim minuty As Int16
+        Dim sekundy As Int16
+
+        ' Zero seconds with keepZero False shows the remaining time instead; with keepZero True it
+        ' stays a literal zero.
+        If seconds <> 0 Then
+            minuty = seconds \ 60
+            sekundy = seconds Mod 60
+        Else
+            If Not keepZero Then
+                'vychozi pouziti na aktualni cas-free run
+                minuty = TimeRemaining \ 60
+                sekundy = TimeRemaining Mod 60
+            Else
+                minuty = 0
+                sekundy = seconds
+            End If
+        End If
+
+        Dim vysledek As String
+        ' 125 seconds give minutes 2 and seconds "05" joined by the separator; under a minute only
+        ' the seconds and a suffix are returned.
+        If minuty > 0 Then
+            If hodiny > 0 Then
+                vysledek = hodiny & StringTable.GetString(1027655078) & minuty.ToString().PadLeft(2, "0"c) & StringTable.GetString(1027655078) & sekundy.ToString().PadLeft(2, "0"c)
+            Else
+                vysledek = minuty & StringTable.GetString(1027655078) & sekundy.ToString().PadLeft(2, "0"c)
+            End If
+        Else
+            vysledek = sekundy & StringTable.GetString(1027656528)
+        End If
+        Return vysledek
+    End Function
+
+    'VYKRESLENI
+    Private Sub PaintBanner()
+        Dim bannerImage As Bitmap
+        bannerImage = New Bitmap(_banner.Level, _banner.WrongAnswers)
+        Dim g As Graphics = Graphics.FromImage(bannerImage)
+
+        If Me.SET_NA_CAS Then
+            Dim bannerFont As Font = New Font(_baseFontFamily, 9 + Me._baseFontSize, FontStyle.Bold)
+            If Not _isBusy Then
+                ' The dark block starts at _bannerBounds.Width and runs to the right edge: with
+                ' Level 200 and bounds width 150 it spans x 150 to 200.
+                g.FillRectangle(New SolidBrush(Color.FromArgb(20, 0, 0)), New Rectangle(_banner.Level - (_banner.Level - _bannerBounds.Width), 0, _banner.Level - _bannerBounds.Width, _banner.WrongAnswers))
+
+                'cas
+                Dim timeBrush As LinearGradientBrush
+                ' LinearGradientBrush throws on a zero-width rectangle, so the gradient is skipped
+                ' once the bar has shrunk to nothing.
+                If _bannerBounds.Width > 0 Then
+                    timeBrush = New LinearGradientBrush(_bannerBounds, Color.FromArgb(50, 0, 0), Color.FromArgb(150, 37, 0), LinearGradientMode.Horizontal)
+                    g.FillRectangle(timeBrush, _bannerBounds)
+                End If
+
+                Dim textSize As SizeF = g.MeasureString(_banner.PlayerName, bannerFont)
+                g.DrawRectangle(Pens.Black, New Rectangle(0, 0, _banner.Level - 1, _banner.WrongAnswers - 1))
+                ' Centred horizontally: Level 200 and text 80 wide put it at x 60.
+                g.DrawString(_banner.PlayerName, bannerFont, Brushes.White, CSng(_banner.Level / 2 - textSize.Width / 2), 1)
+            Else
+                Dim textSize As SizeF = g.MeasureString(_banner.PlayerName, bannerFont)
+                ' After the end only the text is drawn, lower down and without the bar or frame.
+                g.DrawString(_banner.PlayerName, bannerFont, Brushes.White, CSng(_banner.Level / 2 - textSize.Width / 2), 40)
+            End If
+            bannerFont.Dispose()
+        End If
+        ' In untimed mode the picture still gets a blank bitmap of the banner size.
+        Me.GetCasPicture().Image = bannerImage
+
+    End Sub
+
+    Public Sub cas_vyprsel()
+
+        'casovac konec
+
+        _banner.PlayerName = StringTable.GetString(1027668941)
+        _isBusy = True
+
+        ShowResults()
+
+
+    End Sub
+
+    Private Sub ConfirmExit(ByVal sender As Object, ByVal e As EventArgs)
+        If ShowMessage(StringTable.GetString(1027668014), MessageButtons.YesNo) = Windows.Forms.DialogResult.Yes Then ResetGame()
+
+    End Sub
+
+
+    'vyvolame zpravu
+    Public Function ShowMessage(ByVal nadpis As String, ByVal tlacitka As MessageButtons) As DialogResult
+        Dim dialog As MessageDialog
+        dialog = New MessageDialog
+        dialog.MessageLabel().Text = nadpis
+        ' The dialog is sized to the label: its right edge plus 20 pixels.
+        dialog.Width = dialog.MessageLabel().Left + dialog.MessageLabel().Width + 20
+
+        If tlacitka = MessageButtons.Ok Then
+            With dialog
+                .typ = 0
+                ' Accept and Cancel both map to the single button, so Enter and Esc close it
+                ' alike.
+                .AcceptButton = .FirstButton()
+                .CancelButton = .FirstButton()
+                .FirstButton().Visible = True
+                .SecondButton().Visible = False
+                .FirstButton().Left = CInt(.Width / 2 - .FirstButton().Width / 2)
+            End With
+        End If
+        If tlacitka = MessageButtons.YesNo Then
+            With dialog
+                ' Both buttons plus a 10 pixel gap are centred as a pair: a dialog 300 wide with
+                ' two 75 pixel buttons puts them at 70 and 155.
+                Dim buttonsWidth As Int16 = .FirstButton().Width + .SecondButton().Width + 10
+                .typ = 1
+                .FirstButton().Visible = True
+                .SecondButton().Visible = True
+                ' Enter triggers the first button and Esc the second.
+                .AcceptButton = .FirstButton()
+                .CancelButton = .SecondButton()
+                .FirstButton().Left = CInt(.Width / 2 - buttonsWidth / 2)
+                .SecondButton().Left = .FirstButton().Left + .FirstButton().Width + 10
+                .FirstButton().Text = StringTable.GetString(1027668075)
+                .SecondButton().Text = StringTable.GetString(1027668081)
+            End With
+        End If
+
+        dialog.ShowDialog()
+
+
+        ' Read after the modal call returns; callers act only on DialogResult.Yes.
+        Return dialog.DialogResult
+
+
+    End Function
+
+    'rozdelime si text do radku
+    Private Sub LayoutQuestionText(ByVal questionText As String)
+        Dim textFont As Font
+        Dim offset As Single
+        Dim bullet As Boolean
+        Dim colorCode As Char
+        Dim textHeight As Single
+        Dim itemCount As Int16
+        Dim lineStart As Int16
+        Dim centerFrom As Int16
+        Dim wordSize As SizeF
+        Dim words() As String
+        Dim colored As Boolean
+        Dim lineWidth As Int16
+        Dim posY As Int16
+        Dim w As Int16
+        Dim k As Int16
+        Dim shift As Single
+
+        Try
+            textFont = New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, FontStyle.Bold)
+
+            posY = 0
+            lineWidth = 0
+            colored = False
+            colorCode = Nothing
+            centerFrom = 0
+            itemCount = 0
+            bullet = False
+            lineStart = 0
+
+
+            ' Each row holds text, colour code, x, y, width and height as strings; they are parsed
+            ' back with CDbl or CInt wherever coordinates are used.
+            ReDim _answerTable(0)
+
+            ' Words are split on single spaces; empty pieces from repeated spaces are skipped but
+            ' w still advances, so w and itemCount can differ.
+            words = questionText.Split(" "c)
+            For w = 0 To words.Length - 1
+                If words(w) <> String.Empty Then
+
+                    'kazde nove slovo resize
+                    '0 - text
+                    '1 - barva
+                    '2 - x
+                    '3 - y
+                    '4 - sirka
+                    '5 - vyska
+                    ReDim Preserve _answerTable(itemCount)
+                    ReDim Preserve _answerTable(itemCount)(0)
+                    ReDim Preserve _answerTable(itemCount)(1)
+                    ReDim Preserve _answerTable(itemCount)(2)
+                    ReDim Preserve _answerTable(itemCount)(3)
+                    ReDim Preserve _answerTable(itemCount)(4)
+                    ReDim Preserve _answerTable(itemCount)(5)
+
+                    ' A marker word's second character either starts a bullet, one kind also
+                    ' adding twice the font size of vertical space, or gives a colour code that
+                    ' lasts until a word holding the closing mark.
+                    If words(w).Substring(0, 1) = StringTable.GetString(1027657422) Then
+                        colored = True
+                        If words(w).Substring(1, 1) = StringTable.GetString(1027656466) Then
+                            bullet = True
+                        ElseIf words(w).Substring(1, 1) = StringTable.GetString(1027656458) Then
+                            bullet = True
+                            posY = CShort(posY + textFont.Size * 2)
+                        Else
+                            colorCode = CChar(words(w).Substring(1, 1))
+                        End If
+
+                        _answerTable(itemCount)(0) = words(w).Substring(2).Replace(StringTable.GetString(1027656269), String.Empty).Replace(StringTable.GetString(1027656277), String.Empty)
+
+                        If _answerTable(itemCount)(0).Length > 0 AndAlso _answerTable(itemCount)(0).Substring(0, 1) = StringTable.GetString(1027657422) Then
+                            colorCode = CChar(_answerTable(itemCount)(0).Substring(1, 1))
+                            _answerTable(itemCount)(0) = _answerTable(itemCount)(0).Substring(2)
+                        End If
+
+                        If colored Then
+                            _answerTable(itemCount)(1) = colorCode
+                        Else
+                            _answerTable(itemCount)(1) = String.Empty
+                        End If
+                    Else
+                        _answerTable(itemCount)(0) = words(w).Replace(StringTable.GetString(1027656277), String.Empty)
+                        If colored Then
+                            _answerTable(itemCount)(1) = colorCode
+                        Else
+                            _answerTable(itemCount)(1) = String.Empty
+                        End If
+                    End If
+
+                    ' colored is cleared only after this word got its colour, so the word holding
+                    ' the closing mark is still coloured.
+                    If words(w).IndexOf(StringTable.GetString(1027656277)) > -1 Then
+                        colored = False
+                    End If
+                    wordSize = TextRenderer.MeasureText(_answerTable(itemCount)(0), textFont)
+
+                    _answerTable(itemCount)(4) = wordSize.Width
+                    _answerTable(itemCount)(5) = wordSize.Height
+
+                    If w > 0 Then
+                        ' A word joins the current line only if it fits and no bullet is pending;
+                        ' it starts 5 pixels before the previous word ends.
+                        If lineWidth + wordSize.Width < _textArea.Width And Not bullet Then
+
+                            _answerTable(itemCount)(2) = CInt(_answerTable(itemCount - 1)(2)) + CInt(_answerTable(itemCount - 1)(4)) - 5
+                            _answerTable(itemCount)(3) = posY
+
+                            lineWidth = CShort(CDbl(_answerTable(itemCount)(2)) + wordSize.Width - 5)
+
+                            ' The last word of the text closes its line, so that line is centred
+                            ' including this word.
+                            If w = words.Length - 1 Then
+                                'horizontalne odsadim na stred
+                                offset = (_textArea.Width - lineWidth) / 2
+
+                                'odsadim v euv
+                                For k = centerFrom To itemCount
+                                    _answerTable(k)(2) = CDbl(_answerTable(k)(2)) + offset
+                                Next
+                            End If
+                        Else
+                            If bullet Then
+                                _answerTable(itemCount)(2) = CInt(_answerTable(itemCount - 1)(2)) + CInt(_answerTable(itemCount - 1)(4)) - 5 'rozsireni stranky, pokud bylo pouzito odrazkovani
+                            End If
+
+
+                            ' These three tokens never open a new line; they are placed at the end
+                            ' of the current one.
+                            If _answerTable(itemCount)(0) = StringTable.GetString(1027656301) Or _answerTable(itemCount)(0) = StringTable.GetString(1027657563) Or _answerTable(itemCount)(0) = StringTable.GetString(1027656309) Then
+                                _answerTable(itemCount)(2) = lineWidth
+                                _answerTable(itemCount)(3) = posY
+                            Else
+                                posY = CShort(posY + wordSize.Height)
+                                _answerTable(itemCount)(2) = 0
+                                _answerTable(itemCount)(3) = posY
+                            End If
+
+
+                            offset = (_textArea.Width - lineWidth) / 2
+
+                            'odsadim v euv 
+                            For k = centerFrom To itemCount - 1
+                                _answerTable(k)(2) = CDbl(_answerTable(k)(2)) + offset
+                            Next
+
+                            lineStart = itemCount
+
+                            lineWidth = CShort(wordSize.Width - 5)
+                            centerFrom = itemCount
+                            bullet = False
+                        End If
+                    Else
+                        _answerTable(itemCount)(2) = 0
+                        _answerTable(itemCount)(3) = 0
+                        lineStart = itemCount 'pomocny pocitadlo k centrovani titulku
+                    End If
+                    itemCount = itemCount + 1 'pocet oblasti vyplnenych textem
+                End If
+            Next
+
+            'posledni radek
+            If _answerTable(lineStart)(0) <> StringTable.GetString(1027656301) And _answerTable(lineStart)(0) <> StringTable.GetString(1027657563) And _answerTable(lineStart)(0) <> StringTable.GetString(1027656309) Then
+                If lineStart = itemCount - 1 Then
+
+                    offset = CSng(_textArea.Width / 2 - CDbl(_answerTable(lineStart)(4)) / 2)
+                    _answerTable(lineStart)(2) = CDbl(_answerTable(lineStart)(2)) + offset
+                End If
+            End If
+
+
+            ' Height runs from the first row's top to the bottom of the last row.
+            textHeight = CSng(_answerTable(itemCount - 1)(3)) + CSng(CDbl(_answerTable(itemCount - 1)(5)) - CSng(_answerTable(0)(3)))
+            If textHeight > _textArea.Height Then
+
+                ' Scroll range is the overflow plus one line: 500 high text in a 400 high area
+                ' with 20 pixel lines gives 120.
+                _gameState._maxOffset = CShort(textHeight - _textArea.Height + CSng(_answerTable(itemCount - 1)(5)))
+
+                'scrolovani
+                ResetScroll(True, False)
+                'odkryjem moznosti
+                Me.ScrollPictureBox().Visible = True
+                If _gameState._pulseStep > -1 Then Me.HalfSecondTimer().Enabled = True
+
+            Else
+                'odkryjem moznosti
+                Me.ScrollPictureBox().Visible = False
+                'rozscrolovani 
+                ResetScroll(False, False)
+                'pokud je mene verticalne centrovat od stredu
+                shift = _textArea.Height / 2 - textHeight / 2
+
+                'prubezne pocitani souradnice Y
+                For k = 0 To _answerTable.GetUpperBound(0)
+                    ' Text that fits is centred vertically: area 400 and text 300 move every row
+                    ' down by 50.
+                    _answerTable(k)(3) = CDbl(_answerTable(k)(3)) + shift
+                Next
+            End If
+        Catch ex As Exception
+            Helpers.LogError(ex.ToString())
+        End Try
+    End Sub
+
+    'vykresli text
+    Private Sub DrawResultImage(ByVal g As Graphics)
+        Dim textBrush As SolidBrush
+        Dim textStyle As FontStyle
+        Dim canvas As Graphics
+
+        Dim k As Int16
+        Dim buffer As Bitmap
+
+        Try
+            ' The buffer is 20 pixels wider than _textArea, but DrawImage scales it into
+            ' _textArea, so it is squeezed to fit.
+            buffer = New Bitmap(CInt(_textArea.Width) + 20, CInt(_textArea.Height))
+
+            canvas = Graphics.FromImage(buffer)
+
+            For k = 0 To _answerTable.GetUpperBound(0)
+
+                ' Unknown or empty colour codes fall back to WhiteSmoke.
+                Select Case _answerTable(k)(1)
+                    Case StringTable.GetString(1027656693)
+                        textBrush = New SolidBrush(Color.PaleGreen)
+                    Case StringTable.GetString(1027656545)
+                        textBrush = New SolidBrush(Color.Orange)
+                    Case StringTable.GetString(1027656325)
+                        textBrush = New SolidBrush(Color.Yellow)
+                    Case StringTable.GetString(1027656373)
+                        textBrush = New SolidBrush(Color.Aqua)
+                    Case Else
+                        textBrush = New SolidBrush(Color.WhiteSmoke)
+                End Select
+
+                ' Two of the codes add italic or underline to the bold base style.
+                If _answerTable(k)(1) = StringTable.GetString(1027656482) Then
+                    textStyle = FontStyle.Bold Or FontStyle.Italic
+                Else
+                    textStyle = FontStyle.Bold
+                End If
+
+                Select Case _answerTable(k)(1)
+                    Case StringTable.GetString(1027656630)
+                        textStyle = textStyle Or FontStyle.Underline
+                End Select
+
+
+                ' Each word is drawn in black one pixel up-left and one down-right, then in its
+                ' colour on top, which gives a dark outline; all three are moved down by
+                ' _answerCount.
+                canvas.DrawString(_answerTable(k)(0), New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle), New SolidBrush(Color.Black), CSng(CDbl(_answerTable(k)(2)) - 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount - 1))
+                canvas.DrawString(_answerTable(k)(0), New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle), New SolidBrush(Color.Black), CSng(CDbl(_answerTable(k)(2)) + 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount + 1))
+                canvas.DrawString(_answerTable(k)(0), New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle), textBrush, CSng(_answerTable(k)(2)), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount))
+            Next
+
+
+            g.DrawImage(buffer, _textArea)
+            buffer.Dispose()
+        Catch ex As Exception
+            Helpers.LogError(ex.ToString())
+        End Try
+    End Sub
+
+End Class

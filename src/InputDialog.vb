@@ -1,0 +1,26 @@
+Public Class InputDialog
+    Public typ As Integer = 0
+    Private Sub InputDialog_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        Me.Text = Application.ProductName
+        ControlStyler.ApplyStyle(btnOk, ControlStyler.ControlStyle.Accept)
+    End Sub
+    Private Sub btnOk_Click(sender As Object, e As System.EventArgs) Handles btnOk.Click
+        ' The dialog stays open on empty text, because DialogResult is set only when something was
+        ' typed.
+        If Not (txt.Text = String.Empty) Then
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+        Else
+            AppContext.Forms.Form1.ShowMessage(Localizer.GetString(1027639168), Form1.MessageButtons.OK)
+        End If
+    End Sub
+    Private Sub InputDialog_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+        Dim bbb As Graphics = CreateGraphics()
+        ' Subtracting one from width and height keeps the right and bottom edges of the one-pixel
+        ' border inside the client area.
+        bbb.DrawRectangle(New Pen(Color.FromArgb(50, 50, 50)), 0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
+        bbb.Dispose()
+    End Sub
+    Sub New()
+        InitializeComponent()
+    End Sub
+End Class
