@@ -192,6 +192,38 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' The five menu buttons: a test, the topics and about subscreens inside _frameBounds, the
+    ''' options dialog, and closing the program (ConfirmClose asks first).
+    ''' </summary>
+    Private Sub MenuButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim choice As menu_tlacitka = CType(CType(sender, Button).Tag, menu_tlacitka)
+        If choice = menu_tlacitka.spustit Then
+            SwitchScreen(obrazovky.testy)
+        ElseIf choice = menu_tlacitka.konec Then
+            Close()
+        Else
+            podobrazovka = choice
+            menu_bled(False)
+            AboutOkButton.Location = New Point(_frameBounds.Right - AboutOkButton.Width, _frameBounds.Bottom - AboutOkButton.Height)
+            If choice = menu_tlacitka.temata Then
+                TopicsCheckList.SetBounds(_frameBounds.X, _frameBounds.Y, _frameBounds.Width, _frameBounds.Height - 35)
+                SelectAllTopicsButton.Location = New Point(_frameBounds.X, AboutOkButton.Top)
+                DeselectAllTopicsButton.Location = New Point(SelectAllTopicsButton.Right + 10, AboutOkButton.Top)
+                TopicsCheckList.Visible = True
+                SelectAllTopicsButton.Visible = True
+                DeselectAllTopicsButton.Visible = True
+            End If
+            AboutOkButton.Visible = choice <> menu_tlacitka.parametry
+            Redraw()
+            If choice = menu_tlacitka.parametry Then
+                Using dialog As New OptionsForm
+                    dialog.ShowDialog(Me)
+                End Using
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Looks the five menu buttons up by name, so it needs them to exist. They are created only by
     ''' SwitchScreen(hlavni_menu), which is why OnFormLoad shows the main menu before anything else
     ''' calls this.
@@ -204,14 +236,14 @@ Partial Public Class Form1
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private Sub ConfirmClose(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Private Sub ConfirmClose(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing asks for confirmation unless ErrorLog.bj is set. Choosing No cancels the close.
         If Not ErrorLog.bj AndAlso ShowMessage(Localizer.dk(1027667695), MessageButtons.YesNo) = DialogResult.No Then
             e.Cancel = True
         End If
     End Sub
 
-    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' F1 resets the game only while PRACUJE_SE is set.
         If PRACUJE_SE Then
             Select Case e.KeyCode
@@ -234,7 +266,7 @@ Partial Public Class Form1
         SwitchScreen(obrazovky.hlavni_menu)
     End Sub
 
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim i As Short
         Try
             If Helpers.bk(Me, reg, Helpers.RegistryHive.CurrentUser, True, Helpers.RegistryAccess.ReadWrite) = Helpers.RegistryResult.Opened Then
@@ -411,6 +443,7 @@ Partial Public Class Form1
                 ' Navigation is shown only when questions were produced. The timer picture depends
                 ' on SET_NA_CAS alone.
                 If _answerList.Count > 0 Then
+                    modul_tisk_znovu()
                     ShowQuestion()
                     UpdateNavigation()
                     PreviousButton.Visible = True

@@ -1022,6 +1022,11 @@ Partial Public Class Form1
             Next
         End Select
         parts = _answerList(questionNumber)(2).ToString.Split("|")
+        ' The offered and right answers are kept as the texts of what they index: the texts the
+        ' answer boxes show, which SaveCurrentAnswer stores and ShowResults compares.
+        Dim entry() As String = _answerList(questionNumber)
+        entry(2) = AnswerTexts(entry(0), parts)
+        entry(3) = AnswerTexts(entry(0), entry(3).Split("|"c))
       Next
       ' _questionCount follows the number of entries actually built, not SET_POCET_OTAZEK.
       _questionCount = _answerList.Count
@@ -1037,5 +1042,34 @@ Partial Public Class Form1
       ErrorLog.qk(ex.ToString)
     End Try
   End Sub
+
+  ''' <summary>
+  ''' The names or titles that the indexes of an entry's answers stand for, joined by "|". The
+  ''' entry's kind tells what they index; a kind that holds no indexes keeps its answers.
+  ''' </summary>
+  Private Function AnswerTexts(ByVal kind As String, ByVal ids() As String) As String
+    Dim source As ArrayList, column As Short = 0
+    If kind.StartsWith(Localizer.dk(1027655856)) Then kind = kind.Substring(Localizer.dk(1027655856).Length)
+    Select Case kind
+      Case Localizer.dk(1027667808), Localizer.dk(1027667115), Localizer.dk(1027667036), Localizer.dk(1027667137), Localizer.dk(1027656644), Localizer.dk(1027655808), Localizer.dk(1027655940)
+        source = autori : column = 1
+      Case Localizer.dk(1027667737), Localizer.dk(1027667122), Localizer.dk(1027667029), Localizer.dk(1027655731), Localizer.dk(1027655753)
+        source = dila : column = 1
+      Case Localizer.dk(1027667129), Localizer.dk(1027667072)
+        source = hrdinove
+      Case Localizer.dk(1027655769)
+        source = mista
+      Case Localizer.dk(1027656668)
+        source = mistaCZ
+      Case Localizer.dk(1027655877)
+        source = umeni
+      Case Else
+        Return Join(ids, Localizer.dk(1027667021))
+    End Select
+    For i As Short = 0 To ids.Length - 1
+      If ids(i) <> String.Empty Then ids(i) = source(CInt(ids(i)))(column)
+    Next
+    Return Join(ids, Localizer.dk(1027667021))
+  End Function
 
 End Class

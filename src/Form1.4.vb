@@ -228,11 +228,11 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub NextButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NextButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles NextButton.Click
         dalsi_otazka()
     End Sub
 
-    Private Sub PreviousButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PreviousButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles PreviousButton.Click
         predchozi_otazka()
     End Sub
 
@@ -323,7 +323,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ConfirmExit(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ConfirmExit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuButton.Click
         If ShowMessage(StringTable.GetString(1027668014), MessageButtons.YesNo) = Windows.Forms.DialogResult.Yes Then ResetGame()
 
     End Sub
@@ -642,6 +642,108 @@ Partial Public Class Form1
         Catch ex As Exception
             Helpers.LogError(ex.ToString())
         End Try
+    End Sub
+
+    'zobrazeni otazky
+    ''' <summary>
+    ''' Shows the current entry of _answerList: its text, which Redraw draws, and a check box for
+    ''' every offered answer, sorted by text and ticked again from _answers. In review mode
+    ''' (_isBusy) the boxes show right, wrong and missed answers in the colours of Redraw's legend
+    ''' and can't be changed.
+    ''' </summary>
+    Private Sub ShowQuestion()
+        For Each name As String In _answerBoxNames
+            Dim oldBox As Control = Me.Controls(name)
+            If oldBox IsNot Nothing Then
+                Me.Controls.Remove(oldBox)
+                oldBox.Dispose()
+            End If
+        Next
+        _answerBoxNames.Clear()
+        If _answerList.Count = 0 Then Exit Sub
+
+        Dim entry() As String = _answerList(_currentQuestion)
+        Dim offered() As String = entry(2).Split("|"c)
+        Dim rightAnswers() As String = entry(3).Split("|"c)
+        Dim chosen() As String = _answers(_currentQuestion).Split("|"c)
+        LayoutQuestionText(entry(1))
+        Array.Sort(offered)
+        For i As Short = 0 To offered.Length - 1
+            Dim answerBox As New CheckBox
+            answerBox.Name = StringTable.GetString(1027668970) & IIf(i > 0, CStr(i), String.Empty)
+            answerBox.Text = offered(i)
+            answerBox.Checked = Array.IndexOf(chosen, offered(i)) > -1
+            answerBox.AutoCheck = Not _isBusy
+            answerBox.Font = New Font(_baseFontFamily, 10 + _baseFontSize, FontStyle.Bold)
+            answerBox.ForeColor = Color.White
+            answerBox.BackColor = IIf(answerBox.Checked, Color.Blue, Color.FromArgb(50, 50, 50))
+            answerBox.SetBounds(_counterBounds.Left + 10, _counterBounds.Top + 8 + i * 27, _counterBounds.Width - 20, 24)
+            If _isBusy Then
+                If Array.IndexOf(rightAnswers, offered(i)) > -1 Then
+                    answerBox.BackColor = IIf(answerBox.Checked, Color.PaleGreen, Color.Orange)
+                    answerBox.ForeColor = Color.Black
+                ElseIf answerBox.Checked Then
+                    answerBox.BackColor = Color.Crimson
+                End If
+            Else
+                AddHandler answerBox.CheckedChanged, AddressOf OnCheckBoxChanged
+            End If
+            Me.Controls.Add(answerBox)
+            _answerBoxNames.Add(answerBox.Name)
+        Next
+    End Sub
+
+    Private Sub UpdateNavigation()
+        PreviousButton.Enabled = _currentQuestion > 0
+        FirstButton.Enabled = _currentQuestion > 0
+        NextButton.Enabled = True
+        LastButton.Enabled = _currentQuestion < _questionCount - 1
+    End Sub
+
+    Private Sub ShuffleQuestions()
+        Randomize()
+        For i As Integer = _answerList.Count - 1 To 1 Step -1
+            Dim j As Integer = CInt(Int(Rnd() * (i + 1)))
+            Dim kept As Object = _answerList(i)
+            _answerList(i) = _answerList(j)
+            _answerList(j) = kept
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Readies the clock and the banner for a new run: the whole time, a full bar, and the clock
+    ''' running when the test is timed.
+    ''' </summary>
+    Private Sub modul_tisk_znovu()
+        TimeRemaining = casMAX
+        _bannerBounds.Width = _banner.Level
+        _banner.PlayerName = FormatTime(0, False)
+        SecondTimer.Interval = 1000
+        SecondTimer.Enabled = SET_NA_CAS
+        GetCasPicture.Visible = SET_NA_CAS
+        PaintBanner()
+    End Sub
+
+    ''' <summary>
+    ''' Counts the time down once a second while a timed test runs (not while it is paused), shrinks
+    ''' the banner's bar, and ends the test at zero with the current answer kept.
+    ''' </summary>
+    Private Sub OnSecondTick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondTimer.Tick
+        If _isBusy Or Not SET_NA_CAS Then
+            SecondTimer.Enabled = False
+            Exit Sub
+        End If
+        If Not _answered Then
+            TimeRemaining -= 1
+            _bannerBounds.Width = CInt(_banner.Level * Math.Max(TimeRemaining, 0) / casMAX)
+            If _currentQuestionIndex = 0 Then _banner.PlayerName = FormatTime(0, False)
+        End If
+        PaintBanner()
+        If TimeRemaining <= 0 Then
+            SecondTimer.Enabled = False
+            SaveCurrentAnswer()
+            cas_vyprsel()
+        End If
     End Sub
 
 End Class

@@ -296,7 +296,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "Nahod"
-    Private Sub OnTopicItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs)
+    Private Sub OnTopicItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles TopicsCheckList.ItemCheck
         ' Without the full version only the first two topics (indices 0 and 1) can be checked. The
         ' check is cancelled before it takes effect, and only while the topics subscreen is open.
         If podobrazovka = menu_tlacitka.temata AndAlso (e.Index >= 2 And Settings.IsFullVersion = False And e.NewValue = CheckState.Checked) Then
@@ -309,7 +309,7 @@ Partial Public Class Form1
 #Region "Udalosti"
 
 
-    Private Sub OnConfirmClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnConfirmClick(ByVal sender As Object, ByVal e As EventArgs) Handles AboutOkButton.Click
         Select Case podobrazovka
             Case menu_tlacitka.temata
 
@@ -336,7 +336,7 @@ Partial Public Class Form1
         Redraw()
     End Sub
 
-    Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles RestartButton.Click
         _isBusy = False
         modul_tisk_znovu()
         ResetScroll(False, False)
@@ -357,11 +357,11 @@ Partial Public Class Form1
         _banner.PlayerName = FormatTime(0, False)
         _elapsedSeconds += 1
         _currentQuestion = 0
-        DisplayQuestion()
+        ShowQuestion()
         Redraw()
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs) Handles OtherQuestionsButton.Click
         mazani_policek(False)
         _isBusy = False
         _anyRun = False
@@ -383,7 +383,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OnHoverEnded(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnHoverEnded(ByVal sender As Object, ByVal e As EventArgs) Handles CasPicture.MouseLeave
         ' Hover effects only touch the banner before an answer is given and outside review mode.
         If _isBusy = False And _answered = False Then
             _currentQuestionIndex = 0
@@ -391,14 +391,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OnHoverStarted(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub OnHoverStarted(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CasPicture.MouseMove
         If _isBusy = False And _answered = False Then
             _currentQuestionIndex = 1
             _banner.PlayerName = Localizer.GetText(1027668475)
         End If
     End Sub
 
-    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllTopicsButton.Click
         For i As Short = 0 To CShort(TopicsCheckList.Items.Count - 1)
             ' In the limited version checking stops at index 2, and the message is shown every
             ' time, even if nothing was blocked.
@@ -413,7 +413,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub OnClearAllClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnClearAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles DeselectAllTopicsButton.Click
         For i As Short = 0 To CShort(TopicsCheckList.Items.Count - 1)
             TopicsCheckList.SetItemChecked(i, False)
         Next
@@ -551,10 +551,10 @@ Partial Public Class Form1
 #End Region
 
 
-    Private Sub OnPreviousClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPreviousClick(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
         predchozi_otazka(True)
     End Sub
-    Private Sub OnNextClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnNextClick(ByVal sender As Object, ByVal e As EventArgs) Handles LastButton.Click
         dalsi_otazka(True)
     End Sub
 

@@ -6,11 +6,7 @@ Imports System.Drawing.Drawing2D
 Partial Public Class Form1
     Inherits Form
 
-    Public arr_autori As ArrayList, arr_dila As ArrayList, arr_aut_dila As ArrayList, arr_mista As ArrayList, arr_mistacz As ArrayList, arr_hrdinove As ArrayList, _
-    ask_autori As ArrayList, ask_dila As ArrayList, ask_otazky As ArrayList, ask_vyber As ArrayList, ans_vyber As ArrayList, ans_mista As ArrayList, ans_mistaCZ As ArrayList, _
-    ans_umeni As ArrayList, ans_autori As ArrayList, ans_dila As ArrayList, ask_hadanky As ArrayList, ans_umelci As ArrayList, ask_texty As ArrayList, _
-    ask_hrdinove As ArrayList, ask_hrdinove_s_autorem As ArrayList, ans_hrdinove As ArrayList, _
-    autori As ArrayList, dila As ArrayList, otazky As ArrayList, vyber As ArrayList, texty As ArrayList, mista As ArrayList, mistaCZ As ArrayList, hrdinove As ArrayList
+    Public arr_autori As ArrayList
     Public Enum Difficulty : Basic : pokrocila : End Enum
     Private Structure BannerLayout
         Dim Points, CorrectAnswers, WrongAnswers, Level As Short, PlayerName As String
@@ -21,7 +17,8 @@ Partial Public Class Form1
     Public Enum denni_doba : Day : Night : End Enum
     Public Enum obrazovky : hlavni_menu : testy : End Enum
     Public Enum menu_tlacitka : None : spustit : temata : parametry : o_programu : konec : _nacitani : _server : End Enum
-    Private Sub StartNewGame(sender As Object, e As System.EventArgs)
+    Public Enum MessageButtons : OK : YesNo : End Enum
+    Private Sub StartNewGame(sender As Object, e As System.EventArgs) Handles BadAnswerButton.Click
         Dim list_nova As ArrayList = New ArrayList
         ' _answerCounts must hold one entry per item of _answerList, indexed the same way, or this
         ' loop reads past the end of one of them.
@@ -52,6 +49,7 @@ Partial Public Class Form1
         _currentQuestionIndex = 0
         _banner.PlayerName = FormatTime(0, False)
         _currentQuestion = 0
+        modul_tisk_znovu()
         ShowQuestion()
         Redraw()
     End Sub
@@ -168,11 +166,11 @@ Partial Public Class Form1
         ScrollPictureBox.BackgroundImage = frame
         gr.Dispose()
     End Sub
-    Private Sub OnScrollStart(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnScrollStart(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ScrollPictureBox.MouseDown
         _gameState._dragStartY = e.Y
         _gameState._isDragging = True
     End Sub
-    Private Sub OnScrollMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnScrollMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ScrollPictureBox.MouseMove
         If ScrollPictureBox.Visible Then
             If _gameState._isDragging Then
                 _gameState._dragDelta = e.Y - _gameState._dragStartY
@@ -196,7 +194,7 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub OnScrollEnd(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnScrollEnd(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ScrollPictureBox.MouseUp
         _gameState._isDragging = False
         ' The next drag starts from here, because the move handler adds its new delta to
         ' _savedOffset.
@@ -223,13 +221,13 @@ Partial Public Class Form1
             Next
         Next
     End Sub
-    Private Sub OnAnimationTick(sender As Object, e As System.EventArgs)
+    Private Sub OnAnimationTick(sender As Object, e As System.EventArgs) Handles HalfSecondTimer.Tick
         RenderBackground()
         ' This advances only while a pulse runs. RenderBackground resets it to -1 once it reaches
         ' 6.
         If _gameState._pulseStep > -1 Then _gameState._pulseStep += 1
     End Sub
-    Private Sub ToggleControls(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ToggleControls(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles CasPicture.MouseClick
         ' While _isBusy is set, clicks do nothing and _answered is not flipped.
         If _isBusy = False Then
             _answered = Not (_answered)

@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' </summary>
     Private _components As System.ComponentModel.IContainer
 
-    Dim _dataLoader As QuestionRunner
+    Dim _dataLoader As MenuBuilder
     Public reg As Microsoft.Win32.RegistryKey
 
     Public PRACUJE_SE As Boolean
@@ -199,6 +199,49 @@ Partial Public Class Form1
     Dim _gameState As PageScroll
     Dim _statusText As String
     Public _doba As denni_doba
+
+    Public Sub New()
+        InitializeComponent()
+        GetCasPicture = CasPicture
+        arr_autori = New ArrayList : arr_dila = New ArrayList : arr_aut_dila = New ArrayList : arr_mista = New ArrayList : arr_mistacz = New ArrayList : arr_hrdinove = New ArrayList
+        ask_autori = New ArrayList : ask_dila = New ArrayList : ask_otazky = New ArrayList : ask_vyber = New ArrayList : ask_hadanky = New ArrayList : ask_texty = New ArrayList
+        ask_hrdinove = New ArrayList : ask_hrdinove_s_autorem = New ArrayList : ans_vyber = New ArrayList : ans_hrdinove = New ArrayList : polozky_vyberu = New ArrayList
+        ans_mista = New ArrayList : ans_mistaCZ = New ArrayList : ans_umeni = New ArrayList : ans_autori = New ArrayList : ans_dila = New ArrayList : ans_umelci = New ArrayList
+        dila_autori = New ArrayList : autori = New ArrayList : dila = New ArrayList : otazky = New ArrayList : vyber = New ArrayList : texty = New ArrayList : stoleti = New ArrayList
+        datumy = New ArrayList : mista = New ArrayList : mistaCZ = New ArrayList : bordel = New ArrayList : hrdinove = New ArrayList : hadanky = New ArrayList : umeni = New ArrayList
+        umelci = New ArrayList : pocet_vseho_dobe = New ArrayList : _answerBoxNames = New ArrayList : _answerList = New ArrayList : _selectedAnswers = New ArrayList
+        ' 27 topics: a name (not part of these sources) and the selection flag; the unregistered
+        ' version starts with the first two selected.
+        ReDim arr_temata(26, 1)
+        For i As Short = 0 To 26
+            arr_temata(i, 0) = String.Empty
+            arr_temata(i, 1) = IIf(i < 2, Localizer.dk(1027653960), Localizer.dk(1027653912))
+        Next
+        ' First-run settings; OnFormLoad replaces them with the stored ones.
+        SET_OBTIZNOST = Difficulty.Basic
+        SET_VICE_ODPOVEDI = True
+        SET_POCET_ODPOVEDI_MIN = 3
+        SET_POCET_ODPOVEDI_MAX = 5
+        MAX_POCET_OTAZEK = 30
+        SET_POCET_OTAZEK = 30
+        SET_TYP_AD = True : SET_TYP_DA = True : SET_TYP_OT = True : SET_TYP_HR = True
+        SET_NA_CAS = True
+        SET_A_DOBY = True : SET_D_DOBY = True
+        SET_VYSLEDKY_UKLADAT = True : SET_VYSLEDKY_ZOBRAZIT = True : SET_VYSLEDKY_UKLADAT_NA_NET = True
+        SET_VZHLED = 0
+        casMAX = 300
+        TimeRemaining = casMAX
+        ' Layout of the test screen: question text above the navigation buttons, answer boxes in
+        ' the panel below them, the progress pie on the right and the subscreen frame in the middle.
+        _baseFontSize2 = 14
+        _textArea = New RectangleF(21, 56, 515, 228)
+        _counterBounds = New Rectangle(15, 318, 545, 200)
+        _pieBounds = New Rectangle(610, 60, 160, 160)
+        _frameBounds = New Rectangle(300, 110, 400, 380)
+        _bannerBounds = New Rectangle(0, 0, 200, 18)
+        _dataLoader = New MenuBuilder
+        _dataLoader.Pending = New ArrayList
+    End Sub
 
     ''' <summary>
     ''' The debugger steps over this method instead of stopping inside it.

@@ -23,4 +23,13 @@ Public Class InputDialog
     Sub New()
         InitializeComponent()
     End Sub
+    Public Function GetPromptLabel() As Label
+        Return lblText
+    End Function
+    Public Function GetInputTextBox() As TextBox
+        Return txt
+    End Function
+    Public Function GetOkButton() As Button
+        Return btnOk
+    End Function
 End Class

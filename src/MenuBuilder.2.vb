@@ -11,6 +11,8 @@ Partial Public NotInheritable Class MenuBuilder
         ' Level is assigned first. If the conversion throws, Hint and SelectedIndex keep their old
         ' values and no items are added.
         Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        ' Položky zapsané předchozím tématem nepatří k otázkám níže, které se ptají z kontextu.
+        Pending.Clear()
 
         ' This entry and those at 31 and 47 pass False as the fourth argument, where every other
         ' entry in the class passes True.

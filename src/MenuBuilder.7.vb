@@ -274,7 +274,7 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Builds the list of art items and one Line question for a period. No author is registered
     ''' here, so the question is added with Hint empty and SelectedIndex -1.
     ''' </summary>
-    Public Sub BuildBasicEntries(ByVal e As Integer)
+    Public Sub Populate(ByVal e As Integer)
         Level = e
 
         Hint = String.Empty

@@ -7,6 +7,8 @@ Partial Public NotInheritable Class MenuBuilder
     Public Phase As Short
     Public ItemCount As Short
     Public Anchor As Short
+    Public Cursor As Short
+    Public CenturyCount As Short
 
     ''' <summary>
     ''' Použité pouze pro místo (zjištení že je místo dáno v paměti a pokud ne tak se uloží)
@@ -25,6 +27,7 @@ Partial Public NotInheritable Class MenuBuilder
             ' level and unasked counter stay as first registered.
             PlaceCount = index + 1S
         End If
+        Pending.Add(New String() {Localizer.dk(1027656668), (PlaceCount - 1).ToString})
     End Sub
 
     ''' <summary>
@@ -42,6 +45,7 @@ Partial Public NotInheritable Class MenuBuilder
         Else
             TitleCount = index + 1S
         End If
+        Pending.Add(New String() {Localizer.dk(1027655769), (TitleCount - 1).ToString})
     End Sub
 
     ''' <summary>
@@ -100,6 +104,72 @@ Partial Public NotInheritable Class MenuBuilder
         AppContext.qq().qy().umeni.Add(New String() {nazev, Level})
         ' Names are not checked for duplicates, so ItemCount counts calls.
         ItemCount += 1S
+        Pending.Add(New String() {Localizer.dk(1027655877), (AppContext.qq().qy().umeni.Count - 1).ToString})
+    End Sub
+
+    ''' <summary>
+    ''' Přidá dílo, nebo najde znovu stejné dílo téhož autora, a udělá ho aktuálním (CurrentItem)
+    ''' </summary>
+    Public Sub AddEntry(ByVal nazev As String, ByVal kategorie As Category2, ByVal tazane As Boolean, ByVal autora As Boolean, ByVal varianta As [Variant], ByVal souvisejici As String, ByVal extra As String)
+        Dim f As Form1 = AppContext.qq().qy()
+        ' Dílo patří aktuálnímu autorovi, jen když se o to žádá a nějaký autor je vybrán.
+        Dim autor As Short = If(autora AndAlso SelectedIndex > 0, SelectedIndex - 1S, -1S)
+        ' arr_aut_dila drží "název|autor" ve stejném pořadí jako dila: stejný název téhož autora
+        ' (nebo stejný název bez autora) je totéž dílo.
+        Dim index As Short = FindIndex(nazev & Localizer.dk(1027667021) & autor, f.arr_aut_dila.ToArray)
+        If index = -1 Then
+            index = f.dila.Count
+            f.dila.Add(New String() {ControlStyler.MakeKey(nazev), nazev, String.Empty, String.Empty, tazane, Level, autor, String.Empty, String.Empty})
+            f.arr_dila.Add(nazev)
+            f.arr_aut_dila.Add(nazev & Localizer.dk(1027667021) & autor)
+            If autor > -1 Then
+                f.autori(autor)(8) = CInt(f.autori(autor)(8)) + 1
+                f.autori(autor)(9) &= Localizer.dk(1027667021) & index
+            End If
+            f.pocet_vseho_dobe(Level)(1) = CInt(f.pocet_vseho_dobe(Level)(1)) + 1
+            If Not tazane Then f.pocet_netazanych_del += 1S
+        End If
+        CurrentItem = index + 1S
+        Pending.Add(New String() {Localizer.dk(1027655731), index.ToString})
+        ' Související dílo se propojí oběma směry (i u autorů, aby nebylo mezi špatnými odpověďmi),
+        ' jen když už je zapsané.
+        Dim druhe As Short = If(souvisejici Is Nothing, -1S, FindIndex(souvisejici, f.arr_dila.ToArray))
+        If druhe > -1 AndAlso druhe <> index Then
+            For Each dvojice As Short() In New Short()() {New Short() {index, druhe}, New Short() {druhe, index}}
+                If Array.IndexOf(f.dila(dvojice(0))(7).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.dila(dvojice(0))(7) &= Localizer.dk(1027667021) & dvojice(1)
+                autor = f.dila(dvojice(0))(6)
+                If autor > -1 AndAlso Array.IndexOf(f.autori(autor)(10).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.autori(autor)(10) &= Localizer.dk(1027667021) & dvojice(1)
+            Next
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Přidá vlastní otázku. Správné odpovědi jsou vyjmenované (jména autorů nebo názvy děl), nebo
+    ''' z kontextu: aktuální autor, jinak to, co bylo daného druhu zapsáno od minulé otázky či autora.
+    ''' </summary>
+    Public Sub AddQuestion(ByVal text As String, ByVal druh As ChoiceKind, ByVal zKontextu As Boolean, ByVal odpovedi As String(), ByVal vsechny As Boolean)
+        Dim f As Form1 = AppContext.qq().qy()
+        ' Druhy odpovědí, jak je rozlišuje PrepareQuiz: autoři, díla, místa, místa v ČR, umění.
+        Dim typy As String() = {Localizer.dk(1027656644), Localizer.dk(1027655731), Localizer.dk(1027655769), Localizer.dk(1027656668), Localizer.dk(1027655877)}
+        Dim ids As New ArrayList
+        If zKontextu Then
+            If druh = ChoiceKind.Basic Then
+                If SelectedIndex > 0 Then ids.Add((SelectedIndex - 1).ToString)
+            Else
+                For Each polozka As String() In Pending
+                    If polozka(0) = typy(druh) AndAlso Not ids.Contains(polozka(1)) Then ids.Add(polozka(1))
+                Next
+            End If
+        Else
+            ' Název, který ještě není zapsaný (dílo přidané až po otázce), se vynechá.
+            For Each odpoved As String In odpovedi
+                Dim index As Short = FindIndex(odpoved, If(druh = ChoiceKind.Basic, f.arr_autori, f.arr_dila).ToArray)
+                If index > -1 AndAlso Not ids.Contains(index.ToString) Then ids.Add(index.ToString)
+            Next
+        End If
+        Pending.Clear()
+        ' Otázka bez jediné platné odpovědi se nepřidá.
+        If ids.Count > 0 Then f.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, Localizer.dk(1027667021)), Level, vsechny})
     End Sub
 
     ''' <summary>
@@ -119,6 +189,7 @@ Partial Public NotInheritable Class MenuBuilder
         Hint = String.Empty
         ' Setting -1 means no author is selected.
         SelectedIndex = -1S
+        Pending.Clear()
     End Sub
 
     Public Sub RegisterRiddle(ByVal text As String)
@@ -142,6 +213,98 @@ Partial Public NotInheritable Class MenuBuilder
     Public Enum Gender As Integer
         Male = 0
         zena = 1
+        Female = 1
+    End Enum
+
+    Public Enum IndexChoice As Integer
+        muž = 0
+        žena = 1
+    End Enum
+
+    ''' <summary>
+    ''' Druh odpovědi vlastní otázky. Jména se soubor od souboru liší, druh dává hodnota:
+    ''' 0 autoři, 1 díla, 2 místa, 3 místa v ČR, 4 umění.
+    ''' </summary>
+    Public Enum ChoiceKind As Integer
+        Basic = 0
+        One = 0
+        a = 0
+        NewExpr = 0
+        [Single] = 0
+        Simple = 0
+        Group = 1
+        Many = 1
+        ListExpr = 1
+        Multiple = 1
+        dva = 2
+        Style = 3
+        tri = 3
+        f = 3
+        Text = 3
+        Line = 4
+    End Enum
+
+    Public Enum Category As Integer
+        General = 0
+        Standard
+        Basic
+        Major
+        Minor
+        Drama
+        Poetry
+        Prose
+        Special
+        Other
+        Side
+        Hidden
+        Extended
+        Bonus
+        Rare
+        Dots
+        Mext
+        Dark_Rays_1
+        Dark_Rays_2
+        Corners_Drop_R
+        Corners_Squeeze_R
+        Flicker_R
+        Flicker_Z
+        a
+        b
+        c
+        d
+        e
+        f
+        j
+        l
+        m
+    End Enum
+
+    Public Enum Category2 As Integer
+        Primary = 0
+        Secondary
+        Tertiary
+        Normal
+        Standard
+        Special
+        Important
+        Alternate
+        Extra
+        Key
+        [Error]
+        Dashed_Vibrate
+        Symbols_MusicNote
+        a
+        b
+        c
+    End Enum
+
+    Public Enum [Variant] As Integer
+        Normal = 0
+        [Default]
+        None
+        [Nothing]
+        LongScreenWait
+        a
     End Enum
 #End Region
 End Class
