@@ -666,6 +666,8 @@ Partial Public Class Form1
         Dim offered() As String = entry(2).Split("|"c)
         Dim rightAnswers() As String = entry(3).Split("|"c)
         Dim chosen() As String = _answers(_currentQuestion).Split("|"c)
+        ' Under the question stands its topic, named as in the topics list.
+        _currentAnswer = TopicsCheckList.Items(CInt(entry(entry.Length - 1))).ToString()
         LayoutQuestionText(entry(1))
         Array.Sort(offered)
         For i As Short = 0 To offered.Length - 1

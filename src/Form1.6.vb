@@ -270,6 +270,7 @@ Partial Public Class Form1
 
             Dim CliWebClient As New WebClient
             CliWebClient.Encoding = Encoding.UTF8
+            CliWebClient.BaseAddress = Settings.ResultsServer
             Dim colNameValue As New NameValueCollection
             ' This value is the install id reversed, then every 0 becomes 5 and every 1 becomes 7.
             ' For example, 1203 reverses to 3021 and is sent as 3527.

@@ -58,7 +58,7 @@ Partial Class InputDialog
         Me.Opacity = 0.9
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = Localizer.GetString(1027639226)
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -20,21 +20,21 @@ Public Class MessageDialog
         Me.MessageLabel.ForeColor = System.Drawing.Color.White
         Me.MessageLabel.Location = New System.Drawing.Point(20, 20)
         Me.MessageLabel.MaximumSize = New System.Drawing.Size(500, 0)
+        Me.MessageLabel.MinimumSize = New System.Drawing.Size(200, 0)
         Me.FirstButton.Location = New System.Drawing.Point(20, 60)
-        Me.FirstButton.Size = New System.Drawing.Size(75, 23)
+        Me.FirstButton.Size = New System.Drawing.Size(90, 23)
         Me.FirstButton.Text = StringTable.GetString(1027655347)
         Me.SecondButton.Location = New System.Drawing.Point(105, 60)
-        Me.SecondButton.Size = New System.Drawing.Size(75, 23)
+        Me.SecondButton.Size = New System.Drawing.Size(90, 23)
         Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(220, 100)
-        Me.MinimumSize = New System.Drawing.Size(220, 100)
         Me.Controls.Add(Me.MessageLabel)
         Me.Controls.Add(Me.FirstButton)
         Me.Controls.Add(Me.SecondButton)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ResumeLayout(False)
         Me.PerformLayout()
         ControlStyler.ApplyStyle(FirstButton, ControlStyle.Accept)
