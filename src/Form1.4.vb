@@ -737,7 +737,7 @@ Partial Public Class Form1
         End If
         If Not _answered Then
             TimeRemaining -= 1
-            _bannerBounds.Width = CInt(_banner.Level * Math.Max(TimeRemaining, 0) / casMAX)
+            _bannerBounds.Width = If(casMAX > 0, CInt(_banner.Level * Math.Max(TimeRemaining, 0) / casMAX), 0)
             If _currentQuestionIndex = 0 Then _banner.PlayerName = FormatTime(0, False)
         End If
         PaintBanner()
