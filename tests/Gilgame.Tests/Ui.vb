@@ -17,7 +17,7 @@ Friend Module Ui
         End Get
     End Property
 
-    Public Sub Run(ByVal body As Action(Of Form1), Optional ByVal keepStored As Boolean = False)
+    Public Sub Run(ByVal body As Action(Of Form1), Optional ByVal keepStored As Boolean = False, Optional ByVal prepare As Action = Nothing)
         Dim failure As Exception = Nothing
         Dim worker As New Thread(
             Sub()
@@ -27,6 +27,7 @@ Friend Module Ui
                         Registry.CurrentUser.DeleteSubKeyTree(Helpers.KeyPath, False)
                         IO.File.Delete(ResultsFile)
                     End If
+                    If prepare IsNot Nothing Then prepare()
                     form = AppContext.Current.MainForm()
                     form.Show()
                     Application.DoEvents()
@@ -40,8 +41,9 @@ Friend Module Ui
                 End Try
             End Sub)
         worker.SetApartmentState(ApartmentState.STA)
+        worker.IsBackground = True
         worker.Start()
-        worker.Join()
+        If Not worker.Join(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("The form did not finish, a dialog may be left open.")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -109,9 +111,9 @@ Friend Module Ui
     ''' <summary>
     ''' Starts a test from the main menu with the given number of questions, not saving results.
     ''' </summary>
-    Public Sub StartTest(ByVal form As Form1, Optional ByVal questions As Short = 4)
+    Public Sub StartTest(ByVal form As Form1, Optional ByVal questions As Short = 4, Optional ByVal save As Boolean = False)
         form.SET_POCET_OTAZEK = questions
-        form.SET_VYSLEDKY_UKLADAT = False
+        form.SET_VYSLEDKY_UKLADAT = save
         MenuButton(form, 1).PerformClick()
     End Sub
 

@@ -1,0 +1,133 @@
+Public Class DataTests
+
+    ''' <summary>
+    ''' The loader of each topic, as SwitchScreen calls them.
+    ''' </summary>
+    Private Shared ReadOnly Loaders() As String = {"InitializeLevel", "InitializeAdvanced", "BuildStandardLayout", "Initialize", "BuildFemaleLayout", "BuildAdvancedLayout", "BuildSideMenu", "Populate", "InitSectionTwo", "BuildOptionsMenu2", "InitSectionOne", "BuildContactSection", "InitSectionThree", "BuildPersonalSection", "BuildMainMenu2", "BuildStartMenu2", "BuildLevelMenu2", "BuildResultsMenu", "BuildLevelMenu", "BuildOptionsMenu", "BuildStartMenu", "BuildSummarySection", "BuildFamilySection", "BuildSecondaryMenu", "PopulateAdvanced", "BuildMainMenu", "BuildAuthorEntries"}
+
+    ''' <summary>
+    ''' Empties the lists as SwitchScreen does and loads the topics with the program's MenuBuilder.
+    ''' </summary>
+    Private Shared Function Load(ByVal form As Form1, ByVal ParamArray topics() As Integer) As MenuBuilder
+        form.mazani_policek(True)
+        For topic As Integer = 0 To 26
+            form.pocet_vseho_dobe.Add(New Short() {0, 0})
+        Next
+        Dim loader As MenuBuilder = CType(Ui.Field(form, "_dataLoader"), MenuBuilder)
+        For Each topic As Integer In topics
+            CallByName(loader, Loaders(topic), CallType.Method, topic)
+        Next
+        Return loader
+    End Function
+
+    Private Shared Function Ids(ByVal joined As Object) As List(Of Integer)
+        Return CStr(joined).Split("|"c).Where(Function(id) id <> String.Empty).Select(Function(id) CInt(id)).ToList()
+    End Function
+
+    Private Shared Sub AssertConsistent(ByVal form As Form1)
+        Assert.Equal(form.autori.Count, form.arr_autori.Count)
+        Assert.Equal(form.dila.Count, form.arr_dila.Count)
+        For work As Integer = 0 To form.dila.Count - 1
+            Boolean.Parse(CStr(form.dila(work)(4)))
+            Dim author As Integer = CInt(form.dila(work)(6))
+            If author > -1 Then Assert.Contains(work, Ids(form.autori(author)(9)))
+        Next
+        For row As Integer = 0 To form.autori.Count - 1
+            Dim author As Integer = row
+            Dim works As List(Of Integer) = Ids(form.autori(author)(9))
+            Assert.Equal(CInt(form.autori(author)(8)), works.Count)
+            Assert.All(works, Sub(work) Assert.Equal(author, CInt(form.dila(work)(6))))
+        Next
+        Dim sizes As New Dictionary(Of String, Integer) From {
+            {StringTable.dk(1027656644), form.autori.Count}, {StringTable.dk(1027655731), form.dila.Count},
+            {StringTable.dk(1027655769), form.mista.Count}, {StringTable.dk(1027656668), form.mistaCZ.Count},
+            {StringTable.dk(1027655877), form.umeni.Count}}
+        For Each question As String() In form.otazky
+            Assert.True(sizes.ContainsKey(question(1)), question(2))
+            Assert.NotEmpty(Ids(question(3)))
+            Assert.All(Ids(question(3)), Sub(id) Assert.InRange(id, 0, sizes(question(1)) - 1))
+        Next
+        For Each hero As String() In form.hrdinove
+            Assert.All(Ids(hero(5)), Sub(author) Assert.InRange(author, 0, form.autori.Count - 1))
+            Assert.All(Ids(hero(6)), Sub(work) Assert.InRange(work, 0, form.dila.Count - 1))
+        Next
+        For level As Integer = 0 To form.pocet_vseho_dobe.Count - 1
+            Dim topic As Integer = level
+            Dim counts As Short() = CType(form.pocet_vseho_dobe(topic), Short())
+            Assert.Equal(form.autori.Cast(Of String()).Count(Function(row) CInt(row(7)) = topic), CInt(counts(0)))
+            Assert.Equal(form.dila.Cast(Of String()).Count(Function(row) CInt(row(5)) = topic), CInt(counts(1)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TopicsOneAndTwoLoadThroughSwitchScreenAndGiveEveryQuestionKind()
+        Ui.Run(Sub(form)
+                   Dim kinds As New HashSet(Of String)
+                   Ui.StartTest(form, 30)
+                   Assert.NotEmpty(form.autori)
+                   Assert.All(form.autori.Cast(Of String()), Sub(row) Assert.InRange(CInt(row(7)), 0, 1))
+                   AssertConsistent(form)
+                   For run As Integer = 1 To 5
+                       For Each question As String() In Ui.Questions(form)
+                           kinds.Add(If(question(0).StartsWith(StringTable.dk(1027655856)), StringTable.dk(1027655856), question(0)))
+                           Dim offered As String() = question(2).Split("|"c)
+                           Assert.All(question(3).Split("|"c).Where(Function(text) text <> String.Empty), Sub(text) Assert.Contains(text, offered))
+                       Next
+                       form.OtherQuestionsButton.PerformClick()
+                   Next
+                   Assert.Contains(StringTable.dk(1027667808), kinds)
+                   Assert.Contains(StringTable.dk(1027667737), kinds)
+                   Assert.Contains(StringTable.dk(1027655856), kinds)
+                   Assert.True(kinds.Overlaps({StringTable.dk(1027667122), StringTable.dk(1027667115), StringTable.dk(1027667129), StringTable.dk(1027667072)}))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EveryLoaderLeavesConsistentDataAloneAndTogether()
+        Ui.Run(Sub(form)
+                   For Each difficulty As Form1.Difficulty In {Form1.Difficulty.Basic, Form1.Difficulty.pokrocila}
+                       form.SET_OBTIZNOST = difficulty
+                       For topic As Integer = 0 To 26
+                           Load(form, topic)
+                           Assert.NotEmpty(form.autori.Cast(Of Object).Concat(form.umeni.Cast(Of Object)))
+                           AssertConsistent(form)
+                       Next
+                       Load(form, Enumerable.Range(0, 27).ToArray())
+                       AssertConsistent(form)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARepeatedAuthorOrWorkIsFoundAgain()
+        Ui.Run(Sub(form)
+                   Dim loader As MenuBuilder = Load(form)
+                   loader.Level = 0
+                   For Each author As String In {"Homér", "Homér", "Vergilius"}
+                       loader.RegisterAuthor(author, author, MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
+                       loader.AddEntry("Ilias", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
+                       loader.AddEntry("Ilias", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
+                   Next
+                   Assert.Equal(2, form.autori.Count)
+                   Assert.Equal(2, form.dila.Count)
+                   Assert.Equal({0}, Ids(form.autori(0)(9)))
+                   Assert.Equal({1}, Ids(form.autori(1)(9)))
+                   Assert.Equal(2S, loader.CurrentItem)
+                   AssertConsistent(form)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AdvancedItemsAreAddedOnlyAtTheAdvancedDifficulty()
+        Ui.Run(Sub(form)
+                   Load(form, 0)
+                   Dim basicWorks As Integer = form.dila.Count
+                   Assert.DoesNotContain("Élektra", form.arr_dila.Cast(Of String))
+                   form.SET_OBTIZNOST = Form1.Difficulty.pokrocila
+                   Load(form, 0)
+                   Assert.Contains("Élektra", form.arr_dila.Cast(Of String))
+                   Assert.True(form.dila.Count > basicWorks)
+               End Sub)
+    End Sub
+
+End Class

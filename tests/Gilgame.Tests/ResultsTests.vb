@@ -1,0 +1,143 @@
+Imports System.Collections.Specialized
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading.Tasks
+Imports Microsoft.Win32
+Imports Gilgameš.Stubs
+
+Public Class ResultsTests
+
+    ''' <summary>
+    ''' Answers the name box with the given name, and the question whether to send the result.
+    ''' </summary>
+    Private Shared Sub GiveName(ByVal name As String, ByVal seen As List(Of String), ByVal send As Boolean)
+        Ui.Answer(Of InputDialog)(Sub(dialog)
+                                      dialog.GetInputTextBox().Text = name
+                                      dialog.GetOkButton().PerformClick()
+                                      Ui.AnswerMessage(seen, first:=send)
+                                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASavedResultIsListedOnTheMenuWithSixEarlierOnes()
+        Dim earlier As IEnumerable(Of String) = Enumerable.Range(1, 8).Select(Function(i) "old" & i & "|10|5|50")
+        Ui.Run(Sub(form)
+                   Dim seen As New List(Of String)
+                   Ui.StartTest(form, 1, save:=True)
+                   Ui.Answer(Of InputDialog)(Sub(dialog)
+                                                 Ui.AnswerMessage(seen)
+                                                 dialog.GetInputTextBox().Text = String.Empty
+                                                 dialog.GetOkButton().PerformClick()
+                                                 Assert.True(dialog.Visible)
+                                                 dialog.GetInputTextBox().Text = "Eva"
+                                                 Ui.AnswerMessage(seen, first:=False)
+                                                 dialog.GetOkButton().PerformClick()
+                                             End Sub)
+                   form.NextButton.PerformClick()
+                   Assert.Equal({StringTable.GetString(1027639168), StringTable.GetString(1027668857)}, seen)
+                   Dim lines As String() = File.ReadAllLines(Ui.ResultsFile)
+                   Assert.Equal(earlier.Skip(2), lines.Take(6))
+                   Assert.Equal(7, lines.Length)
+                   Assert.StartsWith("Eva|", lines(6))
+                   Ui.AnswerMessage(seen)
+                   form.MenuButton.PerformClick()
+                   Assert.Equal(7S, form.vysledky_pole_num)
+                   Assert.Equal("Eva", form.vysledky_pole(6)(0))
+                   Assert.Equal("Eva", form.reg.GetValue(StringTable.GetString(1027668753)))
+               End Sub, prepare:=Sub() File.WriteAllLines(Ui.ResultsFile, earlier))
+    End Sub
+
+    <Fact>
+    Public Sub MalformedLinesAreSkippedAndLongNamesCut()
+        Ui.Run(Sub(form)
+                   Assert.Equal(2S, form.vysledky_pole_num)
+                   Assert.Equal("ok", form.vysledky_pole(0)(0))
+                   Assert.Equal(New String("n"c, 30) & StringTable.dk(1027667246), form.vysledky_pole(1)(0))
+               End Sub, prepare:=Sub() File.WriteAllLines(Ui.ResultsFile, {"ok|10|5|50", "bad|10|5", String.Empty, "x|1|2|3|4", New String("n"c, 40) & "|10|5|50"}))
+    End Sub
+
+    <Fact>
+    Public Sub EraseInOptionsEmptiesTheListAndTheFile()
+        Ui.Run(Sub(form)
+                   Assert.Equal(1S, form.vysledky_pole_num)
+                   Ui.Answer(Of OptionsForm)(Sub(dialog)
+                                                 dialog.ClearResultsButton.PerformClick()
+                                                 dialog.OkButton.PerformClick()
+                                             End Sub)
+                   Ui.MenuButton(form, 3).PerformClick()
+                   Assert.False(File.Exists(Ui.ResultsFile))
+                   Assert.Equal(0S, form.vysledky_pole_num)
+               End Sub, prepare:=Sub() File.WriteAllLines(Ui.ResultsFile, {"ok|10|5|50"}))
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        FreePort = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+    End Function
+
+    Private Shared Sub PointAt(ByVal port As Integer)
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(Helpers.KeyPath)
+            key.SetValue("ResultsServer", "http://127.0.0.1:" & port & "/")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ASentResultGetsTheServersAnswerAndTheStubKeepsIt()
+        Dim port As Integer = FreePort()
+        Dim store As String = Path.GetTempFileName()
+        Dim listener As HttpListener = ResultsServer.Start(port)
+        Dim server As Task = Task.Run(Sub() ResultsServer.Serve(listener.GetContext(), store))
+        Try
+            Ui.Run(Sub(form)
+                       Dim seen As New List(Of String)
+                       Ui.StartTest(form, 1, save:=True)
+                       GiveName("Eva", seen, True)
+                       Ui.AnswerMessage(seen)
+                       form.NextButton.PerformClick()
+                       Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638969)}, seen)
+                   End Sub, prepare:=Sub() PointAt(port))
+            Assert.True(server.Wait(TimeSpan.FromSeconds(30)))
+            Dim kept As String() = File.ReadAllLines(store)
+            Assert.Single(kept)
+            Assert.Equal({Settings.InstallId.ToString(), "Eva"}, kept(0).Split(ControlChars.Tab).Take(2))
+        Finally
+            listener.Stop()
+            File.Delete(store)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NoServerGivesTheFailureMessage()
+        Ui.Run(Sub(form)
+                   Dim seen As New List(Of String)
+                   Ui.StartTest(form, 1, save:=True)
+                   GiveName("Eva", seen, True)
+                   Ui.AnswerMessage(seen)
+                   form.NextButton.PerformClick()
+                   Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638988)}, seen)
+               End Sub, prepare:=Sub() PointAt(FreePort()))
+    End Sub
+
+    <Fact>
+    Public Sub TheStubRefusesAWrongCheckOrAMissingField()
+        Dim store As String = Path.GetTempFileName()
+        Dim posted As New NameValueCollection
+        For Each id As Integer In {1027638838, 1027657054, 1027638787, 1027638799, 1027638808, 1027638891, 1027638901, 1027638851}
+            posted(StringTable.GetString(id)) = "1"
+        Next
+        posted(StringTable.GetString(1027657054)) = "1203"
+        posted(StringTable.GetString(1027638838)) = "3021"
+        Assert.Equal(StringTable.GetString(1027653912), ResultsServer.Accept(posted, store))
+        posted(StringTable.GetString(1027638838)) = "3527"
+        posted.Remove(StringTable.GetString(1027638901))
+        Assert.Equal(StringTable.GetString(1027653912), ResultsServer.Accept(posted, store))
+        Assert.Empty(File.ReadAllLines(store))
+        posted(StringTable.GetString(1027638901)) = String.Empty
+        Assert.Equal(StringTable.GetString(1027653960), ResultsServer.Accept(posted, store))
+        File.Delete(store)
+    End Sub
+
+End Class
