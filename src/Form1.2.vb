@@ -258,6 +258,7 @@ Partial Public Class Form1
     ''' stops the timer and refills TimeRemaining.
     ''' </summary>
     Private Sub ResetGame()
+        PRACUJE_SE = False
         SecondTimer.Interval = 1000
         _isBusy = False
         _answered = False
@@ -443,6 +444,7 @@ Partial Public Class Form1
                 ' Navigation is shown only when questions were produced. The timer picture depends
                 ' on SET_NA_CAS alone.
                 If _answerList.Count > 0 Then
+                    PRACUJE_SE = True
                     modul_tisk_znovu()
                     ShowQuestion()
                     UpdateNavigation()

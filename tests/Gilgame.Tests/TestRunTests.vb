@@ -176,6 +176,10 @@ Public Class TestRunTests
                    Assert.Equal(Form1.obrazovky.hlavni_menu, form._screen)
                    Assert.True(Ui.MenuButton(form, 1).Visible)
                    Assert.False(form.NextButton.Visible)
+                   Ui.StartTest(form, 3)
+                   Ui.Raise(form, "OnKeyDown", New KeyEventArgs(Keys.F1))
+                   Assert.Equal(Form1.obrazovky.hlavni_menu, form._screen)
+                   Assert.False(form.SecondTimer.Enabled)
                End Sub)
     End Sub
 
