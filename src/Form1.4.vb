@@ -678,7 +678,7 @@ Partial Public Class Form1
             answerBox.AutoCheck = Not _isBusy
             answerBox.Font = New Font(_baseFontFamily, 10 + _baseFontSize, FontStyle.Bold)
             answerBox.ForeColor = Color.White
-            answerBox.BackColor = IIf(answerBox.Checked, Color.Blue, Color.FromArgb(50, 50, 50))
+            OnCheckBoxChanged(answerBox, EventArgs.Empty)
             answerBox.SetBounds(_counterBounds.Left + 10, _counterBounds.Top + 8 + i * 27, _counterBounds.Width - 20, 24)
             If _isBusy Then
                 If Array.IndexOf(rightAnswers, offered(i)) > -1 Then

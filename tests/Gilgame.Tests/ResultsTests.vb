@@ -84,6 +84,21 @@ Public Class ResultsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Finishes a one-question test as Eva, sends the result to the server on the port, and gives
+    ''' the messages shown.
+    ''' </summary>
+    Private Shared Function Send(ByVal port As Integer) As List(Of String)
+        Dim seen As New List(Of String)
+        Ui.Run(Sub(form)
+                   Ui.StartTest(form, 1, save:=True)
+                   GiveName("Eva", seen, True)
+                   Ui.AnswerMessage(seen)
+                   form.NextButton.PerformClick()
+               End Sub, prepare:=Sub() PointAt(port))
+        Return seen
+    End Function
+
     <Fact>
     Public Sub ASentResultGetsTheServersAnswerAndTheStubKeepsIt()
         Dim port As Integer = FreePort()
@@ -91,14 +106,7 @@ Public Class ResultsTests
         Dim listener As HttpListener = ResultsServer.Start(port)
         Dim server As Task = Task.Run(Sub() ResultsServer.Serve(listener.GetContext(), store))
         Try
-            Ui.Run(Sub(form)
-                       Dim seen As New List(Of String)
-                       Ui.StartTest(form, 1, save:=True)
-                       GiveName("Eva", seen, True)
-                       Ui.AnswerMessage(seen)
-                       form.NextButton.PerformClick()
-                       Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638969)}, seen)
-                   End Sub, prepare:=Sub() PointAt(port))
+            Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638969)}, Send(port))
             Assert.True(server.Wait(TimeSpan.FromSeconds(30)))
             Dim kept As String() = File.ReadAllLines(store)
             Assert.Single(kept)
@@ -111,14 +119,7 @@ Public Class ResultsTests
 
     <Fact>
     Public Sub NoServerGivesTheFailureMessage()
-        Ui.Run(Sub(form)
-                   Dim seen As New List(Of String)
-                   Ui.StartTest(form, 1, save:=True)
-                   GiveName("Eva", seen, True)
-                   Ui.AnswerMessage(seen)
-                   form.NextButton.PerformClick()
-                   Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638988)}, seen)
-               End Sub, prepare:=Sub() PointAt(FreePort()))
+        Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638988)}, Send(FreePort()))
     End Sub
 
     <Fact>
