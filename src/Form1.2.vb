@@ -304,9 +304,9 @@ Partial Public Class Form1
                 SET_VYSLEDKY_UKLADAT = CBool(reg.GetValue(Localizer.dk(1027667916), True))
                 SET_VYSLEDKY_ZOBRAZIT = CBool(reg.GetValue(Localizer.dk(1027666979), True))
                 SET_VYSLEDKY_UKLADAT_NA_NET = CBool(reg.GetValue(Localizer.dk(1027666994), True))
-                ' nacteni_doby runs only for an accepted value, but the background below is chosen
-                ' from _doba in either case.
-                If reg.GetValue(Localizer.dk(1027666948), 0) < 2 Then
+                ' Options writes 0 to 2 (by the clock, day, night). nacteni_doby runs only for an
+                ' accepted value, but the background below is chosen from _doba in either case.
+                If reg.GetValue(Localizer.dk(1027666948), 0) <= 2 Then
                     SET_VZHLED = CByte(reg.GetValue(Localizer.dk(1027666948), 0))
                     nacteni_doby()
                 End If

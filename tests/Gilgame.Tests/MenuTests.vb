@@ -46,6 +46,7 @@ Public Class MenuTests
                                                  dialog.SecondsUpDown.Value = 30
                                                  dialog.FiguresCheck.Checked = False
                                                  dialog.DifficultyCombo.SelectedIndex = 1
+                                                 dialog.AppearanceCombo.SelectedIndex = 2
                                                  dialog.OkButton.PerformClick()
                                              End Sub)
                    Ui.MenuButton(form, 3).PerformClick()
@@ -58,6 +59,9 @@ Public Class MenuTests
                    Assert.False(form.SET_TYP_HR)
                    Assert.True(form.SET_TYP_AD)
                    Assert.Equal(Form1.Difficulty.pokrocila, form.SET_OBTIZNOST)
+                   Assert.Equal(CByte(2), form.SET_VZHLED)
+                   Assert.Equal(Form1.denni_doba.Night, Ui.Field(form, "_doba"))
+                   Assert.Equal(CType(Images.da(), Bitmap).GetPixel(2, 300), CType(form.BackgroundImage, Bitmap).GetPixel(2, 300))
                End Sub, keepStored:=True)
     End Sub
 
