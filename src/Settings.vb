@@ -19,30 +19,28 @@ Public NotInheritable Class Settings
     End Property
 
     ''' <summary>
-    ''' This install's number, made on first use and kept in the program's registry key.
+    ''' This install's number, made on first use and kept in the program's registry key, through the
+    ''' key the main form holds open (disposing another key of that path closes it under Mono).
     ''' </summary>
     Public Shared ReadOnly Property InstallId As Integer
         Get
-            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(Helpers.KeyPath)
-                Dim id As Integer = CInt(key.GetValue("InstallId", 0))
-                If id = 0 Then
-                    id = New Random().Next(100000000, Integer.MaxValue)
-                    key.SetValue("InstallId", id)
-                End If
-                Return id
-            End Using
+            Dim key As RegistryKey = AppContext.qq().qy().reg
+            Dim id As Integer = CInt(key.GetValue("InstallId", 0))
+            If id = 0 Then
+                id = New Random().Next(100000000, Integer.MaxValue)
+                key.SetValue("InstallId", id)
+            End If
+            Return id
         End Get
     End Property
 
     ''' <summary>
-    ''' Base address of the results server, kept in the program's registry key; by default the
+    ''' Base address of the results server, read from the main form's registry key; by default the
     ''' stub results server on this machine (stubs/ResultsServer).
     ''' </summary>
     Public Shared ReadOnly Property ResultsServer As String
         Get
-            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(Helpers.KeyPath)
-                Return CStr(key.GetValue("ResultsServer", "http://127.0.0.1:8731/"))
-            End Using
+            Return CStr(AppContext.qq().qy().reg.GetValue("ResultsServer", "http://127.0.0.1:8731/"))
         End Get
     End Property
 

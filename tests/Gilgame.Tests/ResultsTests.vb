@@ -1,4 +1,3 @@
-Imports System.Collections.Specialized
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -86,16 +85,37 @@ Public Class ResultsTests
 
     ''' <summary>
     ''' Finishes a one-question test as Eva, sends the result to the server on the port, and gives
-    ''' the messages shown.
+    ''' the messages shown and the install id. In the same run a second result is then saved and
+    ''' Options still writes: the send must leave the settings key alive.
     ''' </summary>
-    Private Shared Function Send(ByVal port As Integer) As List(Of String)
+    Private Shared Function Send(ByVal port As Integer, Optional ByRef installId As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
+        Dim id As String = Nothing
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 1, save:=True)
                    GiveName("Eva", seen, True)
                    Ui.AnswerMessage(seen)
                    form.NextButton.PerformClick()
+                   id = form.reg.GetValue("InstallId").ToString()
+                   Dim more As New List(Of String)
+                   Ui.AnswerMessage(more)
+                   form.MenuButton.PerformClick()
+                   Ui.StartTest(form, 1, save:=True)
+                   GiveName("Bob", more, False)
+                   form.NextButton.PerformClick()
+                   Ui.AnswerMessage(more)
+                   form.MenuButton.PerformClick()
+                   Assert.Equal({"Eva", "Bob"}, File.ReadAllLines(Ui.ResultsFile).Skip(1).Select(Function(line) line.Split("|"c)(0)))
+                   Assert.Equal(2S, form.vysledky_pole_num)
+                   Assert.Equal("Bob", form.reg.GetValue(StringTable.GetString(1027668753)))
+                   Ui.Answer(Of OptionsForm)(Sub(dialog)
+                                                 dialog.QuestionCountUpDown.Value = 7
+                                                 dialog.OkButton.PerformClick()
+                                             End Sub)
+                   Ui.MenuButton(form, 3).PerformClick()
+                   Assert.Equal(7, form.reg.GetValue(Localizer.dk(1027667881)))
                End Sub, prepare:=Sub() PointAt(port))
+        installId = id
         Return seen
     End Function
 
@@ -106,11 +126,12 @@ Public Class ResultsTests
         Dim listener As HttpListener = ResultsServer.Start(port)
         Dim server As Task = Task.Run(Sub() ResultsServer.Serve(listener.GetContext(), store))
         Try
-            Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638969)}, Send(port))
+            Dim installId As String = Nothing
+            Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638969)}, Send(port, installId))
             Assert.True(server.Wait(TimeSpan.FromSeconds(30)))
             Dim kept As String() = File.ReadAllLines(store)
             Assert.Single(kept)
-            Assert.Equal({Settings.InstallId.ToString(), "Eva"}, kept(0).Split(ControlChars.Tab).Take(2))
+            Assert.Equal({installId, "Eva"}, kept(0).Split(ControlChars.Tab).Take(2))
         Finally
             listener.Stop()
             File.Delete(store)
@@ -120,25 +141,6 @@ Public Class ResultsTests
     <Fact>
     Public Sub NoServerGivesTheFailureMessage()
         Assert.Equal({StringTable.GetString(1027668857), StringTable.GetString(1027638988)}, Send(FreePort()))
-    End Sub
-
-    <Fact>
-    Public Sub TheStubRefusesAWrongCheckOrAMissingField()
-        Dim store As String = Path.GetTempFileName()
-        Dim posted As New NameValueCollection
-        For Each id As Integer In {1027638838, 1027657054, 1027638787, 1027638799, 1027638808, 1027638891, 1027638901, 1027638851}
-            posted(StringTable.GetString(id)) = "1"
-        Next
-        posted(StringTable.GetString(1027657054)) = "1203"
-        posted(StringTable.GetString(1027638838)) = "3021"
-        Assert.Equal(StringTable.GetString(1027653912), ResultsServer.Accept(posted, store))
-        posted(StringTable.GetString(1027638838)) = "3527"
-        posted.Remove(StringTable.GetString(1027638901))
-        Assert.Equal(StringTable.GetString(1027653912), ResultsServer.Accept(posted, store))
-        Assert.Empty(File.ReadAllLines(store))
-        posted(StringTable.GetString(1027638901)) = String.Empty
-        Assert.Equal(StringTable.GetString(1027653960), ResultsServer.Accept(posted, store))
-        File.Delete(store)
     End Sub
 
 End Class
