@@ -160,9 +160,10 @@ Partial Public Class Form1
                                         _dataLoader.BuildAuthorEntries(topic)
                                 End Select
                             Catch loadEx As Exception
+                                ErrorLog.qk(loadEx.ToString)
                             End Try
-                            ' An exception from a loader is swallowed and _anyRun is still set, so
-                            ' the test starts with whatever the other topics loaded.
+                            ' An exception from a loader is logged and _anyRun is still set, so the
+                            ' test starts with whatever the other topics loaded.
                             _anyRun = True
                         End If
                     Next

@@ -90,6 +90,7 @@ Partial Public Class Form1
       If SET_TYP_OT Then 'vlastní otázky
         If otazky.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667823))
         If ask_vyber.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667144))
+        If ask_hadanky.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667137))
       End If
       If SET_TYP_HR AndAlso (ask_hrdinove.Count > 0 Or ask_hrdinove_s_autorem.Count > 0) And ans_hrdinove.Count > 3 Then _selectedAnswers.Add(Localizer.dk(1027667830))
       For questionNumber As Short = 0 To SET_POCET_OTAZEK - 1
@@ -312,8 +313,12 @@ Partial Public Class Form1
                   ans_dila.Remove(workId)
                 End If
               End If
-              shownAnswers.Add(workId)
-              If negated Then correctAnswers.Add(workId)
+              ' When the pool has run out nothing is drawn, so the question offers fewer answers.
+              If workId <> String.Empty Then
+                shownAnswers.Add(workId)
+                If negated Then correctAnswers.Add(workId)
+              End If
+              workId = String.Empty
             Next
             questionText = String.Empty
             If Not SET_JED_OTAZKY_AUT Then
@@ -804,12 +809,14 @@ Partial Public Class Form1
                 ans_dila.RemoveAt(pick)
               Next
             Else
-              ids = dila(textAnswer)(7).ToString.Split("|")
+              ' The authors of the related works of the text's work leave the author pool, each once
+              ' and apart from the text's own author, and go back with the rest.
+              ids = dila(texty(textIndex)(1))(7).ToString.Split("|")
               For i As Short = 0 To ids.Length - 1
-                If ids(i) <> String.Empty Then
+                If ids(i) <> String.Empty AndAlso ans_autori.Contains(dila(ids(i))(6)) AndAlso dila(ids(i))(6) <> texty(textIndex)(0).ToString Then
                   authorId = dila(ids(i))(6)
                   returnedAnswers.Add(authorId)
-                  ans_dila.Remove(authorId)
+                  ans_autori.Remove(authorId)
                 End If
               Next
               textAnswer = texty(textIndex)(0)
@@ -949,13 +956,14 @@ Partial Public Class Form1
                 For i As Short = 0 To (correctCount - 1)
                   correctAnswers.Add(ids(i))
                   shownAnswers.Add(ids(i))
+                  returnedAnswers.Add(ids(i))
                   ans_mista.Remove(ids(i))
                 Next
                 For i As Short = 0 To (answerCount - correctCount - 1)
                   pick = Math.Round(Rnd() * (ans_mista.Count - 1))
                   placeIndex = ans_mista(pick)
-                  shownAnswers.Add(placeIndex)
-                  returnedAnswers.Add(placeIndex)
+                  shownAnswers.Add(placeIndex.ToString)
+                  returnedAnswers.Add(placeIndex.ToString)
                   ans_mista.RemoveAt(pick)
                 Next
               Case Localizer.dk(1027656668)
@@ -980,34 +988,36 @@ Partial Public Class Form1
                 For i As Short = 0 To (correctCount - 1)
                   correctAnswers.Add(ids(i))
                   shownAnswers.Add(ids(i))
+                  returnedAnswers.Add(ids(i))
                   ans_umeni.Remove(ids(i))
                 Next
                 For i As Short = 0 To (answerCount - correctCount - 1)
                   pick = Math.Round(Rnd() * (ans_umeni.Count - 1))
                   artIndex = ans_umeni(pick)
-                  shownAnswers.Add(artIndex)
-                  returnedAnswers.Add(artIndex)
+                  shownAnswers.Add(artIndex.ToString)
+                  returnedAnswers.Add(artIndex.ToString)
                   ans_umeni.RemoveAt(pick)
                 Next
             End Select
-            ' The stored question text in otazky is rewritten in place to its plural or singular
-            ' forms. The change persists, so a later call starts from the text already rewritten.
+            ' A copy of the stored question text is given its plural or singular forms, so the text in
+            ' otazky keeps its placeholders for a later quiz.
+            questionText = otazky(questionIndex)(2).ToString
             If correctAnswers.Count > 1 Then
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668529), Localizer.dk(1027668484))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668497), Localizer.dk(1027668508))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668587), Localizer.dk(1027656381))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668599), Localizer.dk(1027656373))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668547), Localizer.dk(1027668563))
+              questionText = questionText.Replace(Localizer.dk(1027668529), Localizer.dk(1027668484))
+              questionText = questionText.Replace(Localizer.dk(1027668497), Localizer.dk(1027668508))
+              questionText = questionText.Replace(Localizer.dk(1027668587), Localizer.dk(1027656381))
+              questionText = questionText.Replace(Localizer.dk(1027668599), Localizer.dk(1027656373))
+              questionText = questionText.Replace(Localizer.dk(1027668547), Localizer.dk(1027668563))
             Else
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668529), Localizer.dk(1027668568))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668497), Localizer.dk(1027656450))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668587), Localizer.dk(1027656443))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668599), Localizer.dk(1027656545))
-              otazky(questionIndex)(2) = otazky(questionIndex)(2).ToString.Replace(Localizer.dk(1027668547), Localizer.dk(1027668647))
+              questionText = questionText.Replace(Localizer.dk(1027668529), Localizer.dk(1027668568))
+              questionText = questionText.Replace(Localizer.dk(1027668497), Localizer.dk(1027656450))
+              questionText = questionText.Replace(Localizer.dk(1027668587), Localizer.dk(1027656443))
+              questionText = questionText.Replace(Localizer.dk(1027668599), Localizer.dk(1027656545))
+              questionText = questionText.Replace(Localizer.dk(1027668547), Localizer.dk(1027668647))
             End If
             ' The custom kind is prefixed to column 1, so the entry's kind also carries the answer
             ' type.
-            _answerList.Add(New String() {Localizer.dk(1027655856) & otazky(questionIndex)(1), otazky(questionIndex)(2), Join(shownAnswers.ToArray, Localizer.dk(1027667021)), Join(correctAnswers.ToArray, Localizer.dk(1027667021)), era})
+            _answerList.Add(New String() {Localizer.dk(1027655856) & otazky(questionIndex)(1), questionText, Join(shownAnswers.ToArray, Localizer.dk(1027667021)), Join(correctAnswers.ToArray, Localizer.dk(1027667021)), era})
             For i As Short = 0 To (returnedAnswers.Count - 1)
               Select Case otazky(questionIndex)(1)
                 Case Localizer.dk(1027656644), Localizer.dk(1027655808), Localizer.dk(1027655940)
@@ -1018,6 +1028,8 @@ Partial Public Class Form1
                   ans_mista.Add(returnedAnswers(i))
                 Case Localizer.dk(1027656668)
                   ans_mistaCZ.Add(returnedAnswers(i))
+                Case Localizer.dk(1027655877)
+                  ans_umeni.Add(returnedAnswers(i))
               End Select
             Next
         End Select
@@ -1038,8 +1050,10 @@ Partial Public Class Form1
       End If
       CountDuplicates()
     Catch ex As System.Exception
-      ' Any failure is only logged. _answerList keeps whatever questions were added before it.
+      ' A failure is logged. _answerList keeps whatever questions were added before it, and the
+      ' count follows them.
       ErrorLog.qk(ex.ToString)
+      _questionCount = _answerList.Count
     End Try
   End Sub
 

@@ -200,9 +200,9 @@ Partial Public Class Form1
                             anyChecked = True
                         End If
                     Next
-                    ' With no box checked the earlier answer for this question stays, so
-                    ' unchecking everything does not clear it.
-                    If anyChecked Then _answers(_currentQuestion) = selectedText
+                    ' With no box checked the answer is cleared, so unchecking everything takes
+                    ' the earlier answer back.
+                    If anyChecked Then _answers(_currentQuestion) = selectedText Else _answers(_currentQuestion) = String.Empty
                 End If
             End If
 
@@ -284,7 +284,9 @@ Partial Public Class Form1
             If Not _isBusy Then
                 ' The dark block starts at _bannerBounds.Width and runs to the right edge: with
                 ' Level 200 and bounds width 150 it spans x 150 to 200.
-                g.FillRectangle(New SolidBrush(Color.FromArgb(20, 0, 0)), New Rectangle(_banner.Level - (_banner.Level - _bannerBounds.Width), 0, _banner.Level - _bannerBounds.Width, _banner.WrongAnswers))
+                Dim darkBrush As New SolidBrush(Color.FromArgb(20, 0, 0))
+                g.FillRectangle(darkBrush, New Rectangle(_banner.Level - (_banner.Level - _bannerBounds.Width), 0, _banner.Level - _bannerBounds.Width, _banner.WrongAnswers))
+                darkBrush.Dispose()
 
                 'cas
                 Dim timeBrush As LinearGradientBrush
@@ -293,6 +295,7 @@ Partial Public Class Form1
                 If _bannerBounds.Width > 0 Then
                     timeBrush = New LinearGradientBrush(_bannerBounds, Color.FromArgb(50, 0, 0), Color.FromArgb(150, 37, 0), LinearGradientMode.Horizontal)
                     g.FillRectangle(timeBrush, _bannerBounds)
+                    timeBrush.Dispose()
                 End If
 
                 Dim textSize As SizeF = g.MeasureString(_banner.PlayerName, bannerFont)
@@ -306,8 +309,11 @@ Partial Public Class Form1
             End If
             bannerFont.Dispose()
         End If
+        g.Dispose()
         ' In untimed mode the picture still gets a blank bitmap of the banner size.
+        Dim previous As Image = Me.GetCasPicture().Image
         Me.GetCasPicture().Image = bannerImage
+        If previous IsNot Nothing Then previous.Dispose()
 
     End Sub
 
@@ -371,7 +377,8 @@ Partial Public Class Form1
 
 
         ' Read after the modal call returns; callers act only on DialogResult.Yes.
-        Return dialog.DialogResult
+        ShowMessage = dialog.DialogResult
+        dialog.Dispose()
 
 
     End Function
@@ -478,7 +485,7 @@ Partial Public Class Form1
                     _answerTable(itemCount)(4) = wordSize.Width
                     _answerTable(itemCount)(5) = wordSize.Height
 
-                    If w > 0 Then
+                    If itemCount > 0 Then
                         ' A word joins the current line only if it fits and no bullet is pending;
                         ' it starts 5 pixels before the previous word ends.
                         If lineWidth + wordSize.Width < _textArea.Width And Not bullet Then
@@ -631,10 +638,13 @@ Partial Public Class Form1
                 ' Each word is drawn in black one pixel up-left and one down-right, then in its
                 ' colour on top, which gives a dark outline; all three are moved down by
                 ' _answerCount.
-                canvas.DrawString(_answerTable(k)(0), New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle), New SolidBrush(Color.Black), CSng(CDbl(_answerTable(k)(2)) - 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount - 1))
-                canvas.DrawString(_answerTable(k)(0), New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle), New SolidBrush(Color.Black), CSng(CDbl(_answerTable(k)(2)) + 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount + 1))
-                canvas.DrawString(_answerTable(k)(0), New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle), textBrush, CSng(_answerTable(k)(2)), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount))
+                Dim wordFont As New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle)
+                canvas.DrawString(_answerTable(k)(0), wordFont, Brushes.Black, CSng(CDbl(_answerTable(k)(2)) - 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount - 1))
+                canvas.DrawString(_answerTable(k)(0), wordFont, Brushes.Black, CSng(CDbl(_answerTable(k)(2)) + 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount + 1))
+                canvas.DrawString(_answerTable(k)(0), wordFont, textBrush, CSng(_answerTable(k)(2)), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount))
+                wordFont.Dispose() : textBrush.Dispose()
             Next
+            canvas.Dispose()
 
 
             g.DrawImage(buffer, _textArea)

@@ -287,7 +287,10 @@ Partial Public Class Form1
 
             gr.Dispose()
 
+            ' The composed screen before this one is let go; the shared backgrounds of Images stay.
+            Dim previous As Image = BackgroundImage
             BackgroundImage = bk
+            If previous IsNot Nothing AndAlso previous IsNot Images.DayBackground AndAlso previous IsNot Images.NightBackground Then previous.Dispose()
         Catch ex As Exception
             ErrorLog.Write(ex.ToString)
         End Try
@@ -458,7 +461,7 @@ Partial Public Class Form1
         End If
 
         ' The file is overwritten, not appended to. Opening happens outside the Try, so a failure
-        ' to open reaches the caller, while failures while writing are ignored.
+        ' to open reaches the caller, while failures while writing are logged.
         btV = New StreamWriter(jmeno, False, System.Text.Encoding.UTF8)
 
         Try
@@ -477,6 +480,9 @@ Partial Public Class Form1
             btV.Close()
 
         Catch ex As Exception
+            ' The writer is closed on a failure too, so the file is not left locked.
+            ErrorLog.qk(ex.ToString)
+            btV.Close()
         End Try
 
     End Sub
@@ -546,6 +552,7 @@ Partial Public Class Form1
 
         ' Cancel or closing the dialog returns an empty string, not the default text.
         If dialog.DialogResult = DialogResult.OK Then result = dialog.GetInputTextBox().Text
+        dialog.Dispose()
         PromptText = result
     End Function
 #End Region

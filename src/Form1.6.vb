@@ -120,6 +120,7 @@ Partial Public Class Form1
             ' Heights are Int16 and the stripe loop counter is Short, so client height plus the
             ' scroll range must stay well below 32767.
             Dim totalHeight As Int16 = ScrollPictureBox.Height + _gameState._maxOffset
+            If _gameState._background IsNot Nothing Then _gameState._background.Dispose()
             _gameState._background = New Bitmap(ScrollPictureBox.ClientSize.Width, totalHeight)
             Dim gr As Graphics = Graphics.FromImage(_gameState._background)
             gr.SmoothingMode = SmoothingMode.AntiAlias
@@ -130,6 +131,7 @@ Partial Public Class Form1
             For y As Short = 0 To totalHeight Step 10
                 gr.DrawLine(linePen, 2, y + _gameState._dragDelta, ScrollPictureBox.ClientSize.Width - 4, y + _gameState._dragDelta + 2)
             Next
+            lgb1.Dispose() : linePen.Dispose()
             gr.Dispose()
         End If
         RenderBackground()
@@ -163,7 +165,10 @@ Partial Public Class Form1
         gr.DrawLine(borderPen, 0, 0, 0, ScrollPictureBox.Height)
         gr.DrawLine(borderPen, ScrollPictureBox.Width - 1, 0, ScrollPictureBox.Width - 1, ScrollPictureBox.Height)
         gr.DrawLine(borderPen, 0, ScrollPictureBox.Height - 1, ScrollPictureBox.Width, ScrollPictureBox.Height - 1)
+        Dim previous As Image = ScrollPictureBox.BackgroundImage
         ScrollPictureBox.BackgroundImage = frame
+        If previous IsNot Nothing Then previous.Dispose()
+        borderPen.Dispose()
         gr.Dispose()
     End Sub
     Private Sub OnScrollStart(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ScrollPictureBox.MouseDown

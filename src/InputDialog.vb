@@ -17,7 +17,9 @@ Public Class InputDialog
         Dim bbb As Graphics = CreateGraphics()
         ' Subtracting one from width and height keeps the right and bottom edges of the one-pixel
         ' border inside the client area.
-        bbb.DrawRectangle(New Pen(Color.FromArgb(50, 50, 50)), 0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
+        Dim border As New Pen(Color.FromArgb(50, 50, 50))
+        bbb.DrawRectangle(border, 0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
+        border.Dispose()
         bbb.Dispose()
     End Sub
     Sub New()

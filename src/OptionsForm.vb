@@ -9,7 +9,9 @@ Public Class OptionsForm
         ' dialog give the source rectangle (214, 130, 372, 341), where 129.5 rounds to 130.
         g.DrawImage(original, New Rectangle(0, 0, Me.ClientSize.Width, Me.ClientSize.Height), New Rectangle(Form1.ClientSize.Width / 2 - Me.ClientSize.Width / 2, Form1.ClientSize.Height / 2 - ClientSize.Height / 2, Me.ClientSize.Width, Me.ClientSize.Height), GraphicsUnit.Pixel)
         ' Alpha 150 of 255 dims the copied image.
-        g.FillRectangle(New SolidBrush(Color.FromArgb(150, Color.Black)), 0, 0, Me.ClientSize.Width, Me.ClientSize.Height)
+        Dim shade As New SolidBrush(Color.FromArgb(150, Color.Black))
+        g.FillRectangle(shade, 0, 0, Me.ClientSize.Width, Me.ClientSize.Height)
+        shade.Dispose() : g.Dispose() : original.Dispose()
 
         Top = (Form1.Top + Form1.Height / 2) - Height / 2 + 13
         Left = (Form1.Left + Form1.Width / 2) - Width / 2
@@ -44,7 +46,7 @@ Public Class OptionsForm
         Else
             MinAnswersUpDown.Value = 3
         End If
-        If MaxAnswersUpDown.Value <= Form1.SET_POCET_ODPOVEDI_MAX Then
+        If Form1.SET_POCET_ODPOVEDI_MAX <= MaxAnswersUpDown.Maximum Then
             MaxAnswersUpDown.Value = Form1.SET_POCET_ODPOVEDI_MAX
         Else
             MaxAnswersUpDown.Value = 5
@@ -183,8 +185,12 @@ Public Class OptionsForm
         Dim image As Bitmap = New Bitmap(Width, Height)
         Dim g As Graphics = Graphics.FromImage(image)
         g.DrawImage(original, New Rectangle(0, 0, Me.ClientSize.Width, Me.ClientSize.Height), New Rectangle(Form1.ClientSize.Width / 2 - Me.ClientSize.Width / 2, Form1.ClientSize.Height / 2 - ClientSize.Height / 2, Me.ClientSize.Width, Me.ClientSize.Height), GraphicsUnit.Pixel)
-        g.FillRectangle(New SolidBrush(Color.FromArgb(150, Color.Black)), 0, 0, Me.ClientSize.Width, Me.ClientSize.Height)
+        Dim shade As New SolidBrush(Color.FromArgb(150, Color.Black))
+        g.FillRectangle(shade, 0, 0, Me.ClientSize.Width, Me.ClientSize.Height)
+        shade.Dispose() : g.Dispose() : original.Dispose()
+        Dim previous As Image = BackgroundImage
         BackgroundImage = image
+        If previous IsNot Nothing Then previous.Dispose()
     End Sub
 
     Private Sub MaxAnswersUpDown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaxAnswersUpDown.ValueChanged

@@ -130,4 +130,100 @@ Public Class DataTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Builds new questions, as the new questions button does, over what the loader registered,
+    ''' with only the given kinds of question, every question offering the given number of answers.
+    ''' </summary>
+    Private Shared Function Rebuild(ByVal form As Form1, ByVal questions As Short, ByVal answers As Short, ByVal authors As Boolean, ByVal own As Boolean) As List(Of String())
+        form.SET_TYP_AD = authors : form.SET_TYP_DA = False : form.SET_TYP_OT = own : form.SET_TYP_HR = False
+        form.SET_POCET_ODPOVEDI_MIN = answers : form.SET_POCET_ODPOVEDI_MAX = answers
+        form.SET_VICE_ODPOVEDI = False
+        form.SET_POCET_OTAZEK = questions
+        form.OtherQuestionsButton.PerformClick()
+        Return Ui.Questions(form)
+    End Function
+
+    <Fact>
+    Public Sub AnAuthorQuestionInTheEraModeOffersEachWorkOnceWhenTheEraRunsOut()
+        Ui.Run(Sub(form)
+                   Ui.StartTest(form, 1)
+                   Dim loader As MenuBuilder = Load(form)
+                   loader.Level = 0
+                   For Each works As String() In {New String() {"Homér", "Ilias", "Odysseia", "Margites"}, New String() {"Vergilius", "Aeneis", "Georgica"}}
+                       loader.RegisterAuthor(works(0), works(0), MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
+                       For Each title As String In works.Skip(1)
+                           loader.AddEntry(title, MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
+                       Next
+                   Next
+                   form.SET_D_DOBY = True
+                   Dim questions As List(Of String()) = Rebuild(form, 2, 5, True, False)
+                   Assert.Equal(2, questions.Count)
+                   For Each question As String() In questions
+                       Dim offered As String() = question(2).Split("|"c)
+                       Assert.Equal(offered.Distinct().Count(), offered.Length)
+                       Assert.DoesNotContain(String.Empty, offered)
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OwnQuestionsOnPlacesAndArtPutTheirAnswersBackForTheNextQuestion()
+        Ui.Run(Sub(form)
+                   Ui.StartTest(form, 1)
+                   Dim loader As MenuBuilder = Load(form)
+                   loader.Level = 0
+                   loader.RegisterAuthor("Homér", "Homér", MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
+                   For Each name As String In {"Ithaka", "Trója", "Sparta", "Athény"}
+                       loader.RegisterMistake(name, True)
+                       If name <> "Athény" Then loader.AddQuestion("Kde?", MenuBuilder.ChoiceKind.dva, True, Nothing, False)
+                   Next
+                   For Each name As String In {"Laokoón", "Niké", "Venuše", "Diskobolos"}
+                       loader.RegisterArt(name)
+                       If name <> "Diskobolos" Then loader.AddQuestion("Co?", MenuBuilder.ChoiceKind.Line, True, Nothing, False)
+                   Next
+                   Dim questions As List(Of String()) = Rebuild(form, 6, 3, False, True)
+                   Assert.Equal(6, questions.Count)
+                   Assert.All(questions, Sub(question) Assert.Equal(3, question(2).Split("|"c).Distinct().Count()))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARegisteredRiddleIsAskedAboutItsAuthor()
+        Ui.Run(Sub(form)
+                   Ui.StartTest(form, 1)
+                   Dim loader As MenuBuilder = Load(form)
+                   loader.Level = 0
+                   For Each author As String In {"Homér", "Vergilius", "Ovidius"}
+                       loader.RegisterAuthor(author, author, MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
+                       loader.AddEntry(author & " I", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
+                   Next
+                   loader.RegisterRiddle("Proměny jsou mé.")
+                   Ui.AnswerMessage(New List(Of String))
+                   Dim questions As List(Of String()) = Rebuild(form, 1, 3, False, True)
+                   Assert.Equal({StringTable.dk(1027667137), "Proměny jsou mé.", "Ovidius"}, questions.Single().Take(4).Where(Function(column, index) index <> 2))
+                   Assert.Contains("Ovidius", questions.Single()(2).Split("|"c))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AFailureWhileBuildingKeepsTheQuestionsBuiltWithTheirCount()
+        Ui.Run(Sub(form)
+                   Ui.StartTest(form, 3)
+                   Dim loader As MenuBuilder = Load(form)
+                   loader.Level = 0
+                   loader.RegisterAuthor("Homér", "Homér", MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
+                   loader.AddEntry("Ilias", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
+                   ' A work with no author can't be asked about its author.
+                   loader.AddEntry("Gilgameš", MenuBuilder.Category2.Primary, True, False, MenuBuilder.Variant.Normal, Nothing, String.Empty)
+                   form.SET_TYP_DA = True
+                   form.SET_TYP_OT = False : form.SET_TYP_AD = False : form.SET_TYP_HR = False
+                   form.SET_POCET_OTAZEK = 2
+                   form.OtherQuestionsButton.PerformClick()
+                   Dim built As Integer = Ui.Questions(form).Count
+                   Assert.InRange(built, 0, 1)
+                   Assert.Equal(CShort(built), Ui.Field(form, "_questionCount"))
+                   Assert.Equal(built, CType(Ui.Field(form, "_answers"), String()).Length)
+               End Sub)
+    End Sub
+
 End Class

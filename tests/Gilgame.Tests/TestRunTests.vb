@@ -137,8 +137,12 @@ Public Class TestRunTests
     Public Sub ATextTallerThanItsAreaScrollsWithTheStrip()
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 1)
-                   Ask(form, {"k", "short", "A|B", "A", "0"}, {"k", String.Join(" ", Enumerable.Repeat("slovo", 300)), "A|B", "A", "0"})
+                   Ask(form, {"k", "short", "A|B", "A", "0"}, {"k", " short", "A|B", "A", "0"}, {"k", String.Join(" ", Enumerable.Repeat("slovo", 300)), "A|B", "A", "0"})
                    Assert.False(form.ScrollPictureBox.Visible)
+                   Dim layout As String = CStr(Ui.Field(form, "_answerTable")(0)(2))
+                   ' A leading space changes nothing in the layout.
+                   form.NextButton.PerformClick()
+                   Assert.Equal(layout, CStr(Ui.Field(form, "_answerTable")(0)(2)))
                    form.NextButton.PerformClick()
                    Assert.True(form.ScrollPictureBox.Visible)
                    Ui.Raise(form.ScrollPictureBox, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 10, 0))
