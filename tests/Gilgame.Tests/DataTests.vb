@@ -134,8 +134,8 @@ Public Class DataTests
     ''' Builds new questions, as the new questions button does, over what the loader registered,
     ''' with only the given kinds of question, every question offering the given number of answers.
     ''' </summary>
-    Private Shared Function Rebuild(ByVal form As Form1, ByVal questions As Short, ByVal answers As Short, ByVal authors As Boolean, ByVal own As Boolean) As List(Of String())
-        form.SET_TYP_AD = authors : form.SET_TYP_DA = False : form.SET_TYP_OT = own : form.SET_TYP_HR = False
+    Private Shared Function Rebuild(ByVal form As Form1, ByVal questions As Short, ByVal answers As Short, ByVal authors As Boolean, ByVal works As Boolean, ByVal own As Boolean) As List(Of String())
+        form.SET_TYP_AD = authors : form.SET_TYP_DA = works : form.SET_TYP_OT = own : form.SET_TYP_HR = False
         form.SET_POCET_ODPOVEDI_MIN = answers : form.SET_POCET_ODPOVEDI_MAX = answers
         form.SET_VICE_ODPOVEDI = False
         form.SET_POCET_OTAZEK = questions
@@ -156,7 +156,7 @@ Public Class DataTests
                        Next
                    Next
                    form.SET_D_DOBY = True
-                   Dim questions As List(Of String()) = Rebuild(form, 2, 5, True, False)
+                   Dim questions As List(Of String()) = Rebuild(form, 2, 5, True, False, False)
                    Assert.Equal(2, questions.Count)
                    For Each question As String() In questions
                        Dim offered As String() = question(2).Split("|"c)
@@ -181,7 +181,7 @@ Public Class DataTests
                        loader.RegisterArt(name)
                        If name <> "Diskobolos" Then loader.AddQuestion("Co?", MenuBuilder.ChoiceKind.Line, True, Nothing, False)
                    Next
-                   Dim questions As List(Of String()) = Rebuild(form, 6, 3, False, True)
+                   Dim questions As List(Of String()) = Rebuild(form, 6, 3, False, False, True)
                    Assert.Equal(6, questions.Count)
                    Assert.All(questions, Sub(question) Assert.Equal(3, question(2).Split("|"c).Distinct().Count()))
                End Sub)
@@ -199,7 +199,7 @@ Public Class DataTests
                    Next
                    loader.RegisterRiddle("Proměny jsou mé.")
                    Ui.AnswerMessage(New List(Of String))
-                   Dim questions As List(Of String()) = Rebuild(form, 1, 3, False, True)
+                   Dim questions As List(Of String()) = Rebuild(form, 1, 3, False, False, True)
                    Assert.Equal({StringTable.dk(1027667137), "Proměny jsou mé.", "Ovidius"}, questions.Single().Take(4).Where(Function(column, index) index <> 2))
                    Assert.Contains("Ovidius", questions.Single()(2).Split("|"c))
                End Sub)
@@ -215,11 +215,7 @@ Public Class DataTests
                    loader.AddEntry("Ilias", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
                    ' A work with no author can't be asked about its author.
                    loader.AddEntry("Gilgameš", MenuBuilder.Category2.Primary, True, False, MenuBuilder.Variant.Normal, Nothing, String.Empty)
-                   form.SET_TYP_DA = True
-                   form.SET_TYP_OT = False : form.SET_TYP_AD = False : form.SET_TYP_HR = False
-                   form.SET_POCET_OTAZEK = 2
-                   form.OtherQuestionsButton.PerformClick()
-                   Dim built As Integer = Ui.Questions(form).Count
+                   Dim built As Integer = Rebuild(form, 2, 3, False, True, False).Count
                    Assert.InRange(built, 0, 1)
                    Assert.Equal(CShort(built), Ui.Field(form, "_questionCount"))
                    Assert.Equal(built, CType(Ui.Field(form, "_answers"), String()).Length)
