@@ -33,10 +33,6 @@ Public Module ControlStyler
         End Select
     End Sub
 
-    Public Sub cc(ByVal control As Control, ByVal style As ControlStyle)
-        ApplyStyle(control, style)
-    End Sub
-
     ''' <summary>
     ''' The key an author or a work is kept under: its name trimmed and in capitals.
     ''' </summary>

@@ -1,8 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents GetCasPicture As System.Windows.Forms.PictureBox
-
     'nastaveni
 
     ''' <summary>
@@ -35,26 +33,26 @@ Partial Public Class Form1
                         ' IndexOfKey returns -1 only on the first visit. After that the buttons
                         ' are reused, and they must be made visible again because ShowScreen hid
                         ' every control.
-                        If Me.Controls.IndexOfKey(Localizer.dk(1027664370) & CStr(i)) = -1 Then
+                        If Me.Controls.IndexOfKey(StringTable.GetString(1027664370) & CStr(i)) = -1 Then
                             Select Case i
                                 Case 1
-                                    btn.Text = Localizer.dk(1027664320)
+                                    btn.Text = StringTable.GetString(1027664320)
                                     btn.Tag = menu_tlacitka.spustit
                                 Case 2
-                                    btn.Text = Localizer.dk(1027664340)
+                                    btn.Text = StringTable.GetString(1027664340)
                                     btn.Tag = menu_tlacitka.temata
                                 Case 3
-                                    btn.Text = Localizer.dk(1027667503)
+                                    btn.Text = StringTable.GetString(1027667503)
                                     btn.Tag = menu_tlacitka.parametry
                                 Case 4
-                                    btn.Text = Localizer.dk(1027667518)
+                                    btn.Text = StringTable.GetString(1027667518)
                                     btn.Tag = menu_tlacitka.o_programu
                                 Case 5
-                                    btn.Text = Localizer.dk(1027667468)
+                                    btn.Text = StringTable.GetString(1027667468)
                                     btn.Tag = menu_tlacitka.konec
                             End Select
-                            btn.Name = Localizer.dk(1027664370) & CStr(i)
-                            btn.BackgroundImage = Images.cy()
+                            btn.Name = StringTable.GetString(1027664370) & CStr(i)
+                            btn.BackgroundImage = Images.ButtonBackground
                             btn.Font = New Font(_buttonFamily, 20 + _buttonSizeOffset, FontStyle.Italic)
                             btn.AutoSize = True
                             With btn
@@ -72,7 +70,7 @@ Partial Public Class Form1
                             AddHandler btn.MouseLeave, AddressOf UnhighlightButton
                             Me.Controls.Add(btn)
                         Else
-                            btn = CType(Me.Controls(Me.Controls.IndexOfKey(Localizer.dk(1027664370) & CStr(i))), Button)
+                            btn = CType(Me.Controls(Me.Controls.IndexOfKey(StringTable.GetString(1027664370) & CStr(i))), Button)
                             btn.Visible = True
                         End If
                     Next
@@ -98,7 +96,7 @@ Partial Public Class Form1
                         pocet_vseho_dobe.Add(New Short() {0, 0})
                         ' Column 1 holds the selection marker. At load the same comparison sets
                         ' the topic's check box, and only marked topics are loaded here.
-                        If arr_temata(topic, 1) = Localizer.dk(1027653960) Then
+                        If arr_temata(topic, 1) = StringTable.GetString(1027653960) Then
                             Try
                                 ' Each case number must equal the topic's row in arr_temata. A
                                 ' topic index above 26 matches no case and loads nothing, yet
@@ -160,7 +158,7 @@ Partial Public Class Form1
                                         _dataLoader.BuildAuthorEntries(topic)
                                 End Select
                             Catch loadEx As Exception
-                                ErrorLog.qk(loadEx.ToString)
+                                ErrorLog.Write(loadEx.ToString)
                             End Try
                             ' An exception from a loader is logged and _anyRun is still set, so the
                             ' test starts with whatever the other topics loaded.
@@ -178,7 +176,7 @@ Partial Public Class Form1
                     Redraw()
             End Select
         Catch ex As Exception
-            ErrorLog.qk(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 
@@ -232,14 +230,14 @@ Partial Public Class Form1
     Public Sub menu_bled(ByVal en_dis As Boolean)
         Dim i As Short
         For i = 1 To 5
-            Me.Controls(Localizer.dk(1027664370) & CStr(i)).Enabled = en_dis
+            Me.Controls(StringTable.GetString(1027664370) & CStr(i)).Enabled = en_dis
         Next
         Me.Cursor = Cursors.Arrow
     End Sub
 
     Private Sub ConfirmClose(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing asks for confirmation unless ErrorLog.bj is set. Choosing No cancels the close.
-        If Not ErrorLog.bj AndAlso ShowMessage(Localizer.dk(1027667695), MessageButtons.YesNo) = DialogResult.No Then
+        ' Closing asks for confirmation unless ErrorLog.SkipCloseConfirmation is set. Choosing No cancels the close.
+        If Not ErrorLog.SkipCloseConfirmation AndAlso ShowMessage(StringTable.GetString(1027667695), MessageButtons.YesNo) = DialogResult.No Then
             e.Cancel = True
         End If
     End Sub
@@ -271,65 +269,65 @@ Partial Public Class Form1
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim i As Short
         Try
-            If Helpers.bk(Me, reg, Helpers.RegistryHive.CurrentUser, True, Helpers.RegistryAccess.ReadWrite) = Helpers.RegistryResult.Opened Then
+            If Helpers.OpenKey(Me, reg, Microsoft.Win32.RegistryHive.CurrentUser, True, Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree) = Helpers.RegistryResult.Opened Then
                 ' Only stored values below 2 are accepted. Anything else keeps the current
                 ' difficulty.
-                If reg.GetValue(Localizer.dk(1027667764), 0) < 2 Then
-                    SET_OBTIZNOST = CType(reg.GetValue(Localizer.dk(1027667764), 0), Difficulty)
+                If reg.GetValue(StringTable.GetString(1027667764), 0) < 2 Then
+                    SET_OBTIZNOST = CType(reg.GetValue(StringTable.GetString(1027667764), 0), Difficulty)
                 End If
-                SET_VICE_ODPOVEDI = CBool(reg.GetValue(Localizer.dk(1027667723), True))
+                SET_VICE_ODPOVEDI = CBool(reg.GetValue(StringTable.GetString(1027667723), True))
                 ' These four default to the current field values, so a missing key leaves the
                 ' field unchanged instead of forcing a constant.
-                SET_TYP_AD = CBool(reg.GetValue(Localizer.dk(1027667737), SET_TYP_AD))
-                SET_TYP_DA = CBool(reg.GetValue(Localizer.dk(1027667808), SET_TYP_DA))
-                SET_TYP_OT = CBool(reg.GetValue(Localizer.dk(1027667823), SET_TYP_OT))
-                SET_TYP_HR = CBool(reg.GetValue(Localizer.dk(1027667830), SET_TYP_HR))
-                SET_NA_CAS = CBool(reg.GetValue(Localizer.dk(1027667837), True))
-                SET_POCET_ODPOVEDI_MIN = CShort(reg.GetValue(Localizer.dk(1027667785), 3))
+                SET_TYP_AD = CBool(reg.GetValue(StringTable.GetString(1027667737), SET_TYP_AD))
+                SET_TYP_DA = CBool(reg.GetValue(StringTable.GetString(1027667808), SET_TYP_DA))
+                SET_TYP_OT = CBool(reg.GetValue(StringTable.GetString(1027667823), SET_TYP_OT))
+                SET_TYP_HR = CBool(reg.GetValue(StringTable.GetString(1027667830), SET_TYP_HR))
+                SET_NA_CAS = CBool(reg.GetValue(StringTable.GetString(1027667837), True))
+                SET_POCET_ODPOVEDI_MIN = CShort(reg.GetValue(StringTable.GetString(1027667785), 3))
                 ' An upper limit of 7 applies to the maximum answer count only. The minimum is
                 ' taken without a range check.
-                If reg.GetValue(Localizer.dk(1027667801), 5) <= 7 Then
-                    SET_POCET_ODPOVEDI_MAX = CShort(reg.GetValue(Localizer.dk(1027667801), 5))
+                If reg.GetValue(StringTable.GetString(1027667801), 5) <= 7 Then
+                    SET_POCET_ODPOVEDI_MAX = CShort(reg.GetValue(StringTable.GetString(1027667801), 5))
                 End If
                 ' Accepted only in the range 1 to MAX_POCET_OTAZEK. Otherwise SET_POCET_OTAZEK
                 ' keeps its value.
-                If reg.GetValue(Localizer.dk(1027667881), 30) <= MAX_POCET_OTAZEK And reg.GetValue(Localizer.dk(1027667881), 30) > 0 Then
-                    SET_POCET_OTAZEK = CShort(reg.GetValue(Localizer.dk(1027667881), 30))
+                If reg.GetValue(StringTable.GetString(1027667881), 30) <= MAX_POCET_OTAZEK And reg.GetValue(StringTable.GetString(1027667881), 30) > 0 Then
+                    SET_POCET_OTAZEK = CShort(reg.GetValue(StringTable.GetString(1027667881), 30))
                 End If
-                SET_JED_OTAZKY_AUT = CBool(reg.GetValue(Localizer.dk(1027667903), False))
-                SET_JED_OTAZKY_DIL = CBool(reg.GetValue(Localizer.dk(1027667854), False))
+                SET_JED_OTAZKY_AUT = CBool(reg.GetValue(StringTable.GetString(1027667903), False))
+                SET_JED_OTAZKY_DIL = CBool(reg.GetValue(StringTable.GetString(1027667854), False))
                 ' Copied into TimeRemaining each time the main menu is shown.
-                casMAX = CInt(reg.GetValue(Localizer.dk(1027667870), 300))
-                SET_A_DOBY = CBool(reg.GetValue(Localizer.dk(1027667947), True))
-                SET_D_DOBY = CBool(reg.GetValue(Localizer.dk(1027667967), True))
-                SET_VYSLEDKY_UKLADAT = CBool(reg.GetValue(Localizer.dk(1027667916), True))
-                SET_VYSLEDKY_ZOBRAZIT = CBool(reg.GetValue(Localizer.dk(1027666979), True))
-                SET_VYSLEDKY_UKLADAT_NA_NET = CBool(reg.GetValue(Localizer.dk(1027666994), True))
+                casMAX = CInt(reg.GetValue(StringTable.GetString(1027667870), 300))
+                SET_A_DOBY = CBool(reg.GetValue(StringTable.GetString(1027667947), True))
+                SET_D_DOBY = CBool(reg.GetValue(StringTable.GetString(1027667967), True))
+                SET_VYSLEDKY_UKLADAT = CBool(reg.GetValue(StringTable.GetString(1027667916), True))
+                SET_VYSLEDKY_ZOBRAZIT = CBool(reg.GetValue(StringTable.GetString(1027666979), True))
+                SET_VYSLEDKY_UKLADAT_NA_NET = CBool(reg.GetValue(StringTable.GetString(1027666994), True))
                 ' Options writes 0 to 2 (by the clock, day, night). nacteni_doby runs only for an
                 ' accepted value, but the background below is chosen from _doba in either case.
-                If reg.GetValue(Localizer.dk(1027666948), 0) <= 2 Then
-                    SET_VZHLED = CByte(reg.GetValue(Localizer.dk(1027666948), 0))
+                If reg.GetValue(StringTable.GetString(1027666948), 0) <= 2 Then
+                    SET_VZHLED = CByte(reg.GetValue(StringTable.GetString(1027666948), 0))
                     nacteni_doby()
                 End If
                 If _doba = denni_doba.Night Then
-                    Me.BackgroundImage = Images.da()
+                    Me.BackgroundImage = Images.NightBackground
                 Else
-                    Me.BackgroundImage = Images.cz()
+                    Me.BackgroundImage = Images.DayBackground
                 End If
             End If
             ' The client size is fixed before centering so CenterToScreen works with the final
             ' 800x600 size.
             SetClientSizeCore(800, 600)
             CenterToScreen()
-            Helpers.bk(_baseFontFamily, _baseFontSize, Localizer.dk(1027657002), Helpers.LoadMode.Base, 0)
-            Helpers.bk(_buttonFamily, _buttonSizeOffset, Localizer.dk(1027655407), Helpers.LoadMode.Button, 0)
+            Helpers.LoadFont(_baseFontFamily, _baseFontSize, StringTable.GetString(1027657002), Helpers.LoadMode.Base, 0)
+            Helpers.LoadFont(_buttonFamily, _buttonSizeOffset, StringTable.GetString(1027655407), Helpers.LoadMode.Button, 0)
             For i = 0 To CShort(arr_temata.GetUpperBound(0))
                 ' Items are numbered from 1, and numbers below 10 get a prefix string. Index 0
                 ' shows as 1 with the prefix, index 9 as 10 without it.
-                CallByName(TopicsCheckList.Items, Localizer.dk(1027666971), CallType.Method, IIf(i + 1 < 10, Localizer.dk(1027667041) & CStr(i + 1), i + 1) & Localizer.dk(1027667048) & arr_temata(i, 0), IIf(arr_temata(i, 1) = Localizer.dk(1027653960), True, False))
+                CallByName(TopicsCheckList.Items, StringTable.GetString(1027666971), CallType.Method, IIf(i + 1 < 10, StringTable.GetString(1027667041) & CStr(i + 1), i + 1) & StringTable.GetString(1027667048) & arr_temata(i, 0), IIf(arr_temata(i, 1) = StringTable.GetString(1027653960), True, False))
             Next
-            GetCasPicture.Left = 265
-            GetCasPicture.Top = 10
+            CasPicture.Left = 265
+            CasPicture.Top = 10
             _banner.Points = 265
             _banner.CorrectAnswers = 10
             _banner.WrongAnswers = 18
@@ -337,21 +335,21 @@ Partial Public Class Form1
             SwitchScreen(obrazovky.hlavni_menu)
             TopicsCheckList.BackColor = Color.Black
             TopicsCheckList.ForeColor = Color.White
-            ControlStyler.cc(AboutOkButton, ControlStyle.Dialog)
-            ControlStyler.cc(SelectAllTopicsButton, ControlStyle.Dialog)
-            ControlStyler.cc(DeselectAllTopicsButton, ControlStyle.Dialog)
-            ControlStyler.cc(OtherQuestionsButton, ControlStyle.Action)
-            ControlStyler.cc(RestartButton, ControlStyle.Action)
-            ControlStyler.cc(MenuButton, ControlStyle.Action)
-            ControlStyler.cc(BadAnswerButton, ControlStyle.Action)
-            ControlStyler.cc(FirstButton, ControlStyle.Navigation)
-            ControlStyler.cc(LastButton, ControlStyle.Navigation)
-            ControlStyler.cc(PreviousButton, ControlStyle.Navigation)
-            ControlStyler.cc(NextButton, ControlStyle.Navigation)
+            ControlStyler.ApplyStyle(AboutOkButton, ControlStyle.Dialog)
+            ControlStyler.ApplyStyle(SelectAllTopicsButton, ControlStyle.Dialog)
+            ControlStyler.ApplyStyle(DeselectAllTopicsButton, ControlStyle.Dialog)
+            ControlStyler.ApplyStyle(OtherQuestionsButton, ControlStyle.Action)
+            ControlStyler.ApplyStyle(RestartButton, ControlStyle.Action)
+            ControlStyler.ApplyStyle(MenuButton, ControlStyle.Action)
+            ControlStyler.ApplyStyle(BadAnswerButton, ControlStyle.Action)
+            ControlStyler.ApplyStyle(FirstButton, ControlStyle.Navigation)
+            ControlStyler.ApplyStyle(LastButton, ControlStyle.Navigation)
+            ControlStyler.ApplyStyle(PreviousButton, ControlStyle.Navigation)
+            ControlStyler.ApplyStyle(NextButton, ControlStyle.Navigation)
             ResetScroll(True, True)
             _gameState._pulseStep = 0
         Catch ex As Exception
-            ErrorLog.qk(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 
@@ -376,13 +374,13 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' The collection is accessed late-bound, with its count read through a property named by
-    ''' Localizer. An empty collection yields False. The result is a Boolean returned as Object.
+    ''' StringTable. An empty collection yields False. The result is a Boolean returned as Object.
     ''' </summary>
     Public Function inArray(ByVal str As String, ByVal pole As Object) As Object
         Dim found As Boolean = False
         Dim i As Short
-        If CallByName(pole, Localizer.dk(1027667063), CallType.Get) > 0 Then
-            For i = 0 To CShort(CallByName(pole, Localizer.dk(1027667063), CallType.Get) - 1)
+        If CallByName(pole, StringTable.GetString(1027667063), CallType.Get) > 0 Then
+            For i = 0 To CShort(CallByName(pole, StringTable.GetString(1027667063), CallType.Get) - 1)
                 If pole(i) = str Then
                     found = True
                     Exit For
@@ -400,9 +398,9 @@ Partial Public Class Form1
     Private Function ShortenText(ByVal text As String) As Object
         Dim result As String = text
         If text.Length > 25 Then
-            Dim cut As Integer = text.IndexOf(Localizer.dk(1027656365), 25)
+            Dim cut As Integer = text.IndexOf(StringTable.GetString(1027656365), 25)
             If cut > -1 Then
-                result = text.Substring(0, cut) & Localizer.dk(1027667246)
+                result = text.Substring(0, cut) & StringTable.GetString(1027667246)
             End If
         End If
         Return result
@@ -461,7 +459,7 @@ Partial Public Class Form1
                     NextButton.Enabled = True
                 End If
                 If SET_NA_CAS Then
-                    GetCasPicture.Visible = True
+                    CasPicture.Visible = True
                 End If
             Else
                 Redraw()
@@ -469,7 +467,7 @@ Partial Public Class Form1
                 NextButton.Enabled = False
             End If
         Catch ex As Exception
-            ErrorLog.qk(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 

@@ -84,15 +84,15 @@ Partial Public Class Form1
       '=== hlavní cyklus vytváření otázek vybraným způsobem ===
       _selectedAnswers = New System.Collections.ArrayList
       'doplní druhy otázek do seznamu
-      If ask_autori.Count > 0 AndAlso SET_TYP_AD And autori.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667737))
-      If ask_dila.Count > 0 AndAlso SET_TYP_DA And dila.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667808))
-      If SET_TYP_TX And texty.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667252))
+      If ask_autori.Count > 0 AndAlso SET_TYP_AD And autori.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667737))
+      If ask_dila.Count > 0 AndAlso SET_TYP_DA And dila.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667808))
+      If SET_TYP_TX And texty.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667252))
       If SET_TYP_OT Then 'vlastní otázky
-        If otazky.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667823))
-        If ask_vyber.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667144))
-        If ask_hadanky.Count > 0 Then _selectedAnswers.Add(Localizer.dk(1027667137))
+        If otazky.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667823))
+        If ask_vyber.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667144))
+        If ask_hadanky.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667137))
       End If
-      If SET_TYP_HR AndAlso (ask_hrdinove.Count > 0 Or ask_hrdinove_s_autorem.Count > 0) And ans_hrdinove.Count > 3 Then _selectedAnswers.Add(Localizer.dk(1027667830))
+      If SET_TYP_HR AndAlso (ask_hrdinove.Count > 0 Or ask_hrdinove_s_autorem.Count > 0) And ans_hrdinove.Count > 3 Then _selectedAnswers.Add(StringTable.GetString(1027667830))
       For questionNumber As Short = 0 To SET_POCET_OTAZEK - 1
         ' era is reset to -1 for each question, so a branch that never sets it stores -1.
         If era <> -1 Then era = -1
@@ -104,14 +104,14 @@ Partial Public Class Form1
         ' 1 a chance of 1/2.
         Randomize() : questionType = _selectedAnswers(Math.Round(Rnd() * (_selectedAnswers.Count - 1))) 'náhodný druh otázky
         Select Case questionType
-          Case Localizer.dk(1027667808)
+          Case StringTable.GetString(1027667808)
             '=== otázky na díla ===
             shownAnswers = New System.Collections.ArrayList
             Randomize() : pick = Math.Round(Rnd() * (ask_dila.Count - 1))
             workIndex = ask_dila(pick) : ask_dila.Remove(workIndex.ToString)
             ' The question kind is dropped once its pool of askable items is empty, so the picker
             ' above never chooses a kind it cannot fill.
-            If ask_dila.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667808))
+            If ask_dila.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667808))
             authorAnswer = 0
             authorAnswer = dila(workIndex)(6)
             shownAnswers.Add(authorAnswer.ToString)
@@ -183,16 +183,16 @@ Partial Public Class Form1
             ' chance of 1/4 each.
             Select Case Math.Round(Rnd() * 2)
               Case 0
-                questionText = Localizer.dk(1027667203) & dila(workIndex)(1) & Localizer.dk(1027667229)
+                questionText = StringTable.GetString(1027667203) & dila(workIndex)(1) & StringTable.GetString(1027667229)
               Case 1
-                questionText = Localizer.dk(1027667307) & dila(workIndex)(1) & Localizer.dk(1027667229)
+                questionText = StringTable.GetString(1027667307) & dila(workIndex)(1) & StringTable.GetString(1027667229)
               Case 2
-                questionText = Localizer.dk(1027667328) & dila(workIndex)(1) & Localizer.dk(1027656277)
+                questionText = StringTable.GetString(1027667328) & dila(workIndex)(1) & StringTable.GetString(1027656277)
             End Select
-            If SET_JED_OTAZKY_DIL Then questionText = dila(workIndex)(1) & Localizer.dk(1027667427)
+            If SET_JED_OTAZKY_DIL Then questionText = dila(workIndex)(1) & StringTable.GetString(1027667427)
             ' Each entry is {kind, text, shown answers joined, correct answers, era}. In this kind
             ' the only correct answer is the author index.
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray(), Localizer.dk(1027667021)), authorAnswer.ToString, era})
+            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray(), StringTable.GetString(1027667021)), authorAnswer.ToString, era})
             ' Excluded and drawn authors go back into ans_autori so the pool is whole again for
             ' the next question. Only their order inside the list changes.
             For i As Short = 0 To excludedAuthors.Count - 1
@@ -201,11 +201,11 @@ Partial Public Class Form1
             For i As Short = 0 To drawnAuthors.Count - 1
               ans_autori.Add(drawnAuthors(i))
             Next
-          Case Localizer.dk(1027667737)
+          Case StringTable.GetString(1027667737)
             '=== otázky na autory ===
             Randomize() : pick = Math.Round(Rnd() * (ask_autori.Count - 1))
             authorIndex = ask_autori(pick) : ask_autori.RemoveAt(pick)
-            If ask_autori.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667737))
+            If ask_autori.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667737))
             excludedWorks = New System.Collections.ArrayList
             correctAnswers = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
@@ -325,38 +325,38 @@ Partial Public Class Form1
               Randomize()
               Select Case CShort(Math.Round(Rnd() * 2))
                 Case 0
-                  questionText = Localizer.dk(1027667434)
-                  If correctAnswers.Count > 1 Then questionText &= Localizer.dk(1027667447) Else questionText &= Localizer.dk(1027667393)
-                  questionText &= IIf(negated, Localizer.dk(1027667411), String.Empty) & Localizer.dk(1027667418)
+                  questionText = StringTable.GetString(1027667434)
+                  If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027667447) Else questionText &= StringTable.GetString(1027667393)
+                  questionText &= IIf(negated, StringTable.GetString(1027667411), String.Empty) & StringTable.GetString(1027667418)
                   ' The feminine suffix is appended only when column 4 of the author equals
                   ' MenuBuilder.Gender.zena.
-                  If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= Localizer.dk(1027656373)
-                  questionText = questionText & Space(1) & Localizer.dk(1027666469) & autori(authorIndex)(1) & Localizer.dk(1027667229)
+                  If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027656373)
+                  questionText = questionText & Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(1) & StringTable.GetString(1027667229)
                 Case 1
-                  questionText = Localizer.dk(1027666483)
-                  If correctAnswers.Count > 1 Then questionText &= Localizer.dk(1027666493) Else questionText &= Localizer.dk(1027666442)
+                  questionText = StringTable.GetString(1027666483)
+                  If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027666493) Else questionText &= StringTable.GetString(1027666442)
                   If negated Then
-                    If correctAnswers.Count > 1 Then questionText &= Localizer.dk(1027666537) Else questionText &= Localizer.dk(1027666508)
-                    If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= Localizer.dk(1027666611) Else questionText &= Localizer.dk(1027666617)
-                    questionText &= Localizer.dk(1027666560)
-                    questionText = questionText & Space(1) & Localizer.dk(1027666469) & autori(authorIndex)(1) & Localizer.dk(1027656277)
+                    If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027666537) Else questionText &= StringTable.GetString(1027666508)
+                    If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027666611) Else questionText &= StringTable.GetString(1027666617)
+                    questionText &= StringTable.GetString(1027666560)
+                    questionText = questionText & Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(1) & StringTable.GetString(1027656277)
                   Else
-                    questionText &= Localizer.dk(1027666455)
-                    If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= Localizer.dk(1027666530) Else questionText &= Localizer.dk(1027656373)
-                    questionText = questionText & Space(1) & Localizer.dk(1027666469) & autori(authorIndex)(2) & Localizer.dk(1027656277)
+                    questionText &= StringTable.GetString(1027666455)
+                    If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027666530) Else questionText &= StringTable.GetString(1027656373)
+                    questionText = questionText & Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(2) & StringTable.GetString(1027656277)
                   End If
                 Case 2 'rodově neutrální otázka
-                  questionText = Localizer.dk(1027667434)
-                  If correctAnswers.Count > 1 Then questionText &= Localizer.dk(1027656381) Else questionText &= Localizer.dk(1027656443)
-                  questionText &= Localizer.dk(1027666572) & IIf(negated, Localizer.dk(1027667411), String.Empty) & Localizer.dk(1027667418)
-                  If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= Localizer.dk(1027656373)
-                  questionText &= Space(1) & Localizer.dk(1027666469) & autori(authorIndex)(1) & Localizer.dk(1027656277)
+                  questionText = StringTable.GetString(1027667434)
+                  If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027656381) Else questionText &= StringTable.GetString(1027656443)
+                  questionText &= StringTable.GetString(1027666572) & IIf(negated, StringTable.GetString(1027667411), String.Empty) & StringTable.GetString(1027667418)
+                  If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027656373)
+                  questionText &= Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(1) & StringTable.GetString(1027656277)
               End Select
             Else
-              questionText = autori(authorIndex)(1) & Localizer.dk(1027667427)
+              questionText = autori(authorIndex)(1) & StringTable.GetString(1027667427)
             End If
             '=== přidání otázky do seznamu ===
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, Localizer.dk(1027667021)), Join(correctAnswers.ToArray, Localizer.dk(1027667021)), era})
+            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
             '=== přidání odpovědí nazpět do seznamu ===
             For i As Short = 0 To excludedWorks.Count - 1
               ans_dila.Add(excludedWorks(i))
@@ -364,9 +364,9 @@ Partial Public Class Form1
             For i As Short = 0 To drawnWorks.Count - 1
               ans_dila.Add(drawnWorks(i))
             Next
-          Case Localizer.dk(1027667830)
+          Case StringTable.GetString(1027667830)
             '=== otázky na hrdiny ===
-            If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667830))
+            If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
             heroQuestionTypes = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
             correctAnswers = New System.Collections.ArrayList
@@ -381,26 +381,26 @@ Partial Public Class Form1
             ' The subtype that names an author needs at least one hero with an author, and the
             ' fourth subtype needs more than 3 such heroes.
             If ans_hrdinove.Count > 3 Then
-              heroQuestionTypes.Add(Localizer.dk(1027667122))
-              heroQuestionTypes.Add(Localizer.dk(1027667072))
+              heroQuestionTypes.Add(StringTable.GetString(1027667122))
+              heroQuestionTypes.Add(StringTable.GetString(1027667072))
             End If
             If ask_hrdinove_s_autorem.Count > 0 Then
-              heroQuestionTypes.Add(Localizer.dk(1027667115))
-              If ask_hrdinove_s_autorem.Count > 3 Then heroQuestionTypes.Add(Localizer.dk(1027667129))
+              heroQuestionTypes.Add(StringTable.GetString(1027667115))
+              If ask_hrdinove_s_autorem.Count > 3 Then heroQuestionTypes.Add(StringTable.GetString(1027667129))
             End If
             ' heroQuestionTypes is rebuilt for every question, so it only lists the subtypes that
             ' are possible at this moment.
             Randomize() : heroQuestionType = heroQuestionTypes(Math.Round(Rnd() * (heroQuestionTypes.Count - 1)))
             negated = False
             Select Case heroQuestionType
-              Case Localizer.dk(1027667122)
+              Case StringTable.GetString(1027667122)
                 Randomize() : pick = Math.Round(Rnd() * (ask_hrdinove.Count - 1))
                 heroIndex = ask_hrdinove(pick)
                 ask_hrdinove.RemoveAt(pick)
                 ' The hero is removed from both askable lists, so no other subtype can ask about
                 ' it again.
                 ask_hrdinove_s_autorem.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667830))
+                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
                 era = hrdinove(heroIndex)(4)
                 'povolená odpověď - díla
                 ids = hrdinove(heroIndex)(6).ToString.Split("|")
@@ -453,9 +453,9 @@ Partial Public Class Form1
                 ' The form from column 0 is used only when column 7 of the hero is true, and then
                 ' with a chance of 1/2. Otherwise column 1 is used.
                 If Math.Round(Rnd() * 4) Mod 2 = 0 And CBool(hrdinove(heroIndex)(7)) Then
-                  heroName = Localizer.dk(1027666683) & hrdinove(heroIndex)(0) & Localizer.dk(1027656277)
+                  heroName = StringTable.GetString(1027666683) & hrdinove(heroIndex)(0) & StringTable.GetString(1027656277)
                 Else
-                  heroName = Localizer.dk(1027666469) & hrdinove(heroIndex)(1) & Localizer.dk(1027656277)
+                  heroName = StringTable.GetString(1027666469) & hrdinove(heroIndex)(1) & StringTable.GetString(1027656277)
                 End If
                 If Not negated Then
                   Randomize()
@@ -464,22 +464,22 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027666639) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027666639) & heroName & StringTable.GetString(1027667427)
                       Else
-                        questionText = Localizer.dk(1027666740) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027666740) & heroName & StringTable.GetString(1027667427)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
                         If otherHero > -1 Then
-                          questionText = Localizer.dk(1027666716) & hrdinove(heroIndex)(1) & Localizer.dk(1027666768) & hrdinove(otherHero)(1) & Localizer.dk(1027656277)
+                          questionText = StringTable.GetString(1027666716) & hrdinove(heroIndex)(1) & StringTable.GetString(1027666768) & hrdinove(otherHero)(1) & StringTable.GetString(1027656277)
                         Else
-                          questionText = Localizer.dk(1027666850) & heroName
+                          questionText = StringTable.GetString(1027666850) & heroName
                         End If
                       Else
                         If otherHero > -1 Then
-                          questionText = Localizer.dk(1027666833) & hrdinove(heroIndex)(1) & Localizer.dk(1027666768) & hrdinove(otherHero)(1) & Localizer.dk(1027656277)
+                          questionText = StringTable.GetString(1027666833) & hrdinove(heroIndex)(1) & StringTable.GetString(1027666768) & hrdinove(otherHero)(1) & StringTable.GetString(1027656277)
                         Else
-                          questionText = Localizer.dk(1027665920) & heroName
+                          questionText = StringTable.GetString(1027665920) & heroName
                         End If
                       End If
                   End Select
@@ -488,28 +488,28 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027666042) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027666042) & heroName & StringTable.GetString(1027667427)
                       Else
-                        questionText = Localizer.dk(1027666065) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027666065) & heroName & StringTable.GetString(1027667427)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027666214) & heroName
+                        questionText = StringTable.GetString(1027666214) & heroName
                       Else
-                        questionText = Localizer.dk(1027666203) & heroName
+                        questionText = StringTable.GetString(1027666203) & heroName
                       End If
                   End Select
                 End If
                 For i As Short = 0 To returnedAnswers.Count - 1
                   ans_dila.Add(returnedAnswers(i))
                 Next
-              Case Localizer.dk(1027667115)
+              Case StringTable.GetString(1027667115)
                 Randomize() : pick = Math.Round(Rnd() * (ask_hrdinove_s_autorem.Count - 1))
                 heroIndex = ask_hrdinove_s_autorem(pick)
                 ask_hrdinove_s_autorem.RemoveAt(pick)
                 ask_hrdinove.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667830))
-                If ask_hrdinove_s_autorem.Count = 0 Then heroQuestionTypes.Remove(Localizer.dk(1027667115))
+                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+                If ask_hrdinove_s_autorem.Count = 0 Then heroQuestionTypes.Remove(StringTable.GetString(1027667115))
                 era = hrdinove(heroIndex)(4)
                 'povolená odpověď - autoři
                 ids = hrdinove(heroIndex)(5).ToString.Split("|")
@@ -547,24 +547,24 @@ Partial Public Class Form1
                 heroName = String.Empty
                 Randomize()
                 If Math.Round(Rnd() * 4) Mod 2 = 0 And CBool(hrdinove(heroIndex)(7)) Then
-                  heroName = Localizer.dk(1027666683) & hrdinove(heroIndex)(0) & Localizer.dk(1027656277)
+                  heroName = StringTable.GetString(1027666683) & hrdinove(heroIndex)(0) & StringTable.GetString(1027656277)
                 Else
-                  heroName = Localizer.dk(1027666469) & hrdinove(heroIndex)(1) & Localizer.dk(1027656277)
+                  heroName = StringTable.GetString(1027666469) & hrdinove(heroIndex)(1) & StringTable.GetString(1027656277)
                 End If
                 If Not negated Then
                   Randomize()
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027666259) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027666259) & heroName & StringTable.GetString(1027667427)
                       Else
-                        questionText = Localizer.dk(1027666404) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027666404) & heroName & StringTable.GetString(1027667427)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027666389) & heroName
+                        questionText = StringTable.GetString(1027666389) & heroName
                       Else
-                        questionText = Localizer.dk(1027669630) & heroName
+                        questionText = StringTable.GetString(1027669630) & heroName
                       End If
                   End Select
                 Else
@@ -572,27 +572,27 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669731) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027669731) & heroName & StringTable.GetString(1027667427)
                       Else
-                        questionText = Localizer.dk(1027669762) & heroName & Localizer.dk(1027667427)
+                        questionText = StringTable.GetString(1027669762) & heroName & StringTable.GetString(1027667427)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669873) & heroName
+                        questionText = StringTable.GetString(1027669873) & heroName
                       Else
-                        questionText = Localizer.dk(1027669986) & heroName
+                        questionText = StringTable.GetString(1027669986) & heroName
                       End If
                   End Select
                 End If
                 For i As Short = 0 To returnedAnswers.Count - 1
                   ans_autori.Add(returnedAnswers(i))
                 Next
-              Case Localizer.dk(1027667129)
+              Case StringTable.GetString(1027667129)
                 Randomize() : pick = Math.Round(Rnd() * (ask_hrdinove_s_autorem.Count - 1))
                 heroIndex = ask_hrdinove_s_autorem(pick)
                 ask_hrdinove_s_autorem.RemoveAt(pick)
                 ask_hrdinove.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667830))
+                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
                 era = hrdinove(heroIndex)(4)
                 ids = hrdinove(heroIndex)(5).ToString.Split("|")
                 candidates = New System.Collections.ArrayList
@@ -645,15 +645,15 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669007) & autori(authorIndex)(2) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669007) & autori(authorIndex)(2) & StringTable.GetString(1027667229)
                       Else
-                        questionText = Localizer.dk(1027669110) & autori(authorIndex)(2) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669110) & autori(authorIndex)(2) & StringTable.GetString(1027667229)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669085) & autori(authorIndex)(2) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669085) & autori(authorIndex)(2) & StringTable.GetString(1027656277)
                       Else
-                        questionText = Localizer.dk(1027669135) & autori(authorIndex)(2) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669135) & autori(authorIndex)(2) & StringTable.GetString(1027656277)
                       End If
                   End Select
                 Else
@@ -661,27 +661,27 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669244) & autori(authorIndex)(2) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669244) & autori(authorIndex)(2) & StringTable.GetString(1027667229)
                       Else
-                        questionText = Localizer.dk(1027669291) & autori(authorIndex)(2) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669291) & autori(authorIndex)(2) & StringTable.GetString(1027667229)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669372) & autori(authorIndex)(2) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669372) & autori(authorIndex)(2) & StringTable.GetString(1027656277)
                       Else
-                        questionText = Localizer.dk(1027669420) & autori(authorIndex)(2) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669420) & autori(authorIndex)(2) & StringTable.GetString(1027656277)
                       End If
                   End Select
                 End If
                 For i As Short = 0 To returnedAnswers.Count - 1
                   ans_hrdinove.Add(returnedAnswers(i).ToString)
                 Next
-              Case Localizer.dk(1027667072)
+              Case StringTable.GetString(1027667072)
                 Randomize() : pick = Math.Round(Rnd() * (ask_hrdinove.Count - 1))
                 heroIndex = ask_hrdinove(pick)
                 ask_hrdinove.RemoveAt(pick)
                 ask_hrdinove_s_autorem.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667830))
+                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
                 era = hrdinove(heroIndex)(4)
                 ids = hrdinove(heroIndex)(6).ToString.Split("|")
                 candidates = New System.Collections.ArrayList
@@ -730,15 +730,15 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669007) & dila(workIndex)(1) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669007) & dila(workIndex)(1) & StringTable.GetString(1027667229)
                       Else
-                        questionText = Localizer.dk(1027669110) & dila(workIndex)(1) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669110) & dila(workIndex)(1) & StringTable.GetString(1027667229)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669085) & dila(workIndex)(1) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669085) & dila(workIndex)(1) & StringTable.GetString(1027656277)
                       Else
-                        questionText = Localizer.dk(1027669135) & dila(workIndex)(1) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669135) & dila(workIndex)(1) & StringTable.GetString(1027656277)
                       End If
                   End Select
                 Else
@@ -746,15 +746,15 @@ Partial Public Class Form1
                   Select Case Math.Round(Rnd() * 4)
                     Case 2
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669244) & dila(workIndex)(1) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669244) & dila(workIndex)(1) & StringTable.GetString(1027667229)
                       Else
-                        questionText = Localizer.dk(1027669291) & dila(workIndex)(1) & Localizer.dk(1027667229)
+                        questionText = StringTable.GetString(1027669291) & dila(workIndex)(1) & StringTable.GetString(1027667229)
                       End If
                     Case Else
                       If correctAnswers.Count > 1 Then
-                        questionText = Localizer.dk(1027669372) & dila(workIndex)(1) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669372) & dila(workIndex)(1) & StringTable.GetString(1027656277)
                       Else
-                        questionText = Localizer.dk(1027669420) & dila(workIndex)(1) & Localizer.dk(1027656277)
+                        questionText = StringTable.GetString(1027669420) & dila(workIndex)(1) & StringTable.GetString(1027656277)
                       End If
                   End Select
                 End If
@@ -763,30 +763,30 @@ Partial Public Class Form1
                 Next
             End Select
             ' The subtype, not the general hero kind, is stored as the entry's kind.
-            _answerList.Add(New String() {heroQuestionType, questionText, Join(shownAnswers.ToArray, Localizer.dk(1027667021)), Join(correctAnswers.ToArray, Localizer.dk(1027667021)), era})
+            _answerList.Add(New String() {heroQuestionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
             ' This repeats the removal after all sub-branches, because each of them may have
             ' emptied ask_hrdinove.
-            If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667830))
-          Case Localizer.dk(1027667252)
+            If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+          Case StringTable.GetString(1027667252)
             '=== otázky z textů ===
             Randomize() : pick = Math.Round(Rnd() * (ask_texty.Count - 1))
             textIndex = ask_texty(pick)
             ask_texty.RemoveAt(pick)
-            If ask_texty.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667252))
+            If ask_texty.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667252))
             returnedAnswers = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
             ' Int truncates, so the count runs from MIN to MAX - 1. Example: MIN 3 and MAX 5 give
             ' 3 or 4.
             answerCount = Int(Rnd() * (SET_POCET_ODPOVEDI_MAX - SET_POCET_ODPOVEDI_MIN) + SET_POCET_ODPOVEDI_MIN)
             correctCount = 1
-            questionType = Localizer.dk(1027667029)
+            questionType = StringTable.GetString(1027667029)
             ' The author form is possible only when column 0 of the text holds an author index of
             ' 0 or more. (Round(Rnd()*3)+1) is even for a rounded value of 1 or 3, which covers
             ' 1.5 of the 3 range, a chance of 1/2.
             If CInt(texty(textIndex)(0)) > -1 Then
-              Randomize() : If (Math.Round(Rnd() * 3) + 1) Mod 2 = 0 Then questionType = Localizer.dk(1027667036)
+              Randomize() : If (Math.Round(Rnd() * 3) + 1) Mod 2 = 0 Then questionType = StringTable.GetString(1027667036)
             End If
-            If questionType = Localizer.dk(1027667029) Then
+            If questionType = StringTable.GetString(1027667029) Then
               ' Column 1 of the text is the work it comes from. The era is taken from that work
               ' rather than from the text.
               textAnswer = texty(textIndex)(1)
@@ -835,13 +835,13 @@ Partial Public Class Form1
             ' shownAnswers.
             shownAnswers.Add(textAnswer) : returnedAnswers.Add(textAnswer)
             questionText = String.Empty
-            If questionType = Localizer.dk(1027667029) Then questionText = Localizer.dk(1027669479) Else questionText = Localizer.dk(1027669452)
-            questionText &= texty(textIndex)(2) & Localizer.dk(1027656277)
+            If questionType = StringTable.GetString(1027667029) Then questionText = StringTable.GetString(1027669479) Else questionText = StringTable.GetString(1027669452)
+            questionText &= texty(textIndex)(2) & StringTable.GetString(1027656277)
             ' Text entries carry six items. Column 4 of the text is inserted before the era.
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, Localizer.dk(1027667021)), textAnswer, texty(textIndex)(4), era})
+            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), textAnswer, texty(textIndex)(4), era})
             ' Answers go back to the pool the question drew from: works for the work form and
             ' authors for the author form.
-            If questionType = Localizer.dk(1027667029) Then
+            If questionType = StringTable.GetString(1027667029) Then
               For i As Short = 0 To (returnedAnswers.Count - 1)
                 ans_dila.Add(returnedAnswers(i).ToString)
               Next
@@ -850,13 +850,13 @@ Partial Public Class Form1
                 ans_autori.Add(returnedAnswers(i))
               Next
             End If
-          Case Localizer.dk(1027667137)
+          Case StringTable.GetString(1027667137)
             '--- hádanky: najdi autora ---
             shownAnswers = New System.Collections.ArrayList
             Randomize() : pick = Math.Round(Rnd() * (ask_hadanky.Count - 1))
             riddleIndex = ask_hadanky(pick)
             ask_hadanky.RemoveAt(pick)
-            If ask_hadanky.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667137))
+            If ask_hadanky.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667137))
             ' Column 1 of a riddle is the author index, column 2 its era and column 0 the question
             ' text itself.
             authorIndex = hadanky(riddleIndex)(1)
@@ -875,21 +875,21 @@ Partial Public Class Form1
             Next
             era = hadanky(riddleIndex)(2)
             questionText = hadanky(riddleIndex)(0)
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, Localizer.dk(1027667021)), authorIndex, era})
+            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), authorIndex, era})
             For i As Short = 0 To returnedAnswers.Count - 1
               ans_autori.Add(returnedAnswers(i))
             Next
-          Case Localizer.dk(1027667144)
+          Case StringTable.GetString(1027667144)
             '-- otázky z výběru --
             Randomize() : pick = Math.Round(Rnd() * (ask_vyber.Count - 1))
             choiceIndex = ask_vyber(pick)
             ask_vyber.RemoveAt(pick)
-            If ask_vyber.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667144))
+            If ask_vyber.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667144))
             era = vyber(choiceIndex)(2)
             ' A prebuilt question is stored as it is. Its text, answers and correct answers come
             ' from columns 1, 3 and 4, and no pool is used.
             _answerList.Add(New String() {questionType, vyber(choiceIndex)(1), vyber(choiceIndex)(3), vyber(choiceIndex)(4), era})
-          Case Localizer.dk(1027667823)
+          Case StringTable.GetString(1027667823)
             'vlastní otázky
             correctAnswers = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
@@ -898,7 +898,7 @@ Partial Public Class Form1
             questionIndex = ask_otazky(pick)
             ask_otazky.RemoveAt(pick)
             era = otazky(questionIndex)(4)
-            If ask_otazky.Count = 0 Then _selectedAnswers.Remove(Localizer.dk(1027667823))
+            If ask_otazky.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667823))
             Randomize() : answerCount = Math.Round(Rnd() * (SET_POCET_ODPOVEDI_MAX - SET_POCET_ODPOVEDI_MIN) + SET_POCET_ODPOVEDI_MIN)
             correctCount = 1
             ids = otazky(questionIndex)(3).ToString.Split("|")
@@ -914,7 +914,7 @@ Partial Public Class Form1
             ' Column 1 names the kind of answer, and that kind decides which pool the distractors
             ' come from.
             Select Case otazky(questionIndex)(1)
-              Case Localizer.dk(1027656644), Localizer.dk(1027655808), Localizer.dk(1027655940)
+              Case StringTable.GetString(1027656644), StringTable.GetString(1027655808), StringTable.GetString(1027655940)
                 If answerCount > ans_autori.Count Then answerCount = ans_autori.Count
                 ' Every listed author is taken out of the pool, including those not chosen as
                 ' correct, so none of them can be a distractor.
@@ -933,7 +933,7 @@ Partial Public Class Form1
                   returnedAnswers.Add(authorIndex.ToString)
                   ans_autori.Remove(authorIndex.ToString)
                 Next
-              Case Localizer.dk(1027655731), Localizer.dk(1027655753)
+              Case StringTable.GetString(1027655731), StringTable.GetString(1027655753)
                 If answerCount > ans_dila.Count Then answerCount = ans_dila.Count
                 ' Only the ids used as correct answers are taken out of the work pool.
                 For i As Short = 0 To (correctCount - 1)
@@ -951,7 +951,7 @@ Partial Public Class Form1
                   returnedAnswers.Add(workIndex.ToString)
                   ans_dila.Remove(workIndex.ToString)
                 Next
-              Case Localizer.dk(1027655769)
+              Case StringTable.GetString(1027655769)
                 If answerCount > ans_mista.Count Then answerCount = ans_mista.Count
                 For i As Short = 0 To (correctCount - 1)
                   correctAnswers.Add(ids(i))
@@ -966,7 +966,7 @@ Partial Public Class Form1
                   returnedAnswers.Add(placeIndex.ToString)
                   ans_mista.RemoveAt(pick)
                 Next
-              Case Localizer.dk(1027656668)
+              Case StringTable.GetString(1027656668)
                 If answerCount > ans_mistaCZ.Count Then answerCount = ans_mistaCZ.Count
                 For i As Short = 0 To (ids.Length - 1)
                   returnedAnswers.Add(ids(i))
@@ -983,7 +983,7 @@ Partial Public Class Form1
                   returnedAnswers.Add(placeCzIndex.ToString)
                   ans_mistaCZ.Remove(placeCzIndex.ToString)
                 Next
-              Case Localizer.dk(1027655877)
+              Case StringTable.GetString(1027655877)
                 If answerCount > ans_umeni.Count Then answerCount = ans_umeni.Count
                 For i As Short = 0 To (correctCount - 1)
                   correctAnswers.Add(ids(i))
@@ -1003,32 +1003,32 @@ Partial Public Class Form1
             ' otazky keeps its placeholders for a later quiz.
             questionText = otazky(questionIndex)(2).ToString
             If correctAnswers.Count > 1 Then
-              questionText = questionText.Replace(Localizer.dk(1027668529), Localizer.dk(1027668484))
-              questionText = questionText.Replace(Localizer.dk(1027668497), Localizer.dk(1027668508))
-              questionText = questionText.Replace(Localizer.dk(1027668587), Localizer.dk(1027656381))
-              questionText = questionText.Replace(Localizer.dk(1027668599), Localizer.dk(1027656373))
-              questionText = questionText.Replace(Localizer.dk(1027668547), Localizer.dk(1027668563))
+              questionText = questionText.Replace(StringTable.GetString(1027668529), StringTable.GetString(1027668484))
+              questionText = questionText.Replace(StringTable.GetString(1027668497), StringTable.GetString(1027668508))
+              questionText = questionText.Replace(StringTable.GetString(1027668587), StringTable.GetString(1027656381))
+              questionText = questionText.Replace(StringTable.GetString(1027668599), StringTable.GetString(1027656373))
+              questionText = questionText.Replace(StringTable.GetString(1027668547), StringTable.GetString(1027668563))
             Else
-              questionText = questionText.Replace(Localizer.dk(1027668529), Localizer.dk(1027668568))
-              questionText = questionText.Replace(Localizer.dk(1027668497), Localizer.dk(1027656450))
-              questionText = questionText.Replace(Localizer.dk(1027668587), Localizer.dk(1027656443))
-              questionText = questionText.Replace(Localizer.dk(1027668599), Localizer.dk(1027656545))
-              questionText = questionText.Replace(Localizer.dk(1027668547), Localizer.dk(1027668647))
+              questionText = questionText.Replace(StringTable.GetString(1027668529), StringTable.GetString(1027668568))
+              questionText = questionText.Replace(StringTable.GetString(1027668497), StringTable.GetString(1027656450))
+              questionText = questionText.Replace(StringTable.GetString(1027668587), StringTable.GetString(1027656443))
+              questionText = questionText.Replace(StringTable.GetString(1027668599), StringTable.GetString(1027656545))
+              questionText = questionText.Replace(StringTable.GetString(1027668547), StringTable.GetString(1027668647))
             End If
             ' The custom kind is prefixed to column 1, so the entry's kind also carries the answer
             ' type.
-            _answerList.Add(New String() {Localizer.dk(1027655856) & otazky(questionIndex)(1), questionText, Join(shownAnswers.ToArray, Localizer.dk(1027667021)), Join(correctAnswers.ToArray, Localizer.dk(1027667021)), era})
+            _answerList.Add(New String() {StringTable.GetString(1027655856) & otazky(questionIndex)(1), questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
             For i As Short = 0 To (returnedAnswers.Count - 1)
               Select Case otazky(questionIndex)(1)
-                Case Localizer.dk(1027656644), Localizer.dk(1027655808), Localizer.dk(1027655940)
+                Case StringTable.GetString(1027656644), StringTable.GetString(1027655808), StringTable.GetString(1027655940)
                   ans_autori.Add(returnedAnswers(i))
-                Case Localizer.dk(1027655731), Localizer.dk(1027655753)
+                Case StringTable.GetString(1027655731), StringTable.GetString(1027655753)
                   ans_dila.Add(returnedAnswers(i))
-                Case Localizer.dk(1027655769)
+                Case StringTable.GetString(1027655769)
                   ans_mista.Add(returnedAnswers(i))
-                Case Localizer.dk(1027656668)
+                Case StringTable.GetString(1027656668)
                   ans_mistaCZ.Add(returnedAnswers(i))
-                Case Localizer.dk(1027655877)
+                Case StringTable.GetString(1027655877)
                   ans_umeni.Add(returnedAnswers(i))
               End Select
             Next
@@ -1044,7 +1044,7 @@ Partial Public Class Form1
       _questionCount = _answerList.Count
       '=== oznámení, že není dostatek otázek k dalšímu hraní ===
       If _answerList.Count = 0 Then
-        If ShowMessage(Localizer.dk(1027668654), MessageButtons.OK) = System.Windows.Forms.DialogResult.OK Then
+        If ShowMessage(StringTable.GetString(1027668654), MessageButtons.OK) = System.Windows.Forms.DialogResult.OK Then
           SwitchScreen(obrazovky.hlavni_menu)
         End If
       End If
@@ -1052,7 +1052,7 @@ Partial Public Class Form1
     Catch ex As System.Exception
       ' A failure is logged. _answerList keeps whatever questions were added before it, and the
       ' count follows them.
-      ErrorLog.qk(ex.ToString)
+      ErrorLog.Write(ex.ToString)
       _questionCount = _answerList.Count
     End Try
   End Sub
@@ -1063,27 +1063,27 @@ Partial Public Class Form1
   ''' </summary>
   Private Function AnswerTexts(ByVal kind As String, ByVal ids() As String) As String
     Dim source As ArrayList, column As Short = 0
-    If kind.StartsWith(Localizer.dk(1027655856)) Then kind = kind.Substring(Localizer.dk(1027655856).Length)
+    If kind.StartsWith(StringTable.GetString(1027655856)) Then kind = kind.Substring(StringTable.GetString(1027655856).Length)
     Select Case kind
-      Case Localizer.dk(1027667808), Localizer.dk(1027667115), Localizer.dk(1027667036), Localizer.dk(1027667137), Localizer.dk(1027656644), Localizer.dk(1027655808), Localizer.dk(1027655940)
+      Case StringTable.GetString(1027667808), StringTable.GetString(1027667115), StringTable.GetString(1027667036), StringTable.GetString(1027667137), StringTable.GetString(1027656644), StringTable.GetString(1027655808), StringTable.GetString(1027655940)
         source = autori : column = 1
-      Case Localizer.dk(1027667737), Localizer.dk(1027667122), Localizer.dk(1027667029), Localizer.dk(1027655731), Localizer.dk(1027655753)
+      Case StringTable.GetString(1027667737), StringTable.GetString(1027667122), StringTable.GetString(1027667029), StringTable.GetString(1027655731), StringTable.GetString(1027655753)
         source = dila : column = 1
-      Case Localizer.dk(1027667129), Localizer.dk(1027667072)
+      Case StringTable.GetString(1027667129), StringTable.GetString(1027667072)
         source = hrdinove
-      Case Localizer.dk(1027655769)
+      Case StringTable.GetString(1027655769)
         source = mista
-      Case Localizer.dk(1027656668)
+      Case StringTable.GetString(1027656668)
         source = mistaCZ
-      Case Localizer.dk(1027655877)
+      Case StringTable.GetString(1027655877)
         source = umeni
       Case Else
-        Return Join(ids, Localizer.dk(1027667021))
+        Return Join(ids, StringTable.GetString(1027667021))
     End Select
     For i As Short = 0 To ids.Length - 1
       If ids(i) <> String.Empty Then ids(i) = source(CInt(ids(i)))(column)
     Next
-    Return Join(ids, Localizer.dk(1027667021))
+    Return Join(ids, StringTable.GetString(1027667021))
   End Function
 
 End Class

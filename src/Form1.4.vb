@@ -140,7 +140,7 @@ Partial Public Class Form1
 
                 If wrongCount > 0 Then BadAnswerButton().Visible = True
 
-                Me.GetCasPicture().Visible = False
+                Me.CasPicture.Visible = False
 
                 Me.SecondTimer().Enabled = False
 
@@ -170,7 +170,7 @@ Partial Public Class Form1
             End If
         Catch ex As Exception
             ' Any exception is only logged; the steps after the failing one are skipped.
-            Helpers.LogError(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 
@@ -207,7 +207,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            Helpers.LogError(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 
@@ -311,8 +311,8 @@ Partial Public Class Form1
         End If
         g.Dispose()
         ' In untimed mode the picture still gets a blank bitmap of the banner size.
-        Dim previous As Image = Me.GetCasPicture().Image
-        Me.GetCasPicture().Image = bannerImage
+        Dim previous As Image = Me.CasPicture.Image
+        Me.CasPicture.Image = bannerImage
         If previous IsNot Nothing Then previous.Dispose()
 
     End Sub
@@ -586,7 +586,7 @@ Partial Public Class Form1
                 Next
             End If
         Catch ex As Exception
-            Helpers.LogError(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 
@@ -650,7 +650,7 @@ Partial Public Class Form1
             g.DrawImage(buffer, _textArea)
             buffer.Dispose()
         Catch ex As Exception
-            Helpers.LogError(ex.ToString())
+            ErrorLog.Write(ex.ToString())
         End Try
     End Sub
 
@@ -732,7 +732,7 @@ Partial Public Class Form1
         _banner.PlayerName = FormatTime(0, False)
         SecondTimer.Interval = 1000
         SecondTimer.Enabled = SET_NA_CAS
-        GetCasPicture.Visible = SET_NA_CAS
+        CasPicture.Visible = SET_NA_CAS
         PaintBanner()
     End Sub
 

@@ -25,7 +25,7 @@ Partial Public Class Form1
                 gr.DrawImage(Images.DayBackground, 0, 0, 800, 600)
             End If
 
-            Dim at As String = Application.ProductName & Localizer.GetText(1027668088) & ErrorLog.ReadValue(ErrorLog.AppSetting.Version)
+            Dim at As String = Application.ProductName & StringTable.GetString(1027668088) & Application.ProductVersion
             Dim fnt As New Font(_buttonFamily, 12 + _buttonSizeOffset, FontStyle.Italic)
             Dim bc As SizeF = gr.MeasureString(at, fnt)
             gr.SmoothingMode = SmoothingMode.AntiAlias
@@ -36,24 +36,24 @@ Partial Public Class Form1
             gr.DrawString(at, fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), ClientSize.Width - bc.Width - 10.0F, ClientSize.Height - bc.Height - 10.0F)
 
             If _screen = obrazovky.hlavni_menu Then
-                gr.DrawString(IIf(_doba = denni_doba.Day, Localizer.GetText(1027668040), Localizer.GetText(1027668052)) & Localizer.GetText(1027668139), fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), 10.0F, ClientSize.Height - bc.Height - 10.0F)
+                gr.DrawString(IIf(_doba = denni_doba.Day, StringTable.GetString(1027668040), StringTable.GetString(1027668052)) & StringTable.GetString(1027668139), fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), 10.0F, ClientSize.Height - bc.Height - 10.0F)
             End If
 
             If _screen = obrazovky.testy AndAlso podobrazovka = menu_tlacitka._server Then
                 fnt = New Font(_buttonFamily, 20 + _buttonSizeOffset, FontStyle.Italic Or FontStyle.Bold)
-                at = Localizer.GetText(1027668150)
+                at = StringTable.GetString(1027668150)
                 bc = gr.MeasureString(at, fnt)
                 gr.DrawString(at, fnt, Brushes.White, ClientSize.Width / 2 - bc.Width / 2, 100.0F)
             End If
 
             fnt = New Font(_baseFontFamily, 12 + _baseFontSize, FontStyle.Regular)
-            If PRACUJE_SE Then gr.DrawString(Localizer.GetText(1027668114), fnt, Brushes.White, 300.0F, (ClientSize.Height - 50))
+            If PRACUJE_SE Then gr.DrawString(StringTable.GetString(1027668114), fnt, Brushes.White, 300.0F, (ClientSize.Height - 50))
 
             If _screen = obrazovky.hlavni_menu Then
 
                 If podobrazovka = menu_tlacitka._nacitani Then
                     fnt = New Font(_buttonFamily, 20 + _buttonSizeOffset, FontStyle.Italic Or FontStyle.Bold)
-                    at = Localizer.GetText(1027668197)
+                    at = StringTable.GetString(1027668197)
                     bc = gr.MeasureString(at, fnt)
                     gr.DrawString(at, fnt, Brushes.White, ClientSize.Width / 2 - bc.Width / 2, 100.0F)
                 End If
@@ -82,16 +82,16 @@ Partial Public Class Form1
                             fnt = New Font(_buttonFamily, 14 + _buttonSizeOffset, FontStyle.Italic)
                             bc = gr.MeasureString(CStr(vysledky_pole(i)(0)), fnt)
                             gr.DrawString(CStr(vysledky_pole(i)(0)), fnt, Brushes.Yellow, tec - bc.Width, y)
-                            gr.DrawString(CStr(vysledky_pole(i)(3)) & Localizer.GetText(1027668163), fnt, sb, tec, y)
-                            gr.DrawString(CStr(vysledky_pole(i)(2)) & Localizer.GetText(1027657414) & CStr(vysledky_pole(i)(1)), fnt, Brushes.Orange, tec + 55, y)
+                            gr.DrawString(CStr(vysledky_pole(i)(3)) & StringTable.GetString(1027668163), fnt, sb, tec, y)
+                            gr.DrawString(CStr(vysledky_pole(i)(2)) & StringTable.GetString(1027657414) & CStr(vysledky_pole(i)(1)), fnt, Brushes.Orange, tec + 55, y)
                             y -= CShort(bc.Height + 5.0F)
                         Next
 
                         fnt = New Font(fnt.FontFamily, fnt.Size + 2.0F, fnt.Style)
-                        bc = gr.MeasureString(Localizer.GetText(1027668171), fnt)
+                        bc = gr.MeasureString(StringTable.GetString(1027668171), fnt)
                         ' The heading goes one row above the last result, shifted left by three
                         ' quarters of its width so that it straddles the column split.
-                        gr.DrawString(Localizer.GetText(1027668171), fnt, Brushes.Wheat, tec - (3 * bc.Width) / 4.0F, y)
+                        gr.DrawString(StringTable.GetString(1027668171), fnt, Brushes.Wheat, tec - (3 * bc.Width) / 4.0F, y)
                     End If
                 End If
 
@@ -105,8 +105,8 @@ Partial Public Class Form1
             If _screen = obrazovky.testy And _answerList.Count > 0 Then
 
                 fnt = New Font(_baseFontFamily, 8 + _baseFontSize, FontStyle.Bold)
-                bc = gr.MeasureString(CStr(_elapsedSeconds) & Localizer.GetText(1027668268), fnt)
-                gr.DrawString(CStr(_elapsedSeconds) & Localizer.GetText(1027668268), fnt, Brushes.Gray, _banner.Points + _banner.Level / 2 - bc.Width / 2, _banner.CorrectAnswers + _banner.WrongAnswers + 8)
+                bc = gr.MeasureString(CStr(_elapsedSeconds) & StringTable.GetString(1027668268), fnt)
+                gr.DrawString(CStr(_elapsedSeconds) & StringTable.GetString(1027668268), fnt, Brushes.Gray, _banner.Points + _banner.Level / 2 - bc.Width / 2, _banner.CorrectAnswers + _banner.WrongAnswers + 8)
 
                 gr.FillRectangle(New SolidBrush(Color.FromArgb(200, Color.Black)), _counterBounds)
 
@@ -140,25 +140,25 @@ Partial Public Class Form1
 
                     gr.FillRectangle(sb, lidx, _counterBounds.Top + _counterBounds.Height + 10, 10, 10)
                     lidx += 15
-                    gr.DrawString(Localizer.GetText(1027668287), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
-                    bc = gr.MeasureString(Localizer.GetText(1027668287), fnt)
+                    gr.DrawString(StringTable.GetString(1027668287), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
+                    bc = gr.MeasureString(StringTable.GetString(1027668287), fnt)
                     lidx += bc.Width + 20
 
                     sb = New SolidBrush(Color.FromArgb(200, Color.Crimson))
                     gr.FillRectangle(sb, lidx, _counterBounds.Top + _counterBounds.Height + 10, 10, 10)
                     lidx += 15
-                    gr.DrawString(Localizer.GetText(1027668242), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
-                    bc = gr.MeasureString(Localizer.GetText(1027668242), fnt)
+                    gr.DrawString(StringTable.GetString(1027668242), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
+                    bc = gr.MeasureString(StringTable.GetString(1027668242), fnt)
                     lidx += bc.Width + 20
 
                     sb = New SolidBrush(Color.FromArgb(200, Color.Orange))
                     gr.FillRectangle(sb, lidx, _counterBounds.Top + _counterBounds.Height + 10, 10, 10)
                     lidx += 15
-                    gr.DrawString(Localizer.GetText(1027668303), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
+                    gr.DrawString(StringTable.GetString(1027668303), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
 
 
                     fnt = New Font(_buttonFamily, 22 + _buttonSizeOffset, FontStyle.Italic Or FontStyle.Bold)
-                    bc = gr.MeasureString(CStr(_progressState.Weight) & Localizer.GetText(1027668163), fnt)
+                    bc = gr.MeasureString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt)
 
                     Dim barva_pozadi As Color
 
@@ -171,9 +171,9 @@ Partial Public Class Form1
                     ' Two black copies offset by one pixel either way, drawn before the coloured
                     ' one, give the text a shadow edge. The same pattern is used for the title and
                     ' author below.
-                    gr.DrawString(CStr(_progressState.Weight) & Localizer.GetText(1027668163), fnt, Brushes.Black, ClientSize.Width - bc.Width - 51.0F, ClientSize.Height - 151)
-                    gr.DrawString(CStr(_progressState.Weight) & Localizer.GetText(1027668163), fnt, Brushes.Black, ClientSize.Width - bc.Width - 49.0F, ClientSize.Height - 149)
-                    gr.DrawString(CStr(_progressState.Weight) & Localizer.GetText(1027668163), fnt, New SolidBrush(barva_pozadi), ClientSize.Width - bc.Width - 50.0F, ClientSize.Height - 150)
+                    gr.DrawString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt, Brushes.Black, ClientSize.Width - bc.Width - 51.0F, ClientSize.Height - 151)
+                    gr.DrawString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt, Brushes.Black, ClientSize.Width - bc.Width - 49.0F, ClientSize.Height - 149)
+                    gr.DrawString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt, New SolidBrush(barva_pozadi), ClientSize.Width - bc.Width - 50.0F, ClientSize.Height - 150)
 
                     fnt = New Font(_buttonFamily, 17 + _buttonSizeOffset, FontStyle.Italic)
                     bc = gr.MeasureString(_progressState.Title, fnt)
@@ -207,7 +207,7 @@ Partial Public Class Form1
                 Dim uhel As Single = ((_currentQuestion + 1) * 100 / _questionCount) * 3.6
                 Dim pol As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, Color.MidnightBlue), Color.FromArgb(alpha, Color.DeepSkyBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
                 Dim pieFont As New System.Drawing.Font(_baseFontFamily, 12 + _baseFontSize, System.Drawing.FontStyle.Bold)
-                Dim vel As New System.Drawing.SizeF(gr.MeasureString(CStr(_currentQuestion + 1) & Localizer.GetText(1027657414) & CStr(_questionCount), pieFont))
+                Dim vel As New System.Drawing.SizeF(gr.MeasureString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont))
                 ' Alpha is restored to 230 after the progress brush is built, so only the progress
                 ' pie is dimmed at night. The result slices below always use 230.
                 alpha = 230
@@ -223,7 +223,7 @@ Partial Public Class Form1
                         gr.DrawPie(Pens.RoyalBlue, _pieBounds, -90, uhel)
                     End If
 
-                    gr.DrawString(CStr(_currentQuestion + 1) & Localizer.GetText(1027657414) & CStr(_questionCount), pieFont, Brushes.WhiteSmoke, _pieBounds.Left + _pieBounds.Width / 2 - vel.Width / 2, _pieBounds.Top + _pieBounds.Height / 2 - vel.Height / 2)
+                    gr.DrawString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont, Brushes.WhiteSmoke, _pieBounds.Left + _pieBounds.Width / 2 - vel.Width / 2, _pieBounds.Top + _pieBounds.Height / 2 - vel.Height / 2)
                 Else
 
                     ' In review mode every question gets an equal slice: 10 questions give 36
@@ -237,8 +237,8 @@ Partial Public Class Form1
                     Dim s_cervena As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, 50, 0, 0), Color.FromArgb(alpha, 178, 34, 34), Drawing2D.LinearGradientMode.BackwardDiagonal)
 
                     For i As Short = 0 To CShort(_answerCounts.Length - 1)
-                        If _answerCounts(i) = Localizer.GetText(1027653960) Then poc_spravne += 1
-                        If _answerCounts(i) = Localizer.GetText(1027653912) Then poc_spatne += 1
+                        If _answerCounts(i) = StringTable.GetString(1027653960) Then poc_spravne += 1
+                        If _answerCounts(i) = StringTable.GetString(1027653912) Then poc_spatne += 1
                     Next
 
                     ' The majority colour fills the whole disc first, and a tie counts as green.
@@ -250,7 +250,7 @@ Partial Public Class Form1
                     End If
 
                     For i As Short = 0 To CShort(_answerCounts.Length - 1)
-                        If _answerCounts(i) = Localizer.GetText(1027653960) Then
+                        If _answerCounts(i) = StringTable.GetString(1027653960) Then
                             If poc_spravne < poc_spatne Then gr.FillPie(s_zelena, _pieBounds, i * uhel - 90, uhel)
                         Else
                             If poc_spravne >= poc_spatne Then gr.FillPie(s_cervena, _pieBounds, i * uhel - 90, uhel)
@@ -264,7 +264,7 @@ Partial Public Class Form1
                             pamule.Dispose()
                         End If
 
-                        If _answerCounts(i) = Localizer.GetText(1027653960) Then
+                        If _answerCounts(i) = StringTable.GetString(1027653960) Then
                             Dim pera_hor As New Pen(Color.FromArgb(0, 50, 0), 2)
                             gr.DrawArc(pera_hor, _pieBounds, i * uhel - 90, uhel)
                             pera_hor.Dispose()
@@ -278,7 +278,7 @@ Partial Public Class Form1
                     s_zelena.Dispose()
                     s_cervena.Dispose()
 
-                    gr.DrawString(CStr(_currentQuestion + 1) & Localizer.GetText(1027657414) & CStr(_questionCount), pieFont, Brushes.WhiteSmoke, _pieBounds.Left + _pieBounds.Width / 2 - vel.Width / 2, _pieBounds.Top + _pieBounds.Height / 2 - vel.Height / 2)
+                    gr.DrawString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont, Brushes.WhiteSmoke, _pieBounds.Left + _pieBounds.Width / 2 - vel.Width / 2, _pieBounds.Top + _pieBounds.Height / 2 - vel.Height / 2)
                 End If
 
                 pol.Dispose()
@@ -303,7 +303,7 @@ Partial Public Class Form1
         ' Without the full version only the first two topics (indices 0 and 1) can be checked. The
         ' check is cancelled before it takes effect, and only while the topics subscreen is open.
         If podobrazovka = menu_tlacitka.temata AndAlso (e.Index >= 2 And Settings.IsFullVersion = False And e.NewValue = CheckState.Checked) Then
-            ShowMessage(Localizer.GetText(1027668402), MessageButtons.OK)
+            ShowMessage(StringTable.GetString(1027668402), MessageButtons.OK)
             e.NewValue = CheckState.Unchecked
         End If
     End Sub
@@ -320,9 +320,9 @@ Partial Public Class Form1
                 ' many rows as the list has items.
                 For i As Short = 0 To CShort(TopicsCheckList.Items.Count - 1)
                     If TopicsCheckList.GetItemChecked(i) Then
-                        arr_temata(i, 1) = Localizer.GetText(1027653960)
+                        arr_temata(i, 1) = StringTable.GetString(1027653960)
                     Else
-                        arr_temata(i, 1) = Localizer.GetText(1027653912)
+                        arr_temata(i, 1) = StringTable.GetString(1027653912)
                     End If
                 Next
 
@@ -397,7 +397,7 @@ Partial Public Class Form1
     Private Sub OnHoverStarted(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CasPicture.MouseMove
         If _isBusy = False And _answered = False Then
             _currentQuestionIndex = 1
-            _banner.PlayerName = Localizer.GetText(1027668475)
+            _banner.PlayerName = StringTable.GetString(1027668475)
         End If
     End Sub
 
@@ -412,7 +412,7 @@ Partial Public Class Form1
             End If
         Next
         If Settings.IsFullVersion = False Then
-            ShowMessage(Localizer.GetText(1027668402), MessageButtons.OK)
+            ShowMessage(StringTable.GetString(1027668402), MessageButtons.OK)
         End If
     End Sub
 
@@ -431,7 +431,7 @@ Partial Public Class Form1
     Private Sub SaveResult(ByVal topic As String, ByVal score As Single, ByVal total As Short, ByVal correct As Short)
 
         Dim btV As StreamWriter
-        Dim jmeno As String = ErrorLog.AppendSeparator(Application.UserAppDataPath) & Localizer.GetText(1027668436)
+        Dim jmeno As String = ErrorLog.AppendSeparator(Application.UserAppDataPath) & StringTable.GetString(1027668436)
         Dim ob(0) As String
         Dim obf(0) As String
         Dim nacteno As Short = 0
@@ -473,15 +473,15 @@ Partial Public Class Form1
             ' Field order is topic, total, correct, score. LoadResults splits each line on '|' and
             ' keeps only lines with exactly four parts in this order, and Redraw compares the
             ' fourth with 50.
-            obf(nacteno_final + 1) = topic & Localizer.GetText(1027667021) & total & Localizer.GetText(1027667021) & correct & Localizer.GetText(1027667021) & score
+            obf(nacteno_final + 1) = topic & StringTable.GetString(1027667021) & total & StringTable.GetString(1027667021) & correct & StringTable.GetString(1027667021) & score
             ' Every record, including the last, ends with the separator, so each record stands on
             ' its own line.
-            btV.Write(Join(obf, Localizer.GetText(1027654993)) & Localizer.GetText(1027654993))
+            btV.Write(Join(obf, StringTable.GetString(1027654993)) & StringTable.GetString(1027654993))
             btV.Close()
 
         Catch ex As Exception
             ' The writer is closed on a failure too, so the file is not left locked.
-            ErrorLog.qk(ex.ToString)
+            ErrorLog.Write(ex.ToString)
             btV.Close()
         End Try
 
@@ -489,7 +489,7 @@ Partial Public Class Form1
 
     Private Sub LoadResults()
 
-        Dim jmeno As String = ErrorLog.AppendSeparator(Application.UserAppDataPath) & Localizer.GetText(1027668436)
+        Dim jmeno As String = ErrorLog.AppendSeparator(Application.UserAppDataPath) & StringTable.GetString(1027668436)
         If File.Exists(jmeno) Then
 
             Dim nacten As StreamReader = New StreamReader(jmeno, System.Text.Encoding.UTF8)
@@ -518,7 +518,7 @@ Partial Public Class Form1
                     ' Long topic names are cut to 30 characters and given a suffix so that the
                     ' results column keeps its width.
                     If vys(0).Length > 30 Then
-                        vysledky_pole(i)(0) = vys(0).Substring(0, 30) & Localizer.GetText(1027667246)
+                        vysledky_pole(i)(0) = vys(0).Substring(0, 30) & StringTable.GetString(1027667246)
                     Else
                         vysledky_pole(i)(0) = vys(0)
                     End If
@@ -542,16 +542,16 @@ Partial Public Class Form1
         Dim dialog As New InputDialog
         Dim result As String = String.Empty
 
-        dialog.GetPromptLabel().Text = prompt
+        dialog.lblText.Text = prompt
         ' The answer is limited to 30 characters.
-        dialog.GetInputTextBox().MaxLength = 30
-        dialog.AcceptButton = dialog.GetOkButton()
-        dialog.GetInputTextBox().Text = defaultText
+        dialog.txt.MaxLength = 30
+        dialog.AcceptButton = dialog.btnOk
+        dialog.txt.Text = defaultText
 
         dialog.ShowDialog()
 
         ' Cancel or closing the dialog returns an empty string, not the default text.
-        If dialog.DialogResult = DialogResult.OK Then result = dialog.GetInputTextBox().Text
+        If dialog.DialogResult = DialogResult.OK Then result = dialog.txt.Text
         dialog.Dispose()
         PromptText = result
     End Function

@@ -23,7 +23,7 @@ Partial Public Class Form1
         ' _answerCounts must hold one entry per item of _answerList, indexed the same way, or this
         ' loop reads past the end of one of them.
         For i As Short = 0 To _answerCounts.GetUpperBound(0)
-            If _answerCounts(i) = Localizer.GetString(1027653912) Then list_nova.Add(_answerList(i))
+            If _answerCounts(i) = StringTable.GetString(1027653912) Then list_nova.Add(_answerList(i))
         Next
         ' The kept items are copied back into the same list object, so every reference to
         ' _answerList sees the filtered set.
@@ -216,7 +216,7 @@ Partial Public Class Form1
                             Dim relatedText As String = dila(workIds(w))(7).ToString, relatedIds As String() = relatedText.Split("|"), joined As String = String.Empty
                             For r As Short = 1 To relatedIds.Length - 1
                                 Try
-                                    joined &= Localizer.GetString(1027656269) & IIf(CInt(dila(relatedIds(r))(6)) > -1, autori(dila(relatedIds(r))(6))(1), String.Empty) & Localizer.GetString(1027657454) & dila(relatedIds(r))(1) & Localizer.GetString(1027656277)
+                                    joined &= StringTable.GetString(1027656269) & IIf(CInt(dila(relatedIds(r))(6)) > -1, autori(dila(relatedIds(r))(6))(1), String.Empty) & StringTable.GetString(1027657454) & dila(relatedIds(r))(1) & StringTable.GetString(1027656277)
                                 Catch ex As Exception
                                 End Try
                             Next
@@ -279,35 +279,35 @@ Partial Public Class Form1
             Dim colNameValue As New NameValueCollection
             ' This value is the install id reversed, then every 0 becomes 5 and every 1 becomes 7.
             ' For example, 1203 reverses to 3021 and is sent as 3527.
-            colNameValue.Add(Localizer.GetString(1027638838), StrReverse(Settings.InstallId.ToString).Replace("0", "5").Replace("1", "7"))
-            colNameValue.Add(Localizer.GetString(1027657054), Settings.InstallId)
-            colNameValue.Add(Localizer.GetString(1027638787), playerName)
+            colNameValue.Add(StringTable.GetString(1027638838), StrReverse(Settings.InstallId.ToString).Replace("0", "5").Replace("1", "7"))
+            colNameValue.Add(StringTable.GetString(1027657054), Settings.InstallId)
+            colNameValue.Add(StringTable.GetString(1027638787), playerName)
             ' These values are converted to strings implicitly. The difficulty enum is sent as its
             ' number, and points use the current culture's decimal separator.
-            colNameValue.Add(Localizer.GetString(1027638799), points)
-            colNameValue.Add(Localizer.GetString(1027638808), correctAnswers)
-            colNameValue.Add(Localizer.GetString(1027638891), wrongAnswers)
-            colNameValue.Add(Localizer.GetString(1027638901), details)
-            colNameValue.Add(Localizer.GetString(1027638851), Me.SET_OBTIZNOST)
+            colNameValue.Add(StringTable.GetString(1027638799), points)
+            colNameValue.Add(StringTable.GetString(1027638808), correctAnswers)
+            colNameValue.Add(StringTable.GetString(1027638891), wrongAnswers)
+            colNameValue.Add(StringTable.GetString(1027638901), details)
+            colNameValue.Add(StringTable.GetString(1027638851), Me.SET_OBTIZNOST)
             ' UploadValues blocks until the server answers, so the status screen set above has to
             ' be painted first. An exception, a null body and any unmatched reply all end in the
             ' same message.
-            Dim ByResponse As Byte() = CliWebClient.UploadValues(Localizer.GetString(1027638857), colNameValue)
+            Dim ByResponse As Byte() = CliWebClient.UploadValues(StringTable.GetString(1027638857), colNameValue)
             If Not (ByResponse Is Nothing) Then
                 Me.podobrazovka = menu_tlacitka.None : Redraw() : Application.DoEvents()
                 Select Case Encoding.UTF8.GetString(ByResponse).Trim
-                    Case Localizer.GetString(1027653960)
-                        ShowMessage(Localizer.GetString(1027638969), MessageButtons.OK)
+                    Case StringTable.GetString(1027653960)
+                        ShowMessage(StringTable.GetString(1027638969), MessageButtons.OK)
                     Case Else
-                        ShowMessage(Localizer.GetString(1027638988), MessageButtons.OK)
+                        ShowMessage(StringTable.GetString(1027638988), MessageButtons.OK)
                 End Select
             Else
                 Me.podobrazovka = menu_tlacitka.None : Redraw() : Application.DoEvents()
-                ShowMessage(Localizer.GetString(1027638988), MessageButtons.OK)
+                ShowMessage(StringTable.GetString(1027638988), MessageButtons.OK)
             End If
         Catch ex As Exception
             Me.podobrazovka = menu_tlacitka.None : Redraw() : Application.DoEvents()
-            ShowMessage(Localizer.GetString(1027638988), MessageButtons.OK)
+            ShowMessage(StringTable.GetString(1027638988), MessageButtons.OK)
         End Try
     End Sub
 End Class

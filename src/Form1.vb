@@ -202,7 +202,6 @@ Partial Public Class Form1
 
     Public Sub New()
         InitializeComponent()
-        GetCasPicture = CasPicture
         arr_autori = New ArrayList : arr_dila = New ArrayList : arr_aut_dila = New ArrayList : arr_mista = New ArrayList : arr_mistacz = New ArrayList : arr_hrdinove = New ArrayList
         ask_autori = New ArrayList : ask_dila = New ArrayList : ask_otazky = New ArrayList : ask_vyber = New ArrayList : ask_hadanky = New ArrayList : ask_texty = New ArrayList
         ask_hrdinove = New ArrayList : ask_hrdinove_s_autorem = New ArrayList : ans_vyber = New ArrayList : ans_hrdinove = New ArrayList : polozky_vyberu = New ArrayList
@@ -215,7 +214,7 @@ Partial Public Class Form1
         ReDim arr_temata(26, 1)
         For i As Short = 0 To 26
             arr_temata(i, 0) = String.Empty
-            arr_temata(i, 1) = IIf(i < 2, Localizer.dk(1027653960), Localizer.dk(1027653912))
+            arr_temata(i, 1) = IIf(i < 2, StringTable.GetString(1027653960), StringTable.GetString(1027653912))
         Next
         ' First-run settings; OnFormLoad replaces them with the stored ones.
         SET_OBTIZNOST = Difficulty.Basic
@@ -288,22 +287,22 @@ Partial Public Class Form1
         Me.NextButton.BackColor = System.Drawing.Color.DarkSeaGreen
         Me.NextButton.FlatAppearance.MouseOverBackColor = System.Drawing.Color.LightSteelBlue
         Me.NextButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.NextButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.NextButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.NextButton.Location = New System.Drawing.Point(448, 290)
-        Me.NextButton.Name = StringTable.dk(1027664792)
+        Me.NextButton.Name = StringTable.GetString(1027664792)
         Me.NextButton.Size = New System.Drawing.Size(75, 21)
         Me.NextButton.TabIndex = 10
-        Me.NextButton.Text = StringTable.dk(1027664873)
+        Me.NextButton.Text = StringTable.GetString(1027664873)
         Me.NextButton.UseVisualStyleBackColor = False
         '
         'PreviousButton
         '
-        Me.PreviousButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.PreviousButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.PreviousButton.Location = New System.Drawing.Point(56, 291)
-        Me.PreviousButton.Name = StringTable.dk(1027664892)
+        Me.PreviousButton.Name = StringTable.GetString(1027664892)
         Me.PreviousButton.Size = New System.Drawing.Size(84, 21)
         Me.PreviousButton.TabIndex = 12
-        Me.PreviousButton.Text = StringTable.dk(1027664849)
+        Me.PreviousButton.Text = StringTable.GetString(1027664849)
         Me.PreviousButton.UseVisualStyleBackColor = True
         '
         'SecondTimer
@@ -318,57 +317,57 @@ Partial Public Class Form1
         Me.MenuButton.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
         Me.MenuButton.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gold
         Me.MenuButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.MenuButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.MenuButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.MenuButton.Location = New System.Drawing.Point(692, 6)
         Me.MenuButton.Margin = New System.Windows.Forms.Padding(1)
-        Me.MenuButton.Name = StringTable.dk(1027663916)
+        Me.MenuButton.Name = StringTable.GetString(1027663916)
         Me.MenuButton.Size = New System.Drawing.Size(105, 22)
         Me.MenuButton.TabIndex = 16
-        Me.MenuButton.Text = StringTable.dk(1027663934)
+        Me.MenuButton.Text = StringTable.GetString(1027663934)
         Me.MenuButton.UseVisualStyleBackColor = False
         '
         'DeselectAllTopicsButton
         '
         Me.DeselectAllTopicsButton.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.DeselectAllTopicsButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.DeselectAllTopicsButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.DeselectAllTopicsButton.Location = New System.Drawing.Point(878, 52)
-        Me.DeselectAllTopicsButton.Name = StringTable.dk(1027663975)
+        Me.DeselectAllTopicsButton.Name = StringTable.GetString(1027663975)
         Me.DeselectAllTopicsButton.Size = New System.Drawing.Size(84, 21)
         Me.DeselectAllTopicsButton.TabIndex = 4
-        Me.DeselectAllTopicsButton.Text = StringTable.dk(1027663996)
+        Me.DeselectAllTopicsButton.Text = StringTable.GetString(1027663996)
         Me.DeselectAllTopicsButton.UseVisualStyleBackColor = True
         '
         'SelectAllTopicsButton
         '
         Me.SelectAllTopicsButton.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.SelectAllTopicsButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.SelectAllTopicsButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.SelectAllTopicsButton.Location = New System.Drawing.Point(796, 50)
-        Me.SelectAllTopicsButton.Name = StringTable.dk(1027663965)
+        Me.SelectAllTopicsButton.Name = StringTable.GetString(1027663965)
         Me.SelectAllTopicsButton.Size = New System.Drawing.Size(84, 21)
         Me.SelectAllTopicsButton.TabIndex = 3
-        Me.SelectAllTopicsButton.Text = StringTable.dk(1027664052)
+        Me.SelectAllTopicsButton.Text = StringTable.GetString(1027664052)
         Me.SelectAllTopicsButton.UseVisualStyleBackColor = True
         '
         'TopicsCheckList
         '
         Me.TopicsCheckList.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.TopicsCheckList.CheckOnClick = True
-        Me.TopicsCheckList.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.TopicsCheckList.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.TopicsCheckList.FormattingEnabled = True
         Me.TopicsCheckList.Location = New System.Drawing.Point(725, 145)
-        Me.TopicsCheckList.Name = StringTable.dk(1027664017)
+        Me.TopicsCheckList.Name = StringTable.GetString(1027664017)
         Me.TopicsCheckList.Size = New System.Drawing.Size(331, 315)
         Me.TopicsCheckList.TabIndex = 2
         '
         'AboutOkButton
         '
         Me.AboutOkButton.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.AboutOkButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.AboutOkButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.AboutOkButton.Location = New System.Drawing.Point(968, 52)
-        Me.AboutOkButton.Name = StringTable.dk(1027655260)
+        Me.AboutOkButton.Name = StringTable.GetString(1027655260)
         Me.AboutOkButton.Size = New System.Drawing.Size(75, 21)
         Me.AboutOkButton.TabIndex = 2
-        Me.AboutOkButton.Text = StringTable.dk(1027655347)
+        Me.AboutOkButton.Text = StringTable.GetString(1027655347)
         Me.AboutOkButton.UseVisualStyleBackColor = True
         '
         'RestartButton
@@ -379,13 +378,13 @@ Partial Public Class Form1
         Me.RestartButton.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
         Me.RestartButton.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gold
         Me.RestartButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.RestartButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.RestartButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.RestartButton.Location = New System.Drawing.Point(585, 6)
         Me.RestartButton.Margin = New System.Windows.Forms.Padding(1)
-        Me.RestartButton.Name = StringTable.dk(1027664097)
+        Me.RestartButton.Name = StringTable.GetString(1027664097)
         Me.RestartButton.Size = New System.Drawing.Size(99, 22)
         Me.RestartButton.TabIndex = 23
-        Me.RestartButton.Text = StringTable.dk(1027664112)
+        Me.RestartButton.Text = StringTable.GetString(1027664112)
         Me.RestartButton.UseVisualStyleBackColor = False
         '
         'OtherQuestionsButton
@@ -396,35 +395,35 @@ Partial Public Class Form1
         Me.OtherQuestionsButton.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
         Me.OtherQuestionsButton.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gold
         Me.OtherQuestionsButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.OtherQuestionsButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.OtherQuestionsButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.OtherQuestionsButton.Location = New System.Drawing.Point(479, 6)
         Me.OtherQuestionsButton.Margin = New System.Windows.Forms.Padding(1)
-        Me.OtherQuestionsButton.Name = StringTable.dk(1027664073)
+        Me.OtherQuestionsButton.Name = StringTable.GetString(1027664073)
         Me.OtherQuestionsButton.Size = New System.Drawing.Size(106, 22)
         Me.OtherQuestionsButton.TabIndex = 24
-        Me.OtherQuestionsButton.Text = StringTable.dk(1027664093)
+        Me.OtherQuestionsButton.Text = StringTable.GetString(1027664093)
         Me.OtherQuestionsButton.UseVisualStyleBackColor = False
         '
         'FirstButton
         '
         Me.FirstButton.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.FirstButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.FirstButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.FirstButton.Location = New System.Drawing.Point(21, 291)
-        Me.FirstButton.Name = StringTable.dk(1027664138)
+        Me.FirstButton.Name = StringTable.GetString(1027664138)
         Me.FirstButton.Size = New System.Drawing.Size(29, 21)
         Me.FirstButton.TabIndex = 25
-        Me.FirstButton.Text = StringTable.dk(1027664155)
+        Me.FirstButton.Text = StringTable.GetString(1027664155)
         Me.FirstButton.UseVisualStyleBackColor = True
         '
         'LastButton
         '
         Me.LastButton.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.LastButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.LastButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.LastButton.Location = New System.Drawing.Point(529, 290)
-        Me.LastButton.Name = StringTable.dk(1027664226)
+        Me.LastButton.Name = StringTable.GetString(1027664226)
         Me.LastButton.Size = New System.Drawing.Size(29, 21)
         Me.LastButton.TabIndex = 26
-        Me.LastButton.Text = StringTable.dk(1027664236)
+        Me.LastButton.Text = StringTable.GetString(1027664236)
         Me.LastButton.UseVisualStyleBackColor = True
         '
         'BadAnswerButton
@@ -435,13 +434,13 @@ Partial Public Class Form1
         Me.BadAnswerButton.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
         Me.BadAnswerButton.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gold
         Me.BadAnswerButton.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.BadAnswerButton.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.BadAnswerButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.BadAnswerButton.Location = New System.Drawing.Point(304, 6)
         Me.BadAnswerButton.Margin = New System.Windows.Forms.Padding(1)
-        Me.BadAnswerButton.Name = StringTable.dk(1027664251)
+        Me.BadAnswerButton.Name = StringTable.GetString(1027664251)
         Me.BadAnswerButton.Size = New System.Drawing.Size(169, 22)
         Me.BadAnswerButton.TabIndex = 28
-        Me.BadAnswerButton.Text = StringTable.dk(1027664200)
+        Me.BadAnswerButton.Text = StringTable.GetString(1027664200)
         Me.BadAnswerButton.UseVisualStyleBackColor = False
         '
         'HalfSecondTimer
@@ -452,7 +451,7 @@ Partial Public Class Form1
         '
         Me.ScrollPictureBox.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ScrollPictureBox.Location = New System.Drawing.Point(542, 134)
-        Me.ScrollPictureBox.Name = StringTable.dk(1027664265)
+        Me.ScrollPictureBox.Name = StringTable.GetString(1027664265)
         Me.ScrollPictureBox.Size = New System.Drawing.Size(16, 150)
         Me.ScrollPictureBox.TabIndex = 34
         Me.ScrollPictureBox.TabStop = False
@@ -462,7 +461,7 @@ Partial Public Class Form1
         Me.CasPicture.BackColor = System.Drawing.Color.DimGray
         Me.CasPicture.Cursor = System.Windows.Forms.Cursors.Hand
         Me.CasPicture.Location = New System.Drawing.Point(21, 10)
-        Me.CasPicture.Name = StringTable.dk(1027664283)
+        Me.CasPicture.Name = StringTable.GetString(1027664283)
         Me.CasPicture.Size = New System.Drawing.Size(200, 17)
         Me.CasPicture.TabIndex = 35
         Me.CasPicture.TabStop = False
@@ -490,15 +489,15 @@ Partial Public Class Form1
         Me.Controls.Add(Me.PreviousButton)
         Me.Controls.Add(Me.NextButton)
         Me.DoubleBuffered = True
-        Me.Font = New System.Drawing.Font(StringTable.dk(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.Icon = CType(resources.GetObject(StringTable.dk(1027657295)), System.Drawing.Icon)
+        Me.Icon = CType(resources.GetObject(StringTable.GetString(1027657295)), System.Drawing.Icon)
         Me.KeyPreview = True
         Me.MaximizeBox = False
-        Me.Name = StringTable.dk(1027664358)
+        Me.Name = StringTable.GetString(1027664358)
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Text = StringTable.dk(1027664358)
+        Me.Text = StringTable.GetString(1027664358)
         CType(Me.ScrollPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CasPicture, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

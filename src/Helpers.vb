@@ -1,12 +1,10 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Opens the program's registry key, loads fonts by name and logs errors.
+''' Opens the program's registry key and loads fonts by name.
 ''' </summary>
 Public Module Helpers
 
-    Public Enum RegistryHive : CurrentUser : End Enum
-    Public Enum RegistryAccess : ReadWrite : End Enum
     Public Enum RegistryResult : Failed : Opened : End Enum
     Public Enum LoadMode : Base : Button : End Enum
 
@@ -19,16 +17,12 @@ Public Module Helpers
         End Get
     End Property
 
-    Public Sub LogError(ByVal text As String)
-        ErrorLog.Write(text)
-    End Sub
-
-    Public Function bk(ByVal owner As Form, ByRef key As RegistryKey, ByVal hive As RegistryHive, ByVal create As Boolean, ByVal access As RegistryAccess) As RegistryResult
+    Public Function OpenKey(ByVal owner As Form, ByRef key As RegistryKey, ByVal hive As RegistryHive, ByVal create As Boolean, ByVal access As RegistryKeyPermissionCheck) As RegistryResult
         Try
             If create Then
                 key = Registry.CurrentUser.CreateSubKey(KeyPath)
             Else
-                key = Registry.CurrentUser.OpenSubKey(KeyPath, access = RegistryAccess.ReadWrite)
+                key = Registry.CurrentUser.OpenSubKey(KeyPath, access = RegistryKeyPermissionCheck.ReadWriteSubTree)
             End If
         Catch ex As Exception
             ErrorLog.Write(ex.ToString())
@@ -40,7 +34,7 @@ Public Module Helpers
     ''' <summary>
     ''' Gives the named font family, or a generic one when no such font is installed.
     ''' </summary>
-    Public Sub bk(ByRef family As FontFamily, ByRef sizeOffset As Short, ByVal name As String, ByVal mode As LoadMode, ByVal offset As Short)
+    Public Sub LoadFont(ByRef family As FontFamily, ByRef sizeOffset As Short, ByVal name As String, ByVal mode As LoadMode, ByVal offset As Short)
         Try
             family = New FontFamily(name)
         Catch ex As ArgumentException
@@ -48,9 +42,5 @@ Public Module Helpers
         End Try
         sizeOffset = offset
     End Sub
-
-    Public Function bk(ByVal path As String) As String
-        Return ErrorLog.AppendSeparator(path)
-    End Function
 
 End Module

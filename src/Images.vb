@@ -19,10 +19,12 @@ Public NotInheritable Class Images
     ''' <summary>
     ''' The menu buttons' background.
     ''' </summary>
-    Public Shared Function cy() As Image
-        If _button Is Nothing Then _button = Blank(300, 60, Color.FromArgb(90, 60, 30), Color.FromArgb(30, 20, 10))
-        Return _button
-    End Function
+    Public Shared ReadOnly Property ButtonBackground As Image
+        Get
+            If _button Is Nothing Then _button = Blank(300, 60, Color.FromArgb(90, 60, 30), Color.FromArgb(30, 20, 10))
+            Return _button
+        End Get
+    End Property
 
     Public Shared ReadOnly Property DayBackground As Image
         Get
@@ -37,13 +39,5 @@ Public NotInheritable Class Images
             Return _night
         End Get
     End Property
-
-    Public Shared Function cz() As Image
-        Return DayBackground
-    End Function
-
-    Public Shared Function da() As Image
-        Return NightBackground
-    End Function
 
 End Class

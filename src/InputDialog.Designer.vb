@@ -22,27 +22,27 @@ Partial Class InputDialog
         Me.btnOk.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
         Me.btnOk.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Gold
         Me.btnOk.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.btnOk.Font = New System.Drawing.Font(Localizer.GetString(1027655239), 9.0!)
+        Me.btnOk.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 9.0!)
         Me.btnOk.Location = New System.Drawing.Point(63, 68)
-        Me.btnOk.Name = Localizer.GetString(1027639119)
+        Me.btnOk.Name = StringTable.GetString(1027639119)
         Me.btnOk.Size = New System.Drawing.Size(75, 23)
         Me.btnOk.TabIndex = 2
-        Me.btnOk.Text = Localizer.GetString(1027639131)
+        Me.btnOk.Text = StringTable.GetString(1027639131)
         Me.btnOk.UseVisualStyleBackColor = False
         Me.lblText.AutoSize = True
-        Me.lblText.Font = New System.Drawing.Font(Localizer.GetString(1027655407), 11.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.lblText.Font = New System.Drawing.Font(StringTable.GetString(1027655407), 11.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.lblText.ForeColor = System.Drawing.Color.White
         Me.lblText.Location = New System.Drawing.Point(9, 14)
-        Me.lblText.Name = Localizer.GetString(1027639202)
+        Me.lblText.Name = StringTable.GetString(1027639202)
         Me.lblText.Size = New System.Drawing.Size(47, 17)
         Me.lblText.TabIndex = 2
-        Me.lblText.Text = Localizer.GetString(1027639202)
+        Me.lblText.Text = StringTable.GetString(1027639202)
         Me.txt.BackColor = System.Drawing.Color.FromArgb(CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(30, Byte), Integer))
         Me.txt.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.txt.Font = New System.Drawing.Font(Localizer.GetString(1027655407), 12.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.txt.Font = New System.Drawing.Font(StringTable.GetString(1027655407), 12.0!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.txt.ForeColor = System.Drawing.Color.White
         Me.txt.Location = New System.Drawing.Point(22, 34)
-        Me.txt.Name = Localizer.GetString(1027639212)
+        Me.txt.Name = StringTable.GetString(1027639212)
         Me.txt.Size = New System.Drawing.Size(171, 25)
         Me.txt.TabIndex = 1
         Me.txt.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -54,12 +54,12 @@ Partial Class InputDialog
         Me.Controls.Add(Me.lblText)
         Me.Controls.Add(Me.btnOk)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Name = Localizer.GetString(1027639226)
+        Me.Name = StringTable.GetString(1027639226)
         Me.Opacity = 0.9
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = Localizer.GetString(1027639226)
+        Me.Text = StringTable.GetString(1027639226)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

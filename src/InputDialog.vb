@@ -10,7 +10,7 @@ Public Class InputDialog
         If Not (txt.Text = String.Empty) Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
-            AppContext.Forms.Form1.ShowMessage(Localizer.GetString(1027639168), Form1.MessageButtons.OK)
+            Form1.ShowMessage(StringTable.GetString(1027639168), Form1.MessageButtons.OK)
         End If
     End Sub
     Private Sub InputDialog_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
@@ -25,13 +25,4 @@ Public Class InputDialog
     Sub New()
         InitializeComponent()
     End Sub
-    Public Function GetPromptLabel() As Label
-        Return lblText
-    End Function
-    Public Function GetInputTextBox() As TextBox
-        Return txt
-    End Function
-    Public Function GetOkButton() As Button
-        Return btnOk
-    End Function
 End Class

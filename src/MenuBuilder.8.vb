@@ -16,18 +16,18 @@ Partial Public NotInheritable Class MenuBuilder
     ''' <param name="nazev">název místa</param>
     ''' <param name="tazane">jestli je toto místo tázané</param>
     Public Sub RegisterMistakeCz(ByVal nazev As String, ByVal tazane As Boolean)
-        Dim index As Short = CShort(FindIndex(nazev, AppContext.qq().qy().arr_mistacz.ToArray))
+        Dim index As Short = CShort(FindIndex(nazev, Form1.arr_mistacz.ToArray))
         If index = -1 Then
-            AppContext.qq().qy().arr_mistacz.Add(nazev)
-            AppContext.qq().qy().mistaCZ.Add(New String() {nazev, tazane, Level})
-            PlaceCount = AppContext.qq().qy().mistaCZ.Count
-            If Not tazane Then AppContext.qq().qy().pocet_netazanych_mistcz += 1S
+            Form1.arr_mistacz.Add(nazev)
+            Form1.mistaCZ.Add(New String() {nazev, tazane, Level})
+            PlaceCount = Form1.mistaCZ.Count
+            If Not tazane Then Form1.pocet_netazanych_mistcz += 1S
         Else
             ' A duplicate name only sets PlaceCount to its 1-based position. The stored flag,
             ' level and unasked counter stay as first registered.
             PlaceCount = index + 1S
         End If
-        Pending.Add(New String() {Localizer.dk(1027656668), (PlaceCount - 1).ToString})
+        Pending.Add(New String() {StringTable.GetString(1027656668), (PlaceCount - 1).ToString})
     End Sub
 
     ''' <summary>
@@ -36,16 +36,16 @@ Partial Public NotInheritable Class MenuBuilder
     ''' <param name="nazev">název místa</param>
     ''' <param name="tazane">jestli je toto místo tázané</param>
     Public Sub RegisterMistake(ByVal nazev As String, ByVal tazane As Boolean)
-        Dim index As Short = CShort(FindIndex(nazev, AppContext.qq().qy().arr_mista.ToArray))
+        Dim index As Short = CShort(FindIndex(nazev, Form1.arr_mista.ToArray))
         If index = -1 Then
-            AppContext.qq().qy().arr_mista.Add(nazev)
-            AppContext.qq().qy().mista.Add(New String() {nazev, tazane, Level})
-            TitleCount = AppContext.qq().qy().mista.Count
-            If Not tazane Then AppContext.qq().qy().pocet_netazanych_mist += 1S
+            Form1.arr_mista.Add(nazev)
+            Form1.mista.Add(New String() {nazev, tazane, Level})
+            TitleCount = Form1.mista.Count
+            If Not tazane Then Form1.pocet_netazanych_mist += 1S
         Else
             TitleCount = index + 1S
         End If
-        Pending.Add(New String() {Localizer.dk(1027655769), (TitleCount - 1).ToString})
+        Pending.Add(New String() {StringTable.GetString(1027655769), (TitleCount - 1).ToString})
     End Sub
 
     ''' <summary>
@@ -56,44 +56,44 @@ Partial Public NotInheritable Class MenuBuilder
     ''' <param name="tazany"></param>
     ''' <param name="priznak"></param>
     Public Sub RegisterHero(ByVal jmeno As String, ByVal popis As String, ByVal tazany As Boolean, ByVal priznak As Boolean)
-        Dim index As Integer = Array.IndexOf(AppContext.qq().qy().arr_hrdinove.ToArray, jmeno)
+        Dim index As Integer = Array.IndexOf(Form1.arr_hrdinove.ToArray, jmeno)
         If index = -1 Then
             ' SelectedIndex and CurrentItem are 1-based, so subtracting 1 gives the autori and
             ' dila row. A value of 0 or less means no author or no work, which leaves columns 5
             ' and 6 empty.
-            AppContext.qq().qy().hrdinove.Add(New String() {jmeno, popis, (SelectedIndex - 1).ToString & Localizer.dk(1027656205) & (CurrentItem - 1).ToString, tazany, Level, If(SelectedIndex - 1 > -1, (SelectedIndex - 1).ToString, String.Empty), If(CurrentItem - 1 > -1, (CurrentItem - 1).ToString, String.Empty), priznak.ToString})
+            Form1.hrdinove.Add(New String() {jmeno, popis, (SelectedIndex - 1).ToString & StringTable.GetString(1027656205) & (CurrentItem - 1).ToString, tazany, Level, If(SelectedIndex - 1 > -1, (SelectedIndex - 1).ToString, String.Empty), If(CurrentItem - 1 > -1, (CurrentItem - 1).ToString, String.Empty), priznak.ToString})
             ' arr_hrdinove must keep the same order as hrdinove, because the index found in it is
             ' used to address hrdinove rows.
-            AppContext.qq().qy().arr_hrdinove.Add(jmeno)
+            Form1.arr_hrdinove.Add(jmeno)
             ' Phase first holds the new hero's 0-based index so it can be written into the author
             ' and work link lists. It is raised to the 1-based position afterwards.
-            Phase = AppContext.qq().qy().hrdinove.Count - 1
-            If Not tazany Then AppContext.qq().qy().pocet_netazanych_hrdinu += 1S
+            Phase = Form1.hrdinove.Count - 1
+            If Not tazany Then Form1.pocet_netazanych_hrdinu += 1S
             If SelectedIndex - 1 > -1 Then
                 ' Each link list is split on "|", a number is added only if it is missing, and a
                 ' separator goes before it only when the list is not empty.
-                If Array.IndexOf(AppContext.qq().qy().autori(SelectedIndex - 1)(11).ToString.Split("|"c), Phase.ToString) = -1 Then AppContext.qq().qy().autori(SelectedIndex - 1)(11) &= IIf(AppContext.qq().qy().autori(SelectedIndex - 1)(11) <> String.Empty, Localizer.dk(1027667021), String.Empty) & Phase.ToString
+                If Array.IndexOf(Form1.autori(SelectedIndex - 1)(11).ToString.Split("|"c), Phase.ToString) = -1 Then Form1.autori(SelectedIndex - 1)(11) &= IIf(Form1.autori(SelectedIndex - 1)(11) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & Phase.ToString
             End If
             If CurrentItem - 1 > -1 Then
-                If Array.IndexOf(AppContext.qq().qy().dila(CurrentItem - 1)(8).ToString.Split("|"c), Phase.ToString) = -1 Then AppContext.qq().qy().dila(CurrentItem - 1)(8) &= IIf(AppContext.qq().qy().dila(CurrentItem - 1)(8) <> String.Empty, Localizer.dk(1027667021), String.Empty) & Phase.ToString
+                If Array.IndexOf(Form1.dila(CurrentItem - 1)(8).ToString.Split("|"c), Phase.ToString) = -1 Then Form1.dila(CurrentItem - 1)(8) &= IIf(Form1.dila(CurrentItem - 1)(8) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & Phase.ToString
             End If
             ' Phase ends as the hero's 1-based position in both branches. For example, with 4
             ' heroes already stored, the new one has index 4 and Phase becomes 5.
             Phase += 1
         Else
-            Dim casti As String() = AppContext.qq().qy().hrdinove(index)(2).ToString.Split("|"c)
-            Dim tgjr As String = SelectedIndex - 1 & Localizer.dk(1027656205) & (CurrentItem - 1).ToString
+            Dim casti As String() = Form1.hrdinove(index)(2).ToString.Split("|"c)
+            Dim tgjr As String = SelectedIndex - 1 & StringTable.GetString(1027656205) & (CurrentItem - 1).ToString
             ' Links are added only for an author-work pair not yet in column 2. Repeating a pair
             ' changes nothing.
             If Array.IndexOf(casti, tgjr) = -1 Then
-                AppContext.qq().qy().hrdinove(index)(2) &= Localizer.dk(1027667021) & tgjr
+                Form1.hrdinove(index)(2) &= StringTable.GetString(1027667021) & tgjr
                 If SelectedIndex - 1 > -1 Then
-                    If Array.IndexOf(AppContext.qq().qy().hrdinove(index)(5).ToString.Split("|"c), (SelectedIndex - 1).ToString) = -1 Then AppContext.qq().qy().hrdinove(index)(5) &= IIf(AppContext.qq().qy().hrdinove(index)(5) <> String.Empty, Localizer.dk(1027667021), String.Empty) & (SelectedIndex - 1).ToString
-                    If Array.IndexOf(AppContext.qq().qy().autori(SelectedIndex - 1)(11).ToString.Split("|"c), index.ToString) = -1 Then AppContext.qq().qy().autori(SelectedIndex - 1)(11) &= IIf(AppContext.qq().qy().autori(SelectedIndex - 1)(11) <> String.Empty, Localizer.dk(1027667021), String.Empty) & index.ToString
+                    If Array.IndexOf(Form1.hrdinove(index)(5).ToString.Split("|"c), (SelectedIndex - 1).ToString) = -1 Then Form1.hrdinove(index)(5) &= IIf(Form1.hrdinove(index)(5) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & (SelectedIndex - 1).ToString
+                    If Array.IndexOf(Form1.autori(SelectedIndex - 1)(11).ToString.Split("|"c), index.ToString) = -1 Then Form1.autori(SelectedIndex - 1)(11) &= IIf(Form1.autori(SelectedIndex - 1)(11) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & index.ToString
                 End If
                 If CurrentItem - 1 > -1 Then
-                    If Array.IndexOf(AppContext.qq().qy().hrdinove(index)(6).ToString.Split("|"c), (CurrentItem - 1).ToString) = -1 Then AppContext.qq().qy().hrdinove(index)(6) &= IIf(AppContext.qq().qy().hrdinove(index)(6) <> String.Empty, Localizer.dk(1027667021), String.Empty) & (CurrentItem - 1).ToString
-                    If Array.IndexOf(AppContext.qq().qy().dila(CurrentItem - 1)(8).ToString.Split("|"c), index.ToString) = -1 Then AppContext.qq().qy().dila(CurrentItem - 1)(8) &= IIf(AppContext.qq().qy().dila(CurrentItem - 1)(8) <> String.Empty, Localizer.dk(1027667021), String.Empty) & index.ToString
+                    If Array.IndexOf(Form1.hrdinove(index)(6).ToString.Split("|"c), (CurrentItem - 1).ToString) = -1 Then Form1.hrdinove(index)(6) &= IIf(Form1.hrdinove(index)(6) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & (CurrentItem - 1).ToString
+                    If Array.IndexOf(Form1.dila(CurrentItem - 1)(8).ToString.Split("|"c), index.ToString) = -1 Then Form1.dila(CurrentItem - 1)(8) &= IIf(Form1.dila(CurrentItem - 1)(8) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & index.ToString
                 End If
             End If
             Phase = index + 1
@@ -101,44 +101,44 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     Public Sub RegisterArt(ByVal nazev As String)
-        AppContext.qq().qy().umeni.Add(New String() {nazev, Level})
+        Form1.umeni.Add(New String() {nazev, Level})
         ' Names are not checked for duplicates, so ItemCount counts calls.
         ItemCount += 1S
-        Pending.Add(New String() {Localizer.dk(1027655877), (AppContext.qq().qy().umeni.Count - 1).ToString})
+        Pending.Add(New String() {StringTable.GetString(1027655877), (Form1.umeni.Count - 1).ToString})
     End Sub
 
     ''' <summary>
     ''' Přidá dílo, nebo najde znovu stejné dílo téhož autora, a udělá ho aktuálním (CurrentItem)
     ''' </summary>
     Public Sub AddEntry(ByVal nazev As String, ByVal kategorie As Category2, ByVal tazane As Boolean, ByVal autora As Boolean, ByVal varianta As [Variant], ByVal souvisejici As String, ByVal extra As String)
-        Dim f As Form1 = AppContext.qq().qy()
+        Dim f As Form1 = Form1
         ' Dílo patří aktuálnímu autorovi, jen když se o to žádá a nějaký autor je vybrán.
         Dim autor As Short = If(autora AndAlso SelectedIndex > 0, SelectedIndex - 1S, -1S)
         ' arr_aut_dila drží "název|autor" ve stejném pořadí jako dila: stejný název téhož autora
         ' (nebo stejný název bez autora) je totéž dílo.
-        Dim index As Short = FindIndex(nazev & Localizer.dk(1027667021) & autor, f.arr_aut_dila.ToArray)
+        Dim index As Short = FindIndex(nazev & StringTable.GetString(1027667021) & autor, f.arr_aut_dila.ToArray)
         If index = -1 Then
             index = f.dila.Count
             f.dila.Add(New String() {ControlStyler.MakeKey(nazev), nazev, String.Empty, String.Empty, tazane, Level, autor, String.Empty, String.Empty})
             f.arr_dila.Add(nazev)
-            f.arr_aut_dila.Add(nazev & Localizer.dk(1027667021) & autor)
+            f.arr_aut_dila.Add(nazev & StringTable.GetString(1027667021) & autor)
             If autor > -1 Then
                 f.autori(autor)(8) = CInt(f.autori(autor)(8)) + 1
-                f.autori(autor)(9) &= Localizer.dk(1027667021) & index
+                f.autori(autor)(9) &= StringTable.GetString(1027667021) & index
             End If
             f.pocet_vseho_dobe(Level)(1) = CInt(f.pocet_vseho_dobe(Level)(1)) + 1
             If Not tazane Then f.pocet_netazanych_del += 1S
         End If
         CurrentItem = index + 1S
-        Pending.Add(New String() {Localizer.dk(1027655731), index.ToString})
+        Pending.Add(New String() {StringTable.GetString(1027655731), index.ToString})
         ' Související dílo se propojí oběma směry (i u autorů, aby nebylo mezi špatnými odpověďmi),
         ' jen když už je zapsané.
         Dim druhe As Short = If(souvisejici Is Nothing, -1S, FindIndex(souvisejici, f.arr_dila.ToArray))
         If druhe > -1 AndAlso druhe <> index Then
             For Each dvojice As Short() In New Short()() {New Short() {index, druhe}, New Short() {druhe, index}}
-                If Array.IndexOf(f.dila(dvojice(0))(7).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.dila(dvojice(0))(7) &= Localizer.dk(1027667021) & dvojice(1)
+                If Array.IndexOf(f.dila(dvojice(0))(7).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.dila(dvojice(0))(7) &= StringTable.GetString(1027667021) & dvojice(1)
                 autor = f.dila(dvojice(0))(6)
-                If autor > -1 AndAlso Array.IndexOf(f.autori(autor)(10).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.autori(autor)(10) &= Localizer.dk(1027667021) & dvojice(1)
+                If autor > -1 AndAlso Array.IndexOf(f.autori(autor)(10).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.autori(autor)(10) &= StringTable.GetString(1027667021) & dvojice(1)
             Next
         End If
     End Sub
@@ -148,9 +148,9 @@ Partial Public NotInheritable Class MenuBuilder
     ''' z kontextu: aktuální autor, jinak to, co bylo daného druhu zapsáno od minulé otázky či autora.
     ''' </summary>
     Public Sub AddQuestion(ByVal text As String, ByVal druh As ChoiceKind, ByVal zKontextu As Boolean, ByVal odpovedi As String(), ByVal vsechny As Boolean)
-        Dim f As Form1 = AppContext.qq().qy()
+        Dim f As Form1 = Form1
         ' Druhy odpovědí, jak je rozlišuje PrepareQuiz: autoři, díla, místa, místa v ČR, umění.
-        Dim typy As String() = {Localizer.dk(1027656644), Localizer.dk(1027655731), Localizer.dk(1027655769), Localizer.dk(1027656668), Localizer.dk(1027655877)}
+        Dim typy As String() = {StringTable.GetString(1027656644), StringTable.GetString(1027655731), StringTable.GetString(1027655769), StringTable.GetString(1027656668), StringTable.GetString(1027655877)}
         Dim ids As New ArrayList
         If zKontextu Then
             If druh = ChoiceKind.Basic Then
@@ -169,7 +169,7 @@ Partial Public NotInheritable Class MenuBuilder
         End If
         Pending.Clear()
         ' Otázka bez jediné platné odpovědi se nepřidá.
-        If ids.Count > 0 Then f.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, Localizer.dk(1027667021)), Level, vsechny})
+        If ids.Count > 0 Then f.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, StringTable.GetString(1027667021)), Level, vsechny})
     End Sub
 
     ''' <summary>
@@ -193,7 +193,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     Public Sub RegisterRiddle(ByVal text As String)
-        AppContext.qq().qy().hadanky.Add(New String() {text, SelectedIndex - 1, Level})
+        Form1.hadanky.Add(New String() {text, SelectedIndex - 1, Level})
     End Sub
 
     ''' <summary>

@@ -23,7 +23,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry("Antigona", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Kreón", "Kreón, bratr královny Iokasty", True, True)
         RegisterHero("Haimón", "Haimón, Kreontův syn a Antigonin snoubenec", True, True)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Élektra", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
@@ -33,14 +33,14 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero("Turnus", "Turnus, král Rutulů", True, True)
         AddQuestion("Který epos líčí cestu Trójanů z dobyté Tróje do Itálie?", ChoiceKind.Group, True, Nothing, True)
         AddEntry("Bukolika", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Georgika", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
         RegisterAuthor("Ovidius", "Publius Ovidius Naso", Category.Poetry, Gender.Male, String.Empty, True)
         AddEntry("Proměny", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Umění milovat", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Žalozpěvy", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
@@ -54,11 +54,11 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor("Christine de Pizan", "Christine de Pizan", Category.Prose, Gender.zena, String.Empty, True)
         AddEntry("Kniha o Městě dam", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Kniha tří ctností", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Píseň o Johance z Arku", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor("Aischylos", "Aischylos", Category.Drama, Gender.Male, String.Empty, True)
             AddEntry("Oresteia", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
             AddEntry("Peršané", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -85,7 +85,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero("Romeo", "Romeo z rodu Montekových", True, True)
         AddEntry("Macbeth", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Lady Macbeth", "Lady Macbeth, manželka skotského vojevůdce Macbetha", True, True)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Othello", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
@@ -101,7 +101,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero("Harpagon", "Harpagon, lakomý boháč", True, True)
         AddEntry("Tartuffe", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Tartuffe", "Tartuffe, pokrytecký svatoušek", True, True)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Misantrop", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
@@ -119,7 +119,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor("Madame de La Fayette", "Marie-Madeleine de La Fayette", Category.Prose, Gender.zena, String.Empty, True)
         AddEntry("Kněžna de Clèves", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Kněžna de Montpensier", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Zayde", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
             RegisterAuthor("Pierre Corneille", "Pierre Corneille", Category.Drama, Gender.Male, String.Empty, True)
@@ -150,7 +150,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero("Vilém", "Vilém, vůdce loupežníků", True, True)
         AddEntry("Cikáni", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor("George Gordon Byron", "George Gordon Byron", Category.Poetry, Gender.Male, String.Empty, True)
             AddEntry("Childe Haroldova pouť", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
@@ -170,7 +170,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero("Barunka", "Barunka, babiččina vnučka", True, True)
         AddEntry("Divá Bára", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor("Lev Nikolajevič Tolstoj", "Lev Nikolajevič Tolstoj", Category.Prose, Gender.Male, String.Empty, True)
             AddEntry("Vojna a mír", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
             AddEntry("Anna Karenina", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -186,7 +186,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry("Proces", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Josef K.", "Josef K., bankovní prokurista zatčený bez udání důvodu", True, True)
         AddEntry("Zámek", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Proměna", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
@@ -204,7 +204,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor("Karel Čapek", "Karel Čapek", Category.Prose, Gender.Male, String.Empty, True)
         AddEntry("R.U.R.", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Válka s mloky", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
-        If AppContext.qq().qy().SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Bílá nemoc", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 

@@ -314,7 +314,7 @@ Partial Class OptionsForm
         Me.FiguresCheck.Size = New System.Drawing.Size(63, 17)
         Me.FiguresCheck.TabIndex = 11
         Me.FiguresCheck.Tag = "Movie-a <- divorces-whose"
-        Me.FiguresCheck.Text = StringTable.dk(1027638269)
+        Me.FiguresCheck.Text = StringTable.GetString(1027638269)
         Me.FiguresCheck.UseVisualStyleBackColor = True
         '
         'QuestionsCheck
@@ -325,7 +325,7 @@ Partial Class OptionsForm
         Me.QuestionsCheck.Name = "chkOtazky"
         Me.QuestionsCheck.Size = New System.Drawing.Size(108, 17)
         Me.QuestionsCheck.TabIndex = 10
-        Me.QuestionsCheck.Tag = StringTable.dk(1027667029)
+        Me.QuestionsCheck.Tag = StringTable.GetString(1027667029)
         Me.QuestionsCheck.Text = "questions theme:"
         Me.QuestionsCheck.UseVisualStyleBackColor = True
         '

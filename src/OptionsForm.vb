@@ -18,14 +18,14 @@ Public Class OptionsForm
 
         BackgroundImage = image
 
-        DifficultyCombo.Items.Add(StringTable.dk(1027637637))
-        DifficultyCombo.Items.Add(StringTable.dk(1027637654))
+        DifficultyCombo.Items.Add(StringTable.GetString(1027637637))
+        DifficultyCombo.Items.Add(StringTable.GetString(1027637654))
         ' The stored index must be 0 or 1 because only two items exist.
         DifficultyCombo.SelectedIndex = Form1.SET_OBTIZNOST
 
-        AppearanceCombo.Items.Add(StringTable.dk(1027637741))
-        AppearanceCombo.Items.Add(StringTable.dk(1027668040))
-        AppearanceCombo.Items.Add(StringTable.dk(1027668052))
+        AppearanceCombo.Items.Add(StringTable.GetString(1027637741))
+        AppearanceCombo.Items.Add(StringTable.GetString(1027668040))
+        AppearanceCombo.Items.Add(StringTable.GetString(1027668052))
         ' The stored index must be 0 to 2 because only three items exist.
         AppearanceCombo.SelectedIndex = Form1.SET_VZHLED
         MoreAnswersCheck.Checked = Form1.SET_VICE_ODPOVEDI
@@ -76,8 +76,8 @@ Public Class OptionsForm
         SecondsUpDown.Value = sec
 
         ClearResultsButton.ForeColor = Color.Black
-        ControlStyler.cc(OkButton, ControlStyler.ControlStyle.Normal)
-        ControlStyler.cc(ClearResultsButton, ControlStyler.ControlStyle.Normal)
+        ControlStyler.ApplyStyle(OkButton, ControlStyler.ControlStyle.Normal)
+        ControlStyler.ApplyStyle(ClearResultsButton, ControlStyler.ControlStyle.Normal)
         TimeAuthorCheck.Checked = Form1.SET_A_DOBY
         TimeWorkCheck.Checked = Form1.SET_D_DOBY
     End Sub
@@ -119,35 +119,35 @@ Public Class OptionsForm
         Form1.SET_VYSLEDKY_UKLADAT = SaveResultsCheck.Checked
         Form1.SET_VYSLEDKY_ZOBRAZIT = ShowResultsCheck.Checked
 
-        Form1.reg.SetValue(Localizer.dk(1027667764), CInt(Form1.SET_OBTIZNOST))
+        Form1.reg.SetValue(StringTable.GetString(1027667764), CInt(Form1.SET_OBTIZNOST))
 
-        Form1.reg.SetValue(Localizer.dk(1027667723), Form1.SET_VICE_ODPOVEDI)
-        Form1.reg.SetValue(Localizer.dk(1027667737), Form1.SET_TYP_AD)
-        Form1.reg.SetValue(Localizer.dk(1027667808), Form1.SET_TYP_DA)
-        Form1.reg.SetValue(Localizer.dk(1027667823), Form1.SET_TYP_OT)
-        Form1.reg.SetValue(Localizer.dk(1027667830), Form1.SET_TYP_HR)
+        Form1.reg.SetValue(StringTable.GetString(1027667723), Form1.SET_VICE_ODPOVEDI)
+        Form1.reg.SetValue(StringTable.GetString(1027667737), Form1.SET_TYP_AD)
+        Form1.reg.SetValue(StringTable.GetString(1027667808), Form1.SET_TYP_DA)
+        Form1.reg.SetValue(StringTable.GetString(1027667823), Form1.SET_TYP_OT)
+        Form1.reg.SetValue(StringTable.GetString(1027667830), Form1.SET_TYP_HR)
 
         Form1.SET_VZHLED = AppearanceCombo.SelectedIndex
 
-        Form1.reg.SetValue(Localizer.dk(1027667837), Form1.SET_NA_CAS)
-        Form1.reg.SetValue(Localizer.dk(1027667785), Form1.SET_POCET_ODPOVEDI_MIN)
-        Form1.reg.SetValue(Localizer.dk(1027667801), Form1.SET_POCET_ODPOVEDI_MAX)
-        Form1.reg.SetValue(Localizer.dk(1027667881), Form1.SET_POCET_OTAZEK)
+        Form1.reg.SetValue(StringTable.GetString(1027667837), Form1.SET_NA_CAS)
+        Form1.reg.SetValue(StringTable.GetString(1027667785), Form1.SET_POCET_ODPOVEDI_MIN)
+        Form1.reg.SetValue(StringTable.GetString(1027667801), Form1.SET_POCET_ODPOVEDI_MAX)
+        Form1.reg.SetValue(StringTable.GetString(1027667881), Form1.SET_POCET_OTAZEK)
 
-        Form1.reg.SetValue(Localizer.dk(1027667903), Form1.SET_JED_OTAZKY_AUT)
-        Form1.reg.SetValue(Localizer.dk(1027667854), Form1.SET_JED_OTAZKY_DIL)
+        Form1.reg.SetValue(StringTable.GetString(1027667903), Form1.SET_JED_OTAZKY_AUT)
+        Form1.reg.SetValue(StringTable.GetString(1027667854), Form1.SET_JED_OTAZKY_DIL)
 
-        Form1.reg.SetValue(Localizer.dk(1027667870), Form1.casMAX)
+        Form1.reg.SetValue(StringTable.GetString(1027667870), Form1.casMAX)
 
-        Form1.reg.SetValue(Localizer.dk(1027667947), Form1.SET_A_DOBY)
-        Form1.reg.SetValue(Localizer.dk(1027667967), Form1.SET_D_DOBY)
+        Form1.reg.SetValue(StringTable.GetString(1027667947), Form1.SET_A_DOBY)
+        Form1.reg.SetValue(StringTable.GetString(1027667967), Form1.SET_D_DOBY)
 
-        Form1.reg.SetValue(Localizer.dk(1027667916), Form1.SET_VYSLEDKY_UKLADAT)
-        Form1.reg.SetValue(Localizer.dk(1027666979), Form1.SET_VYSLEDKY_ZOBRAZIT)
+        Form1.reg.SetValue(StringTable.GetString(1027667916), Form1.SET_VYSLEDKY_UKLADAT)
+        Form1.reg.SetValue(StringTable.GetString(1027666979), Form1.SET_VYSLEDKY_ZOBRAZIT)
 
-        Form1.reg.SetValue(Localizer.dk(1027666948), Form1.SET_VZHLED)
+        Form1.reg.SetValue(StringTable.GetString(1027666948), Form1.SET_VZHLED)
         ' No control here edits this value. It is saved as it already is.
-        Form1.reg.SetValue(Localizer.dk(1027666994), Form1.SET_VYSLEDKY_UKLADAT_NA_NET)
+        Form1.reg.SetValue(StringTable.GetString(1027666994), Form1.SET_VYSLEDKY_UKLADAT_NA_NET)
 
         Form1.nacteni_doby()
         Form1.menu_bled(True)
@@ -174,7 +174,7 @@ Public Class OptionsForm
     End Sub
 
     Private Sub ClearResultsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearResultsButton.Click
-        Dim path As String = Helpers.bk(Application.UserAppDataPath) & StringTable.dk(1027668436)
+        Dim path As String = ErrorLog.AppendSeparator(Application.UserAppDataPath) & StringTable.GetString(1027668436)
         If IO.File.Exists(path) Then IO.File.Delete(path)
         ' The array keeps one slot, and a count of 0 marks it empty.
         ReDim Form1.vysledky_pole(0)

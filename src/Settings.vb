@@ -24,7 +24,7 @@ Public NotInheritable Class Settings
     ''' </summary>
     Public Shared ReadOnly Property InstallId As Integer
         Get
-            Dim key As RegistryKey = AppContext.qq().qy().reg
+            Dim key As RegistryKey = Form1.reg
             Dim id As Integer = CInt(key.GetValue("InstallId", 0))
             If id = 0 Then
                 id = New Random().Next(100000000, Integer.MaxValue)
@@ -40,7 +40,7 @@ Public NotInheritable Class Settings
     ''' </summary>
     Public Shared ReadOnly Property ResultsServer As String
         Get
-            Return CStr(AppContext.qq().qy().reg.GetValue("ResultsServer", "http://127.0.0.1:8731/"))
+            Return CStr(Form1.reg.GetValue("ResultsServer", "http://127.0.0.1:8731/"))
         End Get
     End Property
 

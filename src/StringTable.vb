@@ -5,7 +5,7 @@
 ''' </summary>
 Public NotInheritable Class StringTable
 
-    Public Shared Function dk(ByVal id As Integer) As String
+    Public Shared Function GetString(ByVal id As Integer) As String
         Select Case id
             Case 1027667021 : Return "|"
             Case 1027654993 : Return Environment.NewLine
@@ -14,29 +14,6 @@ Public NotInheritable Class StringTable
             Case 1027666971 : Return "Add"
             Case Else : Return CStr(id)
         End Select
-    End Function
-
-    Public Shared Function GetString(ByVal id As Integer) As String
-        Return dk(id)
-    End Function
-
-End Class
-
-''' <summary>
-''' The same lookup as StringTable under the names the other files use.
-''' </summary>
-Public NotInheritable Class Localizer
-
-    Public Shared Function dk(ByVal id As Integer) As String
-        Return StringTable.dk(id)
-    End Function
-
-    Public Shared Function GetString(ByVal id As Integer) As String
-        Return StringTable.dk(id)
-    End Function
-
-    Public Shared Function GetText(ByVal id As Integer) As String
-        Return StringTable.dk(id)
     End Function
 
 End Class

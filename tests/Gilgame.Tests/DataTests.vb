@@ -39,9 +39,9 @@ Public Class DataTests
             Assert.All(works, Sub(work) Assert.Equal(author, CInt(form.dila(work)(6))))
         Next
         Dim sizes As New Dictionary(Of String, Integer) From {
-            {StringTable.dk(1027656644), form.autori.Count}, {StringTable.dk(1027655731), form.dila.Count},
-            {StringTable.dk(1027655769), form.mista.Count}, {StringTable.dk(1027656668), form.mistaCZ.Count},
-            {StringTable.dk(1027655877), form.umeni.Count}}
+            {StringTable.GetString(1027656644), form.autori.Count}, {StringTable.GetString(1027655731), form.dila.Count},
+            {StringTable.GetString(1027655769), form.mista.Count}, {StringTable.GetString(1027656668), form.mistaCZ.Count},
+            {StringTable.GetString(1027655877), form.umeni.Count}}
         For Each question As String() In form.otazky
             Assert.True(sizes.ContainsKey(question(1)), question(2))
             Assert.NotEmpty(Ids(question(3)))
@@ -69,16 +69,16 @@ Public Class DataTests
                    AssertConsistent(form)
                    For run As Integer = 1 To 5
                        For Each question As String() In Ui.Questions(form)
-                           kinds.Add(If(question(0).StartsWith(StringTable.dk(1027655856)), StringTable.dk(1027655856), question(0)))
+                           kinds.Add(If(question(0).StartsWith(StringTable.GetString(1027655856)), StringTable.GetString(1027655856), question(0)))
                            Dim offered As String() = question(2).Split("|"c)
                            Assert.All(question(3).Split("|"c).Where(Function(text) text <> String.Empty), Sub(text) Assert.Contains(text, offered))
                        Next
                        form.OtherQuestionsButton.PerformClick()
                    Next
-                   Assert.Contains(StringTable.dk(1027667808), kinds)
-                   Assert.Contains(StringTable.dk(1027667737), kinds)
-                   Assert.Contains(StringTable.dk(1027655856), kinds)
-                   Assert.True(kinds.Overlaps({StringTable.dk(1027667122), StringTable.dk(1027667115), StringTable.dk(1027667129), StringTable.dk(1027667072)}))
+                   Assert.Contains(StringTable.GetString(1027667808), kinds)
+                   Assert.Contains(StringTable.GetString(1027667737), kinds)
+                   Assert.Contains(StringTable.GetString(1027655856), kinds)
+                   Assert.True(kinds.Overlaps({StringTable.GetString(1027667122), StringTable.GetString(1027667115), StringTable.GetString(1027667129), StringTable.GetString(1027667072)}))
                End Sub)
     End Sub
 
@@ -200,7 +200,7 @@ Public Class DataTests
                    loader.RegisterRiddle("Proměny jsou mé.")
                    Ui.AnswerMessage(New List(Of String))
                    Dim questions As List(Of String()) = Rebuild(form, 1, 3, False, False, True)
-                   Assert.Equal({StringTable.dk(1027667137), "Proměny jsou mé.", "Ovidius"}, questions.Single().Take(4).Where(Function(column, index) index <> 2))
+                   Assert.Equal({StringTable.GetString(1027667137), "Proměny jsou mé.", "Ovidius"}, questions.Single().Take(4).Where(Function(column, index) index <> 2))
                    Assert.Contains("Ovidius", questions.Single()(2).Split("|"c))
                End Sub)
     End Sub

@@ -13,8 +13,8 @@ Public Class MenuTests
                    form.AboutOkButton.PerformClick()
                    Assert.False(form.TopicsCheckList.Visible)
                    Assert.True(Ui.MenuButton(form, 1).Enabled)
-                   Assert.Equal(StringTable.dk(1027653960), form.arr_temata(0, 1))
-                   Assert.Equal(StringTable.dk(1027653912), form.arr_temata(1, 1))
+                   Assert.Equal(StringTable.GetString(1027653960), form.arr_temata(0, 1))
+                   Assert.Equal(StringTable.GetString(1027653912), form.arr_temata(1, 1))
                End Sub)
     End Sub
 
@@ -30,9 +30,9 @@ Public Class MenuTests
                    Ui.AnswerMessage(messages)
                    form.SelectAllTopicsButton.PerformClick()
                    Assert.Equal({0, 1}, form.TopicsCheckList.CheckedIndices.Cast(Of Integer)())
-                   Assert.Equal({StringTable.dk(1027668402), StringTable.dk(1027668402)}, messages)
+                   Assert.Equal({StringTable.GetString(1027668402), StringTable.GetString(1027668402)}, messages)
                    form.AboutOkButton.PerformClick()
-                   Assert.Equal(StringTable.dk(1027653912), form.arr_temata(2, 1))
+                   Assert.Equal(StringTable.GetString(1027653912), form.arr_temata(2, 1))
                End Sub)
     End Sub
 
@@ -61,7 +61,7 @@ Public Class MenuTests
                    Assert.Equal(Form1.Difficulty.pokrocila, form.SET_OBTIZNOST)
                    Assert.Equal(CByte(2), form.SET_VZHLED)
                    Assert.Equal(Form1.denni_doba.Night, Ui.Field(form, "_doba"))
-                   Assert.Equal(CType(Images.da(), Bitmap).GetPixel(2, 300), CType(form.BackgroundImage, Bitmap).GetPixel(2, 300))
+                   Assert.Equal(CType(Images.NightBackground, Bitmap).GetPixel(2, 300), CType(form.BackgroundImage, Bitmap).GetPixel(2, 300))
                End Sub, keepStored:=True)
     End Sub
 
@@ -84,7 +84,7 @@ Public Class MenuTests
                    Dim asked As New List(Of String)
                    Ui.AnswerMessage(asked, first:=False)
                    Ui.MenuButton(form, 5).PerformClick()
-                   Assert.Equal({StringTable.dk(1027667695)}, asked)
+                   Assert.Equal({StringTable.GetString(1027667695)}, asked)
                    Assert.True(form.Visible)
                    Ui.AnswerMessage(asked)
                    Ui.MenuButton(form, 5).PerformClick()

@@ -12,8 +12,8 @@ Public Class ResultsTests
     ''' </summary>
     Private Shared Sub GiveName(ByVal name As String, ByVal seen As List(Of String), ByVal send As Boolean)
         Ui.Answer(Of InputDialog)(Sub(dialog)
-                                      dialog.GetInputTextBox().Text = name
-                                      dialog.GetOkButton().PerformClick()
+                                      dialog.txt.Text = name
+                                      dialog.btnOk.PerformClick()
                                       Ui.AnswerMessage(seen, first:=send)
                                   End Sub)
     End Sub
@@ -26,12 +26,12 @@ Public Class ResultsTests
                    Ui.StartTest(form, 1, save:=True)
                    Ui.Answer(Of InputDialog)(Sub(dialog)
                                                  Ui.AnswerMessage(seen)
-                                                 dialog.GetInputTextBox().Text = String.Empty
-                                                 dialog.GetOkButton().PerformClick()
+                                                 dialog.txt.Text = String.Empty
+                                                 dialog.btnOk.PerformClick()
                                                  Assert.True(dialog.Visible)
-                                                 dialog.GetInputTextBox().Text = "Eva"
+                                                 dialog.txt.Text = "Eva"
                                                  Ui.AnswerMessage(seen, first:=False)
-                                                 dialog.GetOkButton().PerformClick()
+                                                 dialog.btnOk.PerformClick()
                                              End Sub)
                    form.NextButton.PerformClick()
                    Assert.Equal({StringTable.GetString(1027639168), StringTable.GetString(1027668857)}, seen)
@@ -52,7 +52,7 @@ Public Class ResultsTests
         Ui.Run(Sub(form)
                    Assert.Equal(2S, form.vysledky_pole_num)
                    Assert.Equal("ok", form.vysledky_pole(0)(0))
-                   Assert.Equal(New String("n"c, 30) & StringTable.dk(1027667246), form.vysledky_pole(1)(0))
+                   Assert.Equal(New String("n"c, 30) & StringTable.GetString(1027667246), form.vysledky_pole(1)(0))
                End Sub, prepare:=Sub() File.WriteAllLines(Ui.ResultsFile, {"ok|10|5|50", "bad|10|5", String.Empty, "x|1|2|3|4", New String("n"c, 40) & "|10|5|50"}))
     End Sub
 
@@ -113,7 +113,7 @@ Public Class ResultsTests
                                                  dialog.OkButton.PerformClick()
                                              End Sub)
                    Ui.MenuButton(form, 3).PerformClick()
-                   Assert.Equal(7, form.reg.GetValue(Localizer.dk(1027667881)))
+                   Assert.Equal(7, form.reg.GetValue(StringTable.GetString(1027667881)))
                End Sub, prepare:=Sub() PointAt(port))
         installId = id
         Return seen

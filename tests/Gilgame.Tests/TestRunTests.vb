@@ -116,7 +116,7 @@ Public Class TestRunTests
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 3)
                    Ui.Raise(form.CasPicture, "OnMouseMove", Ui.Click())
-                   Assert.Equal(StringTable.dk(1027668475), Ui.Field(Ui.Field(form, "_banner"), "PlayerName"))
+                   Assert.Equal(StringTable.GetString(1027668475), Ui.Field(Ui.Field(form, "_banner"), "PlayerName"))
                    Ui.Raise(form.CasPicture, "OnMouseClick", Ui.Click())
                    Assert.All(Ui.AnswerBoxes(form), Sub(box) Assert.False(box.Visible))
                    Assert.False(form.NextButton.Enabled)
@@ -129,7 +129,7 @@ Public Class TestRunTests
                    Ui.Raise(form.CasPicture, "OnMouseLeave", EventArgs.Empty)
                    Ui.Tick(form)
                    Assert.Equal(left - 1, form.TimeRemaining)
-                   Assert.NotEqual(StringTable.dk(1027668475), Ui.Field(Ui.Field(form, "_banner"), "PlayerName"))
+                   Assert.NotEqual(StringTable.GetString(1027668475), Ui.Field(Ui.Field(form, "_banner"), "PlayerName"))
                End Sub)
     End Sub
 

@@ -13,7 +13,7 @@ Friend Module Ui
 
     Public ReadOnly Property ResultsFile As String
         Get
-            Return ErrorLog.AppendSeparator(Application.UserAppDataPath) & StringTable.dk(1027668436)
+            Return ErrorLog.AppendSeparator(Application.UserAppDataPath) & StringTable.GetString(1027668436)
         End Get
     End Property
 
@@ -28,16 +28,16 @@ Friend Module Ui
                         IO.File.Delete(ResultsFile)
                     End If
                     If prepare IsNot Nothing Then prepare()
-                    form = AppContext.Current.MainForm()
+                    form = Global.Gilgameš.My.MyProject.Forms.Form1
                     form.Show()
                     Application.DoEvents()
                     body(form)
                 Catch ex As Exception
                     failure = ex
                 Finally
-                    ErrorLog.bj = True
+                    ErrorLog.SkipCloseConfirmation = True
                     If form IsNot Nothing Then form.Close()
-                    ErrorLog.bj = False
+                    ErrorLog.SkipCloseConfirmation = False
                 End Try
             End Sub)
         worker.SetApartmentState(ApartmentState.STA)
@@ -80,7 +80,7 @@ Friend Module Ui
     End Sub
 
     Public Function MenuButton(ByVal form As Form1, ByVal number As Integer) As Button
-        Return CType(form.Controls(StringTable.dk(1027664370) & number), Button)
+        Return CType(form.Controls(StringTable.GetString(1027664370) & number), Button)
     End Function
 
     Public Function Field(ByVal owner As Object, ByVal name As String) As Object
