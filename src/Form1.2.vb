@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' Hides every control on the form, menu and navigation buttons included. Callers must re-show
     ''' whatever the new screen needs.
     ''' </summary>
-    Private Sub ShowScreen(ByVal screen As obrazovky)
+    Private Sub EnterScreen(ByVal screen As obrazovky)
         Dim i As Short
         For i = 0 To CShort(Me.Controls.Count - 1)
             Me.Controls(i).Visible = False
@@ -21,7 +21,7 @@ Partial Public Class Form1
         Try
             Select Case screen
                 Case obrazovky.hlavni_menu
-                    ShowScreen(screen)
+                    EnterScreen(screen)
                     SecondTimer.Enabled = False
                     TimeRemaining = casMAX
                     Me.Invalidate()
@@ -31,7 +31,7 @@ Partial Public Class Form1
                     For i = 1 To 5
                         btn = New Button
                         ' IndexOfKey returns -1 only on the first visit. After that the buttons
-                        ' are reused, and they must be made visible again because ShowScreen hid
+                        ' are reused, and they must be made visible again because EnterScreen hid
                         ' every control.
                         If Me.Controls.IndexOfKey(StringTable.GetString(1027664370) & CStr(i)) = -1 Then
                             Select Case i
@@ -65,7 +65,7 @@ Partial Public Class Form1
                             ' button, i = 1 gives 1 * 75 + 150 = 225 and i = 5 gives 525.
                             btn.Top = i * (btn.Height * 2 + 15) + 150
                             btn.Visible = True
-                            AddHandler btn.Click, AddressOf MenuButtonClick
+                            AddHandler btn.Click, AddressOf MainMenuButtonClick
                             AddHandler btn.MouseMove, AddressOf HighlightButton
                             AddHandler btn.MouseLeave, AddressOf UnhighlightButton
                             Me.Controls.Add(btn)
@@ -85,8 +85,8 @@ Partial Public Class Form1
                     ' thread.
                     Application.DoEvents()
                     mazani_policek(True)
-                    _isBusy = False
-                    _anyRun = False
+                    _isReviewMode = False
+                    _anyTopicLoaded = False
                     For topic = 0 To CShort(arr_temata.GetUpperBound(0))
                         ' Unless Settings.bx is set, only topics 0 and 1 are considered.
                         If topic >= 2 And Not Settings.bx Then
@@ -100,7 +100,7 @@ Partial Public Class Form1
                             Try
                                 ' Each case number must equal the topic's row in arr_temata. A
                                 ' topic index above 26 matches no case and loads nothing, yet
-                                ' still sets _anyRun.
+                                ' still sets _anyTopicLoaded.
                                 Select Case topic
                                     Case 0
                                         _dataLoader.InitializeLevel(topic)
@@ -160,15 +160,15 @@ Partial Public Class Form1
                             Catch loadEx As Exception
                                 ErrorLog.Write(loadEx.ToString)
                             End Try
-                            ' An exception from a loader is logged and _anyRun is still set, so the
-                            ' test starts with whatever the other topics loaded.
-                            _anyRun = True
+                            ' An exception from a loader is logged and _anyTopicLoaded is still set,
+                            ' so the test starts with whatever the other topics loaded.
+                            _anyTopicLoaded = True
                         End If
                     Next
                     ' With no marked topic the screen stays as it is and no test starts. The menu
                     ' buttons are re-enabled either way.
-                    If _anyRun Then
-                        ShowScreen(screen)
+                    If _anyTopicLoaded Then
+                        EnterScreen(screen)
                         StartTest()
                     End If
                     menu_bled(True)
@@ -194,7 +194,7 @@ Partial Public Class Form1
     ''' The five menu buttons: a test, the topics and about subscreens inside _frameBounds, the
     ''' options dialog, and closing the program (ConfirmClose asks first).
     ''' </summary>
-    Private Sub MenuButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MainMenuButtonClick(ByVal sender As Object, ByVal e As EventArgs)
         Dim choice As menu_tlacitka = CType(CType(sender, Button).Tag, menu_tlacitka)
         If choice = menu_tlacitka.spustit Then
             SwitchScreen(obrazovky.testy)
@@ -203,16 +203,16 @@ Partial Public Class Form1
         Else
             podobrazovka = choice
             menu_bled(False)
-            AboutOkButton.Location = New Point(_frameBounds.Right - AboutOkButton.Width, _frameBounds.Bottom - AboutOkButton.Height)
+            SubscreenOkButton.Location = New Point(_frameBounds.Right - SubscreenOkButton.Width, _frameBounds.Bottom - SubscreenOkButton.Height)
             If choice = menu_tlacitka.temata Then
                 TopicsCheckList.SetBounds(_frameBounds.X, _frameBounds.Y, _frameBounds.Width, _frameBounds.Height - 35)
-                SelectAllTopicsButton.Location = New Point(_frameBounds.X, AboutOkButton.Top)
-                DeselectAllTopicsButton.Location = New Point(SelectAllTopicsButton.Right + 10, AboutOkButton.Top)
+                SelectAllTopicsButton.Location = New Point(_frameBounds.X, SubscreenOkButton.Top)
+                DeselectAllTopicsButton.Location = New Point(SelectAllTopicsButton.Right + 10, SubscreenOkButton.Top)
                 TopicsCheckList.Visible = True
                 SelectAllTopicsButton.Visible = True
                 DeselectAllTopicsButton.Visible = True
             End If
-            AboutOkButton.Visible = choice <> menu_tlacitka.parametry
+            SubscreenOkButton.Visible = choice <> menu_tlacitka.parametry
             Redraw()
             If choice = menu_tlacitka.parametry Then
                 Using dialog As New OptionsForm
@@ -227,16 +227,17 @@ Partial Public Class Form1
     ''' SwitchScreen(hlavni_menu), which is why OnFormLoad shows the main menu before anything else
     ''' calls this.
     ''' </summary>
-    Public Sub menu_bled(ByVal en_dis As Boolean)
+    Public Sub menu_bled(ByVal enabled As Boolean)
         Dim i As Short
         For i = 1 To 5
-            Me.Controls(StringTable.GetString(1027664370) & CStr(i)).Enabled = en_dis
+            Me.Controls(StringTable.GetString(1027664370) & CStr(i)).Enabled = enabled
         Next
         Me.Cursor = Cursors.Arrow
     End Sub
 
     Private Sub ConfirmClose(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing asks for confirmation unless ErrorLog.SkipCloseConfirmation is set. Choosing No cancels the close.
+        ' Closing asks for confirmation unless ErrorLog.SkipCloseConfirmation is set. Choosing No
+        ' cancels the close.
         If Not ErrorLog.SkipCloseConfirmation AndAlso ShowMessage(StringTable.GetString(1027667695), MessageButtons.YesNo) = DialogResult.No Then
             e.Cancel = True
         End If
@@ -247,7 +248,7 @@ Partial Public Class Form1
         If PRACUJE_SE Then
             Select Case e.KeyCode
                 Case Keys.F1
-                    ResetGame()
+                    QuitToMenu()
             End Select
         End If
     End Sub
@@ -256,12 +257,12 @@ Partial Public Class Form1
     ''' Restores the one-second timer interval before going back to the menu. The menu case then
     ''' stops the timer and refills TimeRemaining.
     ''' </summary>
-    Private Sub ResetGame()
+    Private Sub QuitToMenu()
         PRACUJE_SE = False
         SecondTimer.Interval = 1000
-        _isBusy = False
-        _answered = False
-        _currentQuestionIndex = 0
+        _isReviewMode = False
+        _isPaused = False
+        _bannerHovered = 0
         ResetScroll(False, False)
         SwitchScreen(obrazovky.hlavni_menu)
     End Sub
@@ -319,7 +320,7 @@ Partial Public Class Form1
             ' 800x600 size.
             SetClientSizeCore(800, 600)
             CenterToScreen()
-            Helpers.LoadFont(_baseFontFamily, _baseFontSize, StringTable.GetString(1027657002), Helpers.LoadMode.Base, 0)
+            Helpers.LoadFont(_baseFontFamily, _baseSizeOffset, StringTable.GetString(1027657002), Helpers.LoadMode.Base, 0)
             Helpers.LoadFont(_buttonFamily, _buttonSizeOffset, StringTable.GetString(1027655407), Helpers.LoadMode.Button, 0)
             For i = 0 To CShort(arr_temata.GetUpperBound(0))
                 ' Items are numbered from 1, and numbers below 10 get a prefix string. Index 0
@@ -328,14 +329,14 @@ Partial Public Class Form1
             Next
             CasPicture.Left = 265
             CasPicture.Top = 10
-            _banner.Points = 265
-            _banner.CorrectAnswers = 10
-            _banner.WrongAnswers = 18
-            _banner.Level = 200
+            _banner.Left = 265
+            _banner.Top = 10
+            _banner.Height = 18
+            _banner.Width = 200
             SwitchScreen(obrazovky.hlavni_menu)
             TopicsCheckList.BackColor = Color.Black
             TopicsCheckList.ForeColor = Color.White
-            ControlStyler.ApplyStyle(AboutOkButton, ControlStyle.Dialog)
+            ControlStyler.ApplyStyle(SubscreenOkButton, ControlStyle.Dialog)
             ControlStyler.ApplyStyle(SelectAllTopicsButton, ControlStyle.Dialog)
             ControlStyler.ApplyStyle(DeselectAllTopicsButton, ControlStyle.Dialog)
             ControlStyler.ApplyStyle(OtherQuestionsButton, ControlStyle.Action)
@@ -347,7 +348,7 @@ Partial Public Class Form1
             ControlStyler.ApplyStyle(PreviousButton, ControlStyle.Navigation)
             ControlStyler.ApplyStyle(NextButton, ControlStyle.Navigation)
             ResetScroll(True, True)
-            _gameState._pulseStep = 0
+            _scroll._pulseStep = 0
         Catch ex As Exception
             ErrorLog.Write(ex.ToString())
         End Try
@@ -418,7 +419,7 @@ Partial Public Class Form1
         Dim i As Short
         Try
             ResetScroll(False, False)
-            If _anyRun Then
+            If _anyTopicLoaded Then
                 ' Every loader counter is zeroed before PrepareQuiz, so each run starts from the
                 ' beginning rather than from the previous run's positions.
                 _dataLoader.SelectedIndex = 0
@@ -429,22 +430,22 @@ Partial Public Class Form1
                 _dataLoader.ItemCount = 0
                 _dataLoader.Cursor = 0
                 _dataLoader.CenturyCount = 0
-                _elapsedSeconds = 1
+                _attemptNumber = 1
                 PrepareQuiz()
                 ' ReDim with an upper bound of _questionCount - 1 gives exactly _questionCount
                 ' slots. A count of zero gives empty arrays.
                 ReDim _answers(_questionCount - 1)
-                ReDim _answerCounts(_questionCount - 1)
+                ReDim _questionCorrect(_questionCount - 1)
                 For i = 0 To CShort(_answers.Length - 1)
                     ' Unanswered questions hold String.Empty rather than Nothing.
                     _answers(i) = String.Empty
-                    _answerCounts(i) = 0
+                    _questionCorrect(i) = 0
                 Next
                 ' Navigation is shown only when questions were produced. The timer picture depends
                 ' on SET_NA_CAS alone.
-                If _answerList.Count > 0 Then
+                If _questions.Count > 0 Then
                     PRACUJE_SE = True
-                    modul_tisk_znovu()
+                    ResetClock()
                     ShowQuestion()
                     UpdateNavigation()
                     PreviousButton.Visible = True

@@ -21,7 +21,7 @@ Partial Public Class Form1
     Dim heroQuestionTypes, candidates, heroCandidates As System.Collections.ArrayList
     Try
       '=== vyprázdní seznam otázek ===
-      _answerList.Clear()
+      _questions.Clear()
       _currentQuestion = 0
       era = 0
       questionType = String.Empty
@@ -82,27 +82,27 @@ Partial Public Class Form1
         ans_vyber.Add(i.ToString)
       Next
       '=== hlavní cyklus vytváření otázek vybraným způsobem ===
-      _selectedAnswers = New System.Collections.ArrayList
+      _questionKinds = New System.Collections.ArrayList
       'doplní druhy otázek do seznamu
-      If ask_autori.Count > 0 AndAlso SET_TYP_AD And autori.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667737))
-      If ask_dila.Count > 0 AndAlso SET_TYP_DA And dila.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667808))
-      If SET_TYP_TX And texty.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667252))
+      If ask_autori.Count > 0 AndAlso SET_TYP_AD And autori.Count > 0 Then _questionKinds.Add(StringTable.GetString(1027667737))
+      If ask_dila.Count > 0 AndAlso SET_TYP_DA And dila.Count > 0 Then _questionKinds.Add(StringTable.GetString(1027667808))
+      If SET_TYP_TX And texty.Count > 0 Then _questionKinds.Add(StringTable.GetString(1027667252))
       If SET_TYP_OT Then 'vlastní otázky
-        If otazky.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667823))
-        If ask_vyber.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667144))
-        If ask_hadanky.Count > 0 Then _selectedAnswers.Add(StringTable.GetString(1027667137))
+        If otazky.Count > 0 Then _questionKinds.Add(StringTable.GetString(1027667823))
+        If ask_vyber.Count > 0 Then _questionKinds.Add(StringTable.GetString(1027667144))
+        If ask_hadanky.Count > 0 Then _questionKinds.Add(StringTable.GetString(1027667137))
       End If
-      If SET_TYP_HR AndAlso (ask_hrdinove.Count > 0 Or ask_hrdinove_s_autorem.Count > 0) And ans_hrdinove.Count > 3 Then _selectedAnswers.Add(StringTable.GetString(1027667830))
+      If SET_TYP_HR AndAlso (ask_hrdinove.Count > 0 Or ask_hrdinove_s_autorem.Count > 0) And ans_hrdinove.Count > 3 Then _questionKinds.Add(StringTable.GetString(1027667830))
       For questionNumber As Short = 0 To SET_POCET_OTAZEK - 1
         ' era is reset to -1 for each question, so a branch that never sets it stores -1.
         If era <> -1 Then era = -1
         ' When every kind has been exhausted the loop stops early, so the quiz can hold fewer than
         ' SET_POCET_OTAZEK questions.
-        If _selectedAnswers.Count <= 0 Then Exit For
+        If _questionKinds.Count <= 0 Then Exit For
         ' Math.Round(Rnd() * (n - 1)) gives an index from 0 to n - 1, but the two end indices get
         ' half the weight of the inner ones. Example: n = 3 gives 0 and 2 a chance of 1/4 each and
         ' 1 a chance of 1/2.
-        Randomize() : questionType = _selectedAnswers(Math.Round(Rnd() * (_selectedAnswers.Count - 1))) 'náhodný druh otázky
+        Randomize() : questionType = _questionKinds(Math.Round(Rnd() * (_questionKinds.Count - 1))) 'náhodný druh otázky
         Select Case questionType
           Case StringTable.GetString(1027667808)
             '=== otázky na díla ===
@@ -111,7 +111,7 @@ Partial Public Class Form1
             workIndex = ask_dila(pick) : ask_dila.Remove(workIndex.ToString)
             ' The question kind is dropped once its pool of askable items is empty, so the picker
             ' above never chooses a kind it cannot fill.
-            If ask_dila.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667808))
+            If ask_dila.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667808))
             authorAnswer = 0
             authorAnswer = dila(workIndex)(6)
             shownAnswers.Add(authorAnswer.ToString)
@@ -192,7 +192,7 @@ Partial Public Class Form1
             If SET_JED_OTAZKY_DIL Then questionText = dila(workIndex)(1) & StringTable.GetString(1027667427)
             ' Each entry is {kind, text, shown answers joined, correct answers, era}. In this kind
             ' the only correct answer is the author index.
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray(), StringTable.GetString(1027667021)), authorAnswer.ToString, era})
+            _questions.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray(), StringTable.GetString(1027667021)), authorAnswer.ToString, era})
             ' Excluded and drawn authors go back into ans_autori so the pool is whole again for
             ' the next question. Only their order inside the list changes.
             For i As Short = 0 To excludedAuthors.Count - 1
@@ -205,7 +205,7 @@ Partial Public Class Form1
             '=== otázky na autory ===
             Randomize() : pick = Math.Round(Rnd() * (ask_autori.Count - 1))
             authorIndex = ask_autori(pick) : ask_autori.RemoveAt(pick)
-            If ask_autori.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667737))
+            If ask_autori.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667737))
             excludedWorks = New System.Collections.ArrayList
             correctAnswers = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
@@ -356,7 +356,7 @@ Partial Public Class Form1
               questionText = autori(authorIndex)(1) & StringTable.GetString(1027667427)
             End If
             '=== přidání otázky do seznamu ===
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
+            _questions.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
             '=== přidání odpovědí nazpět do seznamu ===
             For i As Short = 0 To excludedWorks.Count - 1
               ans_dila.Add(excludedWorks(i))
@@ -366,7 +366,7 @@ Partial Public Class Form1
             Next
           Case StringTable.GetString(1027667830)
             '=== otázky na hrdiny ===
-            If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+            If ask_hrdinove.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667830))
             heroQuestionTypes = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
             correctAnswers = New System.Collections.ArrayList
@@ -400,7 +400,7 @@ Partial Public Class Form1
                 ' The hero is removed from both askable lists, so no other subtype can ask about
                 ' it again.
                 ask_hrdinove_s_autorem.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+                If ask_hrdinove.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667830))
                 era = hrdinove(heroIndex)(4)
                 'povolená odpověď - díla
                 ids = hrdinove(heroIndex)(6).ToString.Split("|")
@@ -508,7 +508,7 @@ Partial Public Class Form1
                 heroIndex = ask_hrdinove_s_autorem(pick)
                 ask_hrdinove_s_autorem.RemoveAt(pick)
                 ask_hrdinove.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+                If ask_hrdinove.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667830))
                 If ask_hrdinove_s_autorem.Count = 0 Then heroQuestionTypes.Remove(StringTable.GetString(1027667115))
                 era = hrdinove(heroIndex)(4)
                 'povolená odpověď - autoři
@@ -592,7 +592,7 @@ Partial Public Class Form1
                 heroIndex = ask_hrdinove_s_autorem(pick)
                 ask_hrdinove_s_autorem.RemoveAt(pick)
                 ask_hrdinove.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+                If ask_hrdinove.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667830))
                 era = hrdinove(heroIndex)(4)
                 ids = hrdinove(heroIndex)(5).ToString.Split("|")
                 candidates = New System.Collections.ArrayList
@@ -681,7 +681,7 @@ Partial Public Class Form1
                 heroIndex = ask_hrdinove(pick)
                 ask_hrdinove.RemoveAt(pick)
                 ask_hrdinove_s_autorem.Remove(heroIndex.ToString)
-                If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+                If ask_hrdinove.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667830))
                 era = hrdinove(heroIndex)(4)
                 ids = hrdinove(heroIndex)(6).ToString.Split("|")
                 candidates = New System.Collections.ArrayList
@@ -763,16 +763,16 @@ Partial Public Class Form1
                 Next
             End Select
             ' The subtype, not the general hero kind, is stored as the entry's kind.
-            _answerList.Add(New String() {heroQuestionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
+            _questions.Add(New String() {heroQuestionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
             ' This repeats the removal after all sub-branches, because each of them may have
             ' emptied ask_hrdinove.
-            If ask_hrdinove.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667830))
+            If ask_hrdinove.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667830))
           Case StringTable.GetString(1027667252)
             '=== otázky z textů ===
             Randomize() : pick = Math.Round(Rnd() * (ask_texty.Count - 1))
             textIndex = ask_texty(pick)
             ask_texty.RemoveAt(pick)
-            If ask_texty.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667252))
+            If ask_texty.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667252))
             returnedAnswers = New System.Collections.ArrayList
             shownAnswers = New System.Collections.ArrayList
             ' Int truncates, so the count runs from MIN to MAX - 1. Example: MIN 3 and MAX 5 give
@@ -838,7 +838,7 @@ Partial Public Class Form1
             If questionType = StringTable.GetString(1027667029) Then questionText = StringTable.GetString(1027669479) Else questionText = StringTable.GetString(1027669452)
             questionText &= texty(textIndex)(2) & StringTable.GetString(1027656277)
             ' Text entries carry six items. Column 4 of the text is inserted before the era.
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), textAnswer, texty(textIndex)(4), era})
+            _questions.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), textAnswer, texty(textIndex)(4), era})
             ' Answers go back to the pool the question drew from: works for the work form and
             ' authors for the author form.
             If questionType = StringTable.GetString(1027667029) Then
@@ -856,7 +856,7 @@ Partial Public Class Form1
             Randomize() : pick = Math.Round(Rnd() * (ask_hadanky.Count - 1))
             riddleIndex = ask_hadanky(pick)
             ask_hadanky.RemoveAt(pick)
-            If ask_hadanky.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667137))
+            If ask_hadanky.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667137))
             ' Column 1 of a riddle is the author index, column 2 its era and column 0 the question
             ' text itself.
             authorIndex = hadanky(riddleIndex)(1)
@@ -875,7 +875,7 @@ Partial Public Class Form1
             Next
             era = hadanky(riddleIndex)(2)
             questionText = hadanky(riddleIndex)(0)
-            _answerList.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), authorIndex, era})
+            _questions.Add(New String() {questionType, questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), authorIndex, era})
             For i As Short = 0 To returnedAnswers.Count - 1
               ans_autori.Add(returnedAnswers(i))
             Next
@@ -884,11 +884,11 @@ Partial Public Class Form1
             Randomize() : pick = Math.Round(Rnd() * (ask_vyber.Count - 1))
             choiceIndex = ask_vyber(pick)
             ask_vyber.RemoveAt(pick)
-            If ask_vyber.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667144))
+            If ask_vyber.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667144))
             era = vyber(choiceIndex)(2)
             ' A prebuilt question is stored as it is. Its text, answers and correct answers come
             ' from columns 1, 3 and 4, and no pool is used.
-            _answerList.Add(New String() {questionType, vyber(choiceIndex)(1), vyber(choiceIndex)(3), vyber(choiceIndex)(4), era})
+            _questions.Add(New String() {questionType, vyber(choiceIndex)(1), vyber(choiceIndex)(3), vyber(choiceIndex)(4), era})
           Case StringTable.GetString(1027667823)
             'vlastní otázky
             correctAnswers = New System.Collections.ArrayList
@@ -898,7 +898,7 @@ Partial Public Class Form1
             questionIndex = ask_otazky(pick)
             ask_otazky.RemoveAt(pick)
             era = otazky(questionIndex)(4)
-            If ask_otazky.Count = 0 Then _selectedAnswers.Remove(StringTable.GetString(1027667823))
+            If ask_otazky.Count = 0 Then _questionKinds.Remove(StringTable.GetString(1027667823))
             Randomize() : answerCount = Math.Round(Rnd() * (SET_POCET_ODPOVEDI_MAX - SET_POCET_ODPOVEDI_MIN) + SET_POCET_ODPOVEDI_MIN)
             correctCount = 1
             ids = otazky(questionIndex)(3).ToString.Split("|")
@@ -999,8 +999,8 @@ Partial Public Class Form1
                   ans_umeni.RemoveAt(pick)
                 Next
             End Select
-            ' A copy of the stored question text is given its plural or singular forms, so the text in
-            ' otazky keeps its placeholders for a later quiz.
+            ' A copy of the stored question text is given its plural or singular forms, so the text
+            ' in otazky keeps its placeholders for a later quiz.
             questionText = otazky(questionIndex)(2).ToString
             If correctAnswers.Count > 1 Then
               questionText = questionText.Replace(StringTable.GetString(1027668529), StringTable.GetString(1027668484))
@@ -1017,7 +1017,7 @@ Partial Public Class Form1
             End If
             ' The custom kind is prefixed to column 1, so the entry's kind also carries the answer
             ' type.
-            _answerList.Add(New String() {StringTable.GetString(1027655856) & otazky(questionIndex)(1), questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
+            _questions.Add(New String() {StringTable.GetString(1027655856) & otazky(questionIndex)(1), questionText, Join(shownAnswers.ToArray, StringTable.GetString(1027667021)), Join(correctAnswers.ToArray, StringTable.GetString(1027667021)), era})
             For i As Short = 0 To (returnedAnswers.Count - 1)
               Select Case otazky(questionIndex)(1)
                 Case StringTable.GetString(1027656644), StringTable.GetString(1027655808), StringTable.GetString(1027655940)
@@ -1033,27 +1033,27 @@ Partial Public Class Form1
               End Select
             Next
         End Select
-        parts = _answerList(questionNumber)(2).ToString.Split("|")
+        parts = _questions(questionNumber)(2).ToString.Split("|")
         ' The offered and right answers are kept as the texts of what they index: the texts the
         ' answer boxes show, which SaveCurrentAnswer stores and ShowResults compares.
-        Dim entry() As String = _answerList(questionNumber)
+        Dim entry() As String = _questions(questionNumber)
         entry(2) = AnswerTexts(entry(0), parts)
         entry(3) = AnswerTexts(entry(0), entry(3).Split("|"c))
       Next
       ' _questionCount follows the number of entries actually built, not SET_POCET_OTAZEK.
-      _questionCount = _answerList.Count
+      _questionCount = _questions.Count
       '=== oznámení, že není dostatek otázek k dalšímu hraní ===
-      If _answerList.Count = 0 Then
+      If _questions.Count = 0 Then
         If ShowMessage(StringTable.GetString(1027668654), MessageButtons.OK) = System.Windows.Forms.DialogResult.OK Then
           SwitchScreen(obrazovky.hlavni_menu)
         End If
       End If
       CountDuplicates()
     Catch ex As System.Exception
-      ' A failure is logged. _answerList keeps whatever questions were added before it, and the
+      ' A failure is logged. _questions keeps whatever questions were added before it, and the
       ' count follows them.
       ErrorLog.Write(ex.ToString)
-      _questionCount = _answerList.Count
+      _questionCount = _questions.Count
     End Try
   End Sub
 

@@ -32,9 +32,9 @@ Partial Public Class Form1
             ShowQuestion()
             Redraw()
         Else
-            ' _isBusy has to be set before ShowResults, which otherwise does nothing; it also
+            ' _isReviewMode has to be set before ShowResults, which otherwise does nothing; it also
             ' switches PaintBanner to its finished layout.
-            _isBusy = True
+            _isReviewMode = True
             ShowResults()
         End If
     End Sub
@@ -42,13 +42,13 @@ Partial Public Class Form1
     'vyhodnoceni ulohy
     Private Sub ShowResults()
         Try
-            ' Does nothing unless _isBusy is set; dalsi_otazka on the last question and
+            ' Does nothing unless _isReviewMode is set; dalsi_otazka on the last question and
             ' cas_vyprsel both set it just before calling.
-            If _isBusy Then
+            If _isReviewMode Then
                 Dim totalAnswers As Int16 'puvodni pocet odpovedi 
                 Dim correctCount As Int16 'pocet spravnych 
                 Dim wrongCount As Int16 'akutalni pocet tipu
-                Dim missingCount As Int16 'pocet chybejicich odpovedi
+                Dim questionErrors As Int16 'pocet chyb v otazce
                 Dim i As Int16  'pomoc
                 Dim successRate As Single 'uspesnost odpovedi
                 Dim correctAnswers() As String 'spravne odpovedi
@@ -57,11 +57,11 @@ Partial Public Class Form1
                 totalAnswers = 0
                 correctCount = 0
                 wrongCount = 0
-                missingCount = 0
+                questionErrors = 0
                 For i = 0 To _answers.Length - 1
-                    ' missingCount is per question, while correctCount and wrongCount add up over
+                    ' questionErrors is per question, while correctCount and wrongCount add up over
                     ' the whole quiz.
-                    missingCount = 0
+                    questionErrors = 0
                     If _answers(i) <> String.Empty Then
                         userAnswers = _answers(i).Split("|"c)
                     Else
@@ -69,7 +69,7 @@ Partial Public Class Form1
                         ' answer for it counts as wrong unless one of them is itself empty.
                         userAnswers = New String() {String.Empty}
                     End If
-                    correctAnswers = _answerList(i)(3).ToString().Split("|"c)
+                    correctAnswers = _questions(i)(3).ToString().Split("|"c)
                     ' totalAnswers counts expected choices, not questions: two questions with
                     ' "A|B" and "C" give 3.
                     totalAnswers = totalAnswers + correctAnswers.Length
@@ -89,7 +89,7 @@ Partial Public Class Form1
                                 correctCount = correctCount + 1
                             Else
                                 wrongCount = wrongCount + 1
-                                missingCount = missingCount + 1
+                                questionErrors = questionErrors + 1
                             End If
                         Next
 
@@ -106,7 +106,7 @@ Partial Public Class Form1
                                 correctCount = correctCount + 1
                             Else
                                 wrongCount = wrongCount + 1
-                                missingCount = missingCount + 1
+                                questionErrors = questionErrors + 1
                             End If
                         Next
 
@@ -114,10 +114,10 @@ Partial Public Class Form1
 
 
                     ' A question is marked 1 only when nothing in it was missed or picked extra.
-                    If missingCount = 0 Then
-                        _answerCounts(i) = 1
+                    If questionErrors = 0 Then
+                        _questionCorrect(i) = 1
                     Else
-                        _answerCounts(i) = 0
+                        _questionCorrect(i) = 0
                     End If
                 Next
 
@@ -126,13 +126,13 @@ Partial Public Class Form1
                 ' Double and the result is rounded to one decimal.
                 successRate = Math.Round(100 * (totalAnswers - wrongCount) / totalAnswers, 1)
 
-                _progressState.Title = StringTable.GetString(1027668771) & CStr(totalAnswers - wrongCount) & StringTable.GetString(1027668788) & CStr(totalAnswers)
-                _progressState.Weight = successRate
+                _resultSummary.ScoreText = StringTable.GetString(1027668771) & CStr(totalAnswers - wrongCount) & StringTable.GetString(1027668788) & CStr(totalAnswers)
+                _resultSummary.SuccessRate = successRate
 
                 If Me.SET_NA_CAS Then
                     ' Elapsed seconds are casMAX minus TimeRemaining, less one once the clock has
                     ' moved: casMAX 300 and TimeRemaining 120 give 179.
-                    _progressState.Author = StringTable.GetString(1027668738) & FormatTime((casMAX - TimeRemaining) - IIf(TimeRemaining - casMAX = 0, 0, 1), True)
+                    _resultSummary.TimeText = StringTable.GetString(1027668738) & FormatTime((casMAX - TimeRemaining) - IIf(TimeRemaining - casMAX = 0, 0, 1), True)
                 End If
 
                 Redraw()
@@ -180,9 +180,9 @@ Partial Public Class Form1
             Dim selectedText As String = String.Empty
             Dim anyChecked As Boolean = False
             Dim answerBox As CheckBox
-            ' DrawResultImage adds _answerCount to every word's Y position, so clearing it here
-            ' also resets that shift.
-            _answerCount = 0 'ocistim ceho su zatrzeno 
+            ' DrawQuestionText adds _textScrollOffset to every word's Y position, so clearing it
+            ' here also resets that shift.
+            _textScrollOffset = 0 'ocistim ceho su zatrzeno 
 
             If _answerBoxNames.Count > 0 Then
                 ' The named control has to exist and be a CheckBox; if the lookup finds nothing or
@@ -212,12 +212,12 @@ Partial Public Class Form1
     End Sub
 
 
-    Public Sub predchozi_otazka(Optional ByVal konec As Boolean = False)
+    Public Sub predchozi_otazka(Optional ByVal zacatek As Boolean = False)
         ' The answer is saved even on the first question, where the index cannot move and nothing
         ' is redrawn.
         SaveCurrentAnswer()
         If _currentQuestion > 0 Then
-            If konec Then
+            If zacatek Then
                 _currentQuestion = 0
             Else
                 _currentQuestion = _currentQuestion - 1
@@ -276,36 +276,36 @@ Partial Public Class Form1
     'VYKRESLENI
     Private Sub PaintBanner()
         Dim bannerImage As Bitmap
-        bannerImage = New Bitmap(_banner.Level, _banner.WrongAnswers)
+        bannerImage = New Bitmap(_banner.Width, _banner.Height)
         Dim g As Graphics = Graphics.FromImage(bannerImage)
 
         If Me.SET_NA_CAS Then
-            Dim bannerFont As Font = New Font(_baseFontFamily, 9 + Me._baseFontSize, FontStyle.Bold)
-            If Not _isBusy Then
-                ' The dark block starts at _bannerBounds.Width and runs to the right edge: with
+            Dim bannerFont As Font = New Font(_baseFontFamily, 9 + Me._baseSizeOffset, FontStyle.Bold)
+            If Not _isReviewMode Then
+                ' The dark block starts at _timeBarBounds.Width and runs to the right edge: with
                 ' Level 200 and bounds width 150 it spans x 150 to 200.
                 Dim darkBrush As New SolidBrush(Color.FromArgb(20, 0, 0))
-                g.FillRectangle(darkBrush, New Rectangle(_banner.Level - (_banner.Level - _bannerBounds.Width), 0, _banner.Level - _bannerBounds.Width, _banner.WrongAnswers))
+                g.FillRectangle(darkBrush, New Rectangle(_banner.Width - (_banner.Width - _timeBarBounds.Width), 0, _banner.Width - _timeBarBounds.Width, _banner.Height))
                 darkBrush.Dispose()
 
                 'cas
                 Dim timeBrush As LinearGradientBrush
                 ' LinearGradientBrush throws on a zero-width rectangle, so the gradient is skipped
                 ' once the bar has shrunk to nothing.
-                If _bannerBounds.Width > 0 Then
-                    timeBrush = New LinearGradientBrush(_bannerBounds, Color.FromArgb(50, 0, 0), Color.FromArgb(150, 37, 0), LinearGradientMode.Horizontal)
-                    g.FillRectangle(timeBrush, _bannerBounds)
+                If _timeBarBounds.Width > 0 Then
+                    timeBrush = New LinearGradientBrush(_timeBarBounds, Color.FromArgb(50, 0, 0), Color.FromArgb(150, 37, 0), LinearGradientMode.Horizontal)
+                    g.FillRectangle(timeBrush, _timeBarBounds)
                     timeBrush.Dispose()
                 End If
 
-                Dim textSize As SizeF = g.MeasureString(_banner.PlayerName, bannerFont)
-                g.DrawRectangle(Pens.Black, New Rectangle(0, 0, _banner.Level - 1, _banner.WrongAnswers - 1))
+                Dim textSize As SizeF = g.MeasureString(_banner.Text, bannerFont)
+                g.DrawRectangle(Pens.Black, New Rectangle(0, 0, _banner.Width - 1, _banner.Height - 1))
                 ' Centred horizontally: Level 200 and text 80 wide put it at x 60.
-                g.DrawString(_banner.PlayerName, bannerFont, Brushes.White, CSng(_banner.Level / 2 - textSize.Width / 2), 1)
+                g.DrawString(_banner.Text, bannerFont, Brushes.White, CSng(_banner.Width / 2 - textSize.Width / 2), 1)
             Else
-                Dim textSize As SizeF = g.MeasureString(_banner.PlayerName, bannerFont)
+                Dim textSize As SizeF = g.MeasureString(_banner.Text, bannerFont)
                 ' After the end only the text is drawn, lower down and without the bar or frame.
-                g.DrawString(_banner.PlayerName, bannerFont, Brushes.White, CSng(_banner.Level / 2 - textSize.Width / 2), 40)
+                g.DrawString(_banner.Text, bannerFont, Brushes.White, CSng(_banner.Width / 2 - textSize.Width / 2), 40)
             End If
             bannerFont.Dispose()
         End If
@@ -321,8 +321,8 @@ Partial Public Class Form1
 
         'casovac konec
 
-        _banner.PlayerName = StringTable.GetString(1027668941)
-        _isBusy = True
+        _banner.Text = StringTable.GetString(1027668941)
+        _isReviewMode = True
 
         ShowResults()
 
@@ -330,46 +330,46 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ConfirmExit(ByVal sender As Object, ByVal e As EventArgs) Handles MenuButton.Click
-        If ShowMessage(StringTable.GetString(1027668014), MessageButtons.YesNo) = Windows.Forms.DialogResult.Yes Then ResetGame()
+        If ShowMessage(StringTable.GetString(1027668014), MessageButtons.YesNo) = Windows.Forms.DialogResult.Yes Then QuitToMenu()
 
     End Sub
 
 
     'vyvolame zpravu
-    Public Function ShowMessage(ByVal nadpis As String, ByVal tlacitka As MessageButtons) As DialogResult
+    Public Function ShowMessage(ByVal text As String, ByVal tlacitka As MessageButtons) As DialogResult
         Dim dialog As MessageDialog
         dialog = New MessageDialog
-        dialog.MessageLabel().Text = nadpis
+        dialog.MessageLabel.Text = text
         ' The dialog is sized to the label: its right edge plus 20 pixels.
-        dialog.Width = dialog.MessageLabel().Left + dialog.MessageLabel().Width + 20
+        dialog.Width = dialog.MessageLabel.Left + dialog.MessageLabel.Width + 20
 
-        If tlacitka = MessageButtons.Ok Then
+        If tlacitka = MessageButtons.OK Then
             With dialog
-                .typ = 0
+                .typ = MessageButtons.OK
                 ' Accept and Cancel both map to the single button, so Enter and Esc close it
                 ' alike.
-                .AcceptButton = .FirstButton()
-                .CancelButton = .FirstButton()
-                .FirstButton().Visible = True
-                .SecondButton().Visible = False
-                .FirstButton().Left = CInt(.Width / 2 - .FirstButton().Width / 2)
+                .AcceptButton = .FirstButton
+                .CancelButton = .FirstButton
+                .FirstButton.Visible = True
+                .SecondButton.Visible = False
+                .FirstButton.Left = CInt(.Width / 2 - .FirstButton.Width / 2)
             End With
         End If
         If tlacitka = MessageButtons.YesNo Then
             With dialog
                 ' Both buttons plus a 10 pixel gap are centred as a pair: a dialog 300 wide with
                 ' two 75 pixel buttons puts them at 70 and 155.
-                Dim buttonsWidth As Int16 = .FirstButton().Width + .SecondButton().Width + 10
-                .typ = 1
-                .FirstButton().Visible = True
-                .SecondButton().Visible = True
+                Dim buttonsWidth As Int16 = .FirstButton.Width + .SecondButton.Width + 10
+                .typ = MessageButtons.YesNo
+                .FirstButton.Visible = True
+                .SecondButton.Visible = True
                 ' Enter triggers the first button and Esc the second.
-                .AcceptButton = .FirstButton()
-                .CancelButton = .SecondButton()
-                .FirstButton().Left = CInt(.Width / 2 - buttonsWidth / 2)
-                .SecondButton().Left = .FirstButton().Left + .FirstButton().Width + 10
-                .FirstButton().Text = StringTable.GetString(1027668075)
-                .SecondButton().Text = StringTable.GetString(1027668081)
+                .AcceptButton = .FirstButton
+                .CancelButton = .SecondButton
+                .FirstButton.Left = CInt(.Width / 2 - buttonsWidth / 2)
+                .SecondButton.Left = .FirstButton.Left + .FirstButton.Width + 10
+                .FirstButton.Text = StringTable.GetString(1027668075)
+                .SecondButton.Text = StringTable.GetString(1027668081)
             End With
         End If
 
@@ -403,7 +403,7 @@ Partial Public Class Form1
         Dim shift As Single
 
         Try
-            textFont = New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, FontStyle.Bold)
+            textFont = New Font(_baseFontFamily, _questionFontSize + _baseSizeOffset, FontStyle.Bold)
 
             posY = 0
             lineWidth = 0
@@ -417,7 +417,7 @@ Partial Public Class Form1
 
             ' Each row holds text, colour code, x, y, width and height as strings; they are parsed
             ' back with CDbl or CInt wherever coordinates are used.
-            ReDim _answerTable(0)
+            ReDim _wordLayout(0)
 
             ' Words are split on single spaces; empty pieces from repeated spaces are skipped but
             ' w still advances, so w and itemCount can differ.
@@ -432,13 +432,13 @@ Partial Public Class Form1
                     '3 - y
                     '4 - sirka
                     '5 - vyska
-                    ReDim Preserve _answerTable(itemCount)
-                    ReDim Preserve _answerTable(itemCount)(0)
-                    ReDim Preserve _answerTable(itemCount)(1)
-                    ReDim Preserve _answerTable(itemCount)(2)
-                    ReDim Preserve _answerTable(itemCount)(3)
-                    ReDim Preserve _answerTable(itemCount)(4)
-                    ReDim Preserve _answerTable(itemCount)(5)
+                    ReDim Preserve _wordLayout(itemCount)
+                    ReDim Preserve _wordLayout(itemCount)(0)
+                    ReDim Preserve _wordLayout(itemCount)(1)
+                    ReDim Preserve _wordLayout(itemCount)(2)
+                    ReDim Preserve _wordLayout(itemCount)(3)
+                    ReDim Preserve _wordLayout(itemCount)(4)
+                    ReDim Preserve _wordLayout(itemCount)(5)
 
                     ' A marker word's second character either starts a bullet, one kind also
                     ' adding twice the font size of vertical space, or gives a colour code that
@@ -454,24 +454,24 @@ Partial Public Class Form1
                             colorCode = CChar(words(w).Substring(1, 1))
                         End If
 
-                        _answerTable(itemCount)(0) = words(w).Substring(2).Replace(StringTable.GetString(1027656269), String.Empty).Replace(StringTable.GetString(1027656277), String.Empty)
+                        _wordLayout(itemCount)(0) = words(w).Substring(2).Replace(StringTable.GetString(1027656269), String.Empty).Replace(StringTable.GetString(1027656277), String.Empty)
 
-                        If _answerTable(itemCount)(0).Length > 0 AndAlso _answerTable(itemCount)(0).Substring(0, 1) = StringTable.GetString(1027657422) Then
-                            colorCode = CChar(_answerTable(itemCount)(0).Substring(1, 1))
-                            _answerTable(itemCount)(0) = _answerTable(itemCount)(0).Substring(2)
+                        If _wordLayout(itemCount)(0).Length > 0 AndAlso _wordLayout(itemCount)(0).Substring(0, 1) = StringTable.GetString(1027657422) Then
+                            colorCode = CChar(_wordLayout(itemCount)(0).Substring(1, 1))
+                            _wordLayout(itemCount)(0) = _wordLayout(itemCount)(0).Substring(2)
                         End If
 
                         If colored Then
-                            _answerTable(itemCount)(1) = colorCode
+                            _wordLayout(itemCount)(1) = colorCode
                         Else
-                            _answerTable(itemCount)(1) = String.Empty
+                            _wordLayout(itemCount)(1) = String.Empty
                         End If
                     Else
-                        _answerTable(itemCount)(0) = words(w).Replace(StringTable.GetString(1027656277), String.Empty)
+                        _wordLayout(itemCount)(0) = words(w).Replace(StringTable.GetString(1027656277), String.Empty)
                         If colored Then
-                            _answerTable(itemCount)(1) = colorCode
+                            _wordLayout(itemCount)(1) = colorCode
                         Else
-                            _answerTable(itemCount)(1) = String.Empty
+                            _wordLayout(itemCount)(1) = String.Empty
                         End If
                     End If
 
@@ -480,20 +480,20 @@ Partial Public Class Form1
                     If words(w).IndexOf(StringTable.GetString(1027656277)) > -1 Then
                         colored = False
                     End If
-                    wordSize = TextRenderer.MeasureText(_answerTable(itemCount)(0), textFont)
+                    wordSize = TextRenderer.MeasureText(_wordLayout(itemCount)(0), textFont)
 
-                    _answerTable(itemCount)(4) = wordSize.Width
-                    _answerTable(itemCount)(5) = wordSize.Height
+                    _wordLayout(itemCount)(4) = wordSize.Width
+                    _wordLayout(itemCount)(5) = wordSize.Height
 
                     If itemCount > 0 Then
                         ' A word joins the current line only if it fits and no bullet is pending;
                         ' it starts 5 pixels before the previous word ends.
                         If lineWidth + wordSize.Width < _textArea.Width And Not bullet Then
 
-                            _answerTable(itemCount)(2) = CInt(_answerTable(itemCount - 1)(2)) + CInt(_answerTable(itemCount - 1)(4)) - 5
-                            _answerTable(itemCount)(3) = posY
+                            _wordLayout(itemCount)(2) = CInt(_wordLayout(itemCount - 1)(2)) + CInt(_wordLayout(itemCount - 1)(4)) - 5
+                            _wordLayout(itemCount)(3) = posY
 
-                            lineWidth = CShort(CDbl(_answerTable(itemCount)(2)) + wordSize.Width - 5)
+                            lineWidth = CShort(CDbl(_wordLayout(itemCount)(2)) + wordSize.Width - 5)
 
                             ' The last word of the text closes its line, so that line is centred
                             ' including this word.
@@ -503,24 +503,24 @@ Partial Public Class Form1
 
                                 'odsadim v euv
                                 For k = centerFrom To itemCount
-                                    _answerTable(k)(2) = CDbl(_answerTable(k)(2)) + offset
+                                    _wordLayout(k)(2) = CDbl(_wordLayout(k)(2)) + offset
                                 Next
                             End If
                         Else
                             If bullet Then
-                                _answerTable(itemCount)(2) = CInt(_answerTable(itemCount - 1)(2)) + CInt(_answerTable(itemCount - 1)(4)) - 5 'rozsireni stranky, pokud bylo pouzito odrazkovani
+                                _wordLayout(itemCount)(2) = CInt(_wordLayout(itemCount - 1)(2)) + CInt(_wordLayout(itemCount - 1)(4)) - 5 'rozsireni stranky, pokud bylo pouzito odrazkovani
                             End If
 
 
                             ' These three tokens never open a new line; they are placed at the end
                             ' of the current one.
-                            If _answerTable(itemCount)(0) = StringTable.GetString(1027656301) Or _answerTable(itemCount)(0) = StringTable.GetString(1027657563) Or _answerTable(itemCount)(0) = StringTable.GetString(1027656309) Then
-                                _answerTable(itemCount)(2) = lineWidth
-                                _answerTable(itemCount)(3) = posY
+                            If _wordLayout(itemCount)(0) = StringTable.GetString(1027656301) Or _wordLayout(itemCount)(0) = StringTable.GetString(1027657563) Or _wordLayout(itemCount)(0) = StringTable.GetString(1027656309) Then
+                                _wordLayout(itemCount)(2) = lineWidth
+                                _wordLayout(itemCount)(3) = posY
                             Else
                                 posY = CShort(posY + wordSize.Height)
-                                _answerTable(itemCount)(2) = 0
-                                _answerTable(itemCount)(3) = posY
+                                _wordLayout(itemCount)(2) = 0
+                                _wordLayout(itemCount)(3) = posY
                             End If
 
 
@@ -528,7 +528,7 @@ Partial Public Class Form1
 
                             'odsadim v euv 
                             For k = centerFrom To itemCount - 1
-                                _answerTable(k)(2) = CDbl(_answerTable(k)(2)) + offset
+                                _wordLayout(k)(2) = CDbl(_wordLayout(k)(2)) + offset
                             Next
 
                             lineStart = itemCount
@@ -538,8 +538,8 @@ Partial Public Class Form1
                             bullet = False
                         End If
                     Else
-                        _answerTable(itemCount)(2) = 0
-                        _answerTable(itemCount)(3) = 0
+                        _wordLayout(itemCount)(2) = 0
+                        _wordLayout(itemCount)(3) = 0
                         lineStart = itemCount 'pomocny pocitadlo k centrovani titulku
                     End If
                     itemCount = itemCount + 1 'pocet oblasti vyplnenych textem
@@ -547,28 +547,28 @@ Partial Public Class Form1
             Next
 
             'posledni radek
-            If _answerTable(lineStart)(0) <> StringTable.GetString(1027656301) And _answerTable(lineStart)(0) <> StringTable.GetString(1027657563) And _answerTable(lineStart)(0) <> StringTable.GetString(1027656309) Then
+            If _wordLayout(lineStart)(0) <> StringTable.GetString(1027656301) And _wordLayout(lineStart)(0) <> StringTable.GetString(1027657563) And _wordLayout(lineStart)(0) <> StringTable.GetString(1027656309) Then
                 If lineStart = itemCount - 1 Then
 
-                    offset = CSng(_textArea.Width / 2 - CDbl(_answerTable(lineStart)(4)) / 2)
-                    _answerTable(lineStart)(2) = CDbl(_answerTable(lineStart)(2)) + offset
+                    offset = CSng(_textArea.Width / 2 - CDbl(_wordLayout(lineStart)(4)) / 2)
+                    _wordLayout(lineStart)(2) = CDbl(_wordLayout(lineStart)(2)) + offset
                 End If
             End If
 
 
             ' Height runs from the first row's top to the bottom of the last row.
-            textHeight = CSng(_answerTable(itemCount - 1)(3)) + CSng(CDbl(_answerTable(itemCount - 1)(5)) - CSng(_answerTable(0)(3)))
+            textHeight = CSng(_wordLayout(itemCount - 1)(3)) + CSng(CDbl(_wordLayout(itemCount - 1)(5)) - CSng(_wordLayout(0)(3)))
             If textHeight > _textArea.Height Then
 
                 ' Scroll range is the overflow plus one line: 500 high text in a 400 high area
                 ' with 20 pixel lines gives 120.
-                _gameState._maxOffset = CShort(textHeight - _textArea.Height + CSng(_answerTable(itemCount - 1)(5)))
+                _scroll._maxOffset = CShort(textHeight - _textArea.Height + CSng(_wordLayout(itemCount - 1)(5)))
 
                 'scrolovani
                 ResetScroll(True, False)
                 'odkryjem moznosti
                 Me.ScrollPictureBox().Visible = True
-                If _gameState._pulseStep > -1 Then Me.HalfSecondTimer().Enabled = True
+                If _scroll._pulseStep > -1 Then Me.HalfSecondTimer().Enabled = True
 
             Else
                 'odkryjem moznosti
@@ -579,10 +579,10 @@ Partial Public Class Form1
                 shift = _textArea.Height / 2 - textHeight / 2
 
                 'prubezne pocitani souradnice Y
-                For k = 0 To _answerTable.GetUpperBound(0)
+                For k = 0 To _wordLayout.GetUpperBound(0)
                     ' Text that fits is centred vertically: area 400 and text 300 move every row
                     ' down by 50.
-                    _answerTable(k)(3) = CDbl(_answerTable(k)(3)) + shift
+                    _wordLayout(k)(3) = CDbl(_wordLayout(k)(3)) + shift
                 Next
             End If
         Catch ex As Exception
@@ -591,7 +591,7 @@ Partial Public Class Form1
     End Sub
 
     'vykresli text
-    Private Sub DrawResultImage(ByVal g As Graphics)
+    Private Sub DrawQuestionText(ByVal g As Graphics)
         Dim textBrush As SolidBrush
         Dim textStyle As FontStyle
         Dim canvas As Graphics
@@ -606,10 +606,10 @@ Partial Public Class Form1
 
             canvas = Graphics.FromImage(buffer)
 
-            For k = 0 To _answerTable.GetUpperBound(0)
+            For k = 0 To _wordLayout.GetUpperBound(0)
 
                 ' Unknown or empty colour codes fall back to WhiteSmoke.
-                Select Case _answerTable(k)(1)
+                Select Case _wordLayout(k)(1)
                     Case StringTable.GetString(1027656693)
                         textBrush = New SolidBrush(Color.PaleGreen)
                     Case StringTable.GetString(1027656545)
@@ -623,13 +623,13 @@ Partial Public Class Form1
                 End Select
 
                 ' Two of the codes add italic or underline to the bold base style.
-                If _answerTable(k)(1) = StringTable.GetString(1027656482) Then
+                If _wordLayout(k)(1) = StringTable.GetString(1027656482) Then
                     textStyle = FontStyle.Bold Or FontStyle.Italic
                 Else
                     textStyle = FontStyle.Bold
                 End If
 
-                Select Case _answerTable(k)(1)
+                Select Case _wordLayout(k)(1)
                     Case StringTable.GetString(1027656630)
                         textStyle = textStyle Or FontStyle.Underline
                 End Select
@@ -637,11 +637,11 @@ Partial Public Class Form1
 
                 ' Each word is drawn in black one pixel up-left and one down-right, then in its
                 ' colour on top, which gives a dark outline; all three are moved down by
-                ' _answerCount.
-                Dim wordFont As New Font(_baseFontFamily, _baseFontSize2 + _baseFontSize, textStyle)
-                canvas.DrawString(_answerTable(k)(0), wordFont, Brushes.Black, CSng(CDbl(_answerTable(k)(2)) - 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount - 1))
-                canvas.DrawString(_answerTable(k)(0), wordFont, Brushes.Black, CSng(CDbl(_answerTable(k)(2)) + 1), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount + 1))
-                canvas.DrawString(_answerTable(k)(0), wordFont, textBrush, CSng(_answerTable(k)(2)), CSng(CDbl(_answerTable(k)(3)) + Me._answerCount))
+                ' _textScrollOffset.
+                Dim wordFont As New Font(_baseFontFamily, _questionFontSize + _baseSizeOffset, textStyle)
+                canvas.DrawString(_wordLayout(k)(0), wordFont, Brushes.Black, CSng(CDbl(_wordLayout(k)(2)) - 1), CSng(CDbl(_wordLayout(k)(3)) + Me._textScrollOffset - 1))
+                canvas.DrawString(_wordLayout(k)(0), wordFont, Brushes.Black, CSng(CDbl(_wordLayout(k)(2)) + 1), CSng(CDbl(_wordLayout(k)(3)) + Me._textScrollOffset + 1))
+                canvas.DrawString(_wordLayout(k)(0), wordFont, textBrush, CSng(_wordLayout(k)(2)), CSng(CDbl(_wordLayout(k)(3)) + Me._textScrollOffset))
                 wordFont.Dispose() : textBrush.Dispose()
             Next
             canvas.Dispose()
@@ -656,10 +656,10 @@ Partial Public Class Form1
 
     'zobrazeni otazky
     ''' <summary>
-    ''' Shows the current entry of _answerList: its text, which Redraw draws, and a check box for
+    ''' Shows the current entry of _questions: its text, which Redraw draws, and a check box for
     ''' every offered answer, sorted by text and ticked again from _answers. In review mode
-    ''' (_isBusy) the boxes show right, wrong and missed answers in the colours of Redraw's legend
-    ''' and can't be changed.
+    ''' (_isReviewMode) the boxes show right, wrong and missed answers in the colours of Redraw's
+    ''' legend and can't be changed.
     ''' </summary>
     Private Sub ShowQuestion()
         For Each name As String In _answerBoxNames
@@ -670,14 +670,14 @@ Partial Public Class Form1
             End If
         Next
         _answerBoxNames.Clear()
-        If _answerList.Count = 0 Then Exit Sub
+        If _questions.Count = 0 Then Exit Sub
 
-        Dim entry() As String = _answerList(_currentQuestion)
+        Dim entry() As String = _questions(_currentQuestion)
         Dim offered() As String = entry(2).Split("|"c)
         Dim rightAnswers() As String = entry(3).Split("|"c)
         Dim chosen() As String = _answers(_currentQuestion).Split("|"c)
         ' Under the question stands its topic, named as in the topics list.
-        _currentAnswer = TopicsCheckList.Items(CInt(entry(entry.Length - 1))).ToString()
+        _currentTopicName = TopicsCheckList.Items(CInt(entry(entry.Length - 1))).ToString()
         LayoutQuestionText(entry(1))
         Array.Sort(offered)
         For i As Short = 0 To offered.Length - 1
@@ -685,12 +685,12 @@ Partial Public Class Form1
             answerBox.Name = StringTable.GetString(1027668970) & IIf(i > 0, CStr(i), String.Empty)
             answerBox.Text = offered(i)
             answerBox.Checked = Array.IndexOf(chosen, offered(i)) > -1
-            answerBox.AutoCheck = Not _isBusy
-            answerBox.Font = New Font(_baseFontFamily, 10 + _baseFontSize, FontStyle.Bold)
+            answerBox.AutoCheck = Not _isReviewMode
+            answerBox.Font = New Font(_baseFontFamily, 10 + _baseSizeOffset, FontStyle.Bold)
             answerBox.ForeColor = Color.White
             OnCheckBoxChanged(answerBox, EventArgs.Empty)
-            answerBox.SetBounds(_counterBounds.Left + 10, _counterBounds.Top + 8 + i * 27, _counterBounds.Width - 20, 24)
-            If _isBusy Then
+            answerBox.SetBounds(_answerPanelBounds.Left + 10, _answerPanelBounds.Top + 8 + i * 27, _answerPanelBounds.Width - 20, 24)
+            If _isReviewMode Then
                 If Array.IndexOf(rightAnswers, offered(i)) > -1 Then
                     answerBox.BackColor = IIf(answerBox.Checked, Color.PaleGreen, Color.Orange)
                     answerBox.ForeColor = Color.Black
@@ -714,11 +714,11 @@ Partial Public Class Form1
 
     Private Sub ShuffleQuestions()
         Randomize()
-        For i As Integer = _answerList.Count - 1 To 1 Step -1
+        For i As Integer = _questions.Count - 1 To 1 Step -1
             Dim j As Integer = CInt(Int(Rnd() * (i + 1)))
-            Dim kept As Object = _answerList(i)
-            _answerList(i) = _answerList(j)
-            _answerList(j) = kept
+            Dim kept As Object = _questions(i)
+            _questions(i) = _questions(j)
+            _questions(j) = kept
         Next
     End Sub
 
@@ -726,10 +726,10 @@ Partial Public Class Form1
     ''' Readies the clock and the banner for a new run: the whole time, a full bar, and the clock
     ''' running when the test is timed.
     ''' </summary>
-    Private Sub modul_tisk_znovu()
+    Private Sub ResetClock()
         TimeRemaining = casMAX
-        _bannerBounds.Width = _banner.Level
-        _banner.PlayerName = FormatTime(0, False)
+        _timeBarBounds.Width = _banner.Width
+        _banner.Text = FormatTime(0, False)
         SecondTimer.Interval = 1000
         SecondTimer.Enabled = SET_NA_CAS
         CasPicture.Visible = SET_NA_CAS
@@ -741,14 +741,14 @@ Partial Public Class Form1
     ''' the banner's bar, and ends the test at zero with the current answer kept.
     ''' </summary>
     Private Sub OnSecondTick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondTimer.Tick
-        If _isBusy Or Not SET_NA_CAS Then
+        If _isReviewMode Or Not SET_NA_CAS Then
             SecondTimer.Enabled = False
             Exit Sub
         End If
-        If Not _answered Then
+        If Not _isPaused Then
             TimeRemaining -= 1
-            _bannerBounds.Width = If(casMAX > 0, CInt(_banner.Level * Math.Max(TimeRemaining, 0) / casMAX), 0)
-            If _currentQuestionIndex = 0 Then _banner.PlayerName = FormatTime(0, False)
+            _timeBarBounds.Width = If(casMAX > 0, CInt(_banner.Width * Math.Max(TimeRemaining, 0) / casMAX), 0)
+            If _bannerHovered = 0 Then _banner.Text = FormatTime(0, False)
         End If
         PaintBanner()
         If TimeRemaining <= 0 Then

@@ -16,8 +16,8 @@ Partial Public Class Form1
             ' The whole screen is composed off-screen on an 800x600 bitmap and only assigned to
             ' BackgroundImage at the end, so a failure anywhere leaves the previous picture on
             ' screen. The error is logged, not rethrown.
-            Dim bk As New Bitmap(800, 600)
-            Dim gr As Graphics = Graphics.FromImage(bk)
+            Dim screenImage As New Bitmap(800, 600)
+            Dim gr As Graphics = Graphics.FromImage(screenImage)
 
             If _doba = denni_doba.Night Then
                 gr.DrawImage(Images.NightBackground, 0, 0, 800, 600)
@@ -25,46 +25,46 @@ Partial Public Class Form1
                 gr.DrawImage(Images.DayBackground, 0, 0, 800, 600)
             End If
 
-            Dim at As String = Application.ProductName & StringTable.GetString(1027668088) & Application.ProductVersion
+            Dim text As String = Application.ProductName & StringTable.GetString(1027668088) & Application.ProductVersion
             Dim fnt As New Font(_buttonFamily, 12 + _buttonSizeOffset, FontStyle.Italic)
-            Dim bc As SizeF = gr.MeasureString(at, fnt)
+            Dim textSize As SizeF = gr.MeasureString(text, fnt)
             gr.SmoothingMode = SmoothingMode.AntiAlias
             gr.CompositingQuality = CompositingQuality.HighQuality
             gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
             ' The measured text size anchors the string to the bottom-right corner with a 10 px
             ' margin, whatever its length.
-            gr.DrawString(at, fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), ClientSize.Width - bc.Width - 10.0F, ClientSize.Height - bc.Height - 10.0F)
+            gr.DrawString(text, fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), ClientSize.Width - textSize.Width - 10.0F, ClientSize.Height - textSize.Height - 10.0F)
 
             If _screen = obrazovky.hlavni_menu Then
-                gr.DrawString(IIf(_doba = denni_doba.Day, StringTable.GetString(1027668040), StringTable.GetString(1027668052)) & StringTable.GetString(1027668139), fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), 10.0F, ClientSize.Height - bc.Height - 10.0F)
+                gr.DrawString(IIf(_doba = denni_doba.Day, StringTable.GetString(1027668040), StringTable.GetString(1027668052)) & StringTable.GetString(1027668139), fnt, IIf(_doba = denni_doba.Day, Brushes.White, Brushes.Gray), 10.0F, ClientSize.Height - textSize.Height - 10.0F)
             End If
 
             If _screen = obrazovky.testy AndAlso podobrazovka = menu_tlacitka._server Then
                 fnt = New Font(_buttonFamily, 20 + _buttonSizeOffset, FontStyle.Italic Or FontStyle.Bold)
-                at = StringTable.GetString(1027668150)
-                bc = gr.MeasureString(at, fnt)
-                gr.DrawString(at, fnt, Brushes.White, ClientSize.Width / 2 - bc.Width / 2, 100.0F)
+                text = StringTable.GetString(1027668150)
+                textSize = gr.MeasureString(text, fnt)
+                gr.DrawString(text, fnt, Brushes.White, ClientSize.Width / 2 - textSize.Width / 2, 100.0F)
             End If
 
-            fnt = New Font(_baseFontFamily, 12 + _baseFontSize, FontStyle.Regular)
+            fnt = New Font(_baseFontFamily, 12 + _baseSizeOffset, FontStyle.Regular)
             If PRACUJE_SE Then gr.DrawString(StringTable.GetString(1027668114), fnt, Brushes.White, 300.0F, (ClientSize.Height - 50))
 
             If _screen = obrazovky.hlavni_menu Then
 
                 If podobrazovka = menu_tlacitka._nacitani Then
                     fnt = New Font(_buttonFamily, 20 + _buttonSizeOffset, FontStyle.Italic Or FontStyle.Bold)
-                    at = StringTable.GetString(1027668197)
-                    bc = gr.MeasureString(at, fnt)
-                    gr.DrawString(at, fnt, Brushes.White, ClientSize.Width / 2 - bc.Width / 2, 100.0F)
+                    text = StringTable.GetString(1027668197)
+                    textSize = gr.MeasureString(text, fnt)
+                    gr.DrawString(text, fnt, Brushes.White, ClientSize.Width / 2 - textSize.Width / 2, 100.0F)
                 End If
 
                 If SET_VYSLEDKY_ZOBRAZIT Then
                     ' Results are stacked bottom-up. With a 600 px client height the first row
                     ' sits at y=540, and each further row moves up by its text height plus 5.
                     Dim y As Short = ClientSize.Height - 60
-                    ' This is the column split. The topic is right-aligned to end at x=670, the
+                    ' This is the column split. The name is right-aligned to end at x=670, the
                     ' score starts at 670 and the counts start at 725.
-                    Dim tec As Short = 670
+                    Dim columnX As Short = 670
                     ' LoadResults always leaves at least one slot in vysledky_pole, even when no
                     ' line was accepted. That makes the count, not the array, the guard against
                     ' drawing an empty row.
@@ -80,18 +80,18 @@ Partial Public Class Form1
                                 sb = New SolidBrush(Color.FromArgb(34, 178, 34))
                             End If
                             fnt = New Font(_buttonFamily, 14 + _buttonSizeOffset, FontStyle.Italic)
-                            bc = gr.MeasureString(CStr(vysledky_pole(i)(0)), fnt)
-                            gr.DrawString(CStr(vysledky_pole(i)(0)), fnt, Brushes.Yellow, tec - bc.Width, y)
-                            gr.DrawString(CStr(vysledky_pole(i)(3)) & StringTable.GetString(1027668163), fnt, sb, tec, y)
-                            gr.DrawString(CStr(vysledky_pole(i)(2)) & StringTable.GetString(1027657414) & CStr(vysledky_pole(i)(1)), fnt, Brushes.Orange, tec + 55, y)
-                            y -= CShort(bc.Height + 5.0F)
+                            textSize = gr.MeasureString(CStr(vysledky_pole(i)(0)), fnt)
+                            gr.DrawString(CStr(vysledky_pole(i)(0)), fnt, Brushes.Yellow, columnX - textSize.Width, y)
+                            gr.DrawString(CStr(vysledky_pole(i)(3)) & StringTable.GetString(1027668163), fnt, sb, columnX, y)
+                            gr.DrawString(CStr(vysledky_pole(i)(2)) & StringTable.GetString(1027657414) & CStr(vysledky_pole(i)(1)), fnt, Brushes.Orange, columnX + 55, y)
+                            y -= CShort(textSize.Height + 5.0F)
                         Next
 
                         fnt = New Font(fnt.FontFamily, fnt.Size + 2.0F, fnt.Style)
-                        bc = gr.MeasureString(StringTable.GetString(1027668171), fnt)
+                        textSize = gr.MeasureString(StringTable.GetString(1027668171), fnt)
                         ' The heading goes one row above the last result, shifted left by three
                         ' quarters of its width so that it straddles the column split.
-                        gr.DrawString(StringTable.GetString(1027668171), fnt, Brushes.Wheat, tec - (3 * bc.Width) / 4.0F, y)
+                        gr.DrawString(StringTable.GetString(1027668171), fnt, Brushes.Wheat, columnX - (3 * textSize.Width) / 4.0F, y)
                     End If
                 End If
 
@@ -102,17 +102,17 @@ Partial Public Class Form1
 
             End If
 
-            If _screen = obrazovky.testy And _answerList.Count > 0 Then
+            If _screen = obrazovky.testy And _questions.Count > 0 Then
 
-                fnt = New Font(_baseFontFamily, 8 + _baseFontSize, FontStyle.Bold)
-                bc = gr.MeasureString(CStr(_elapsedSeconds) & StringTable.GetString(1027668268), fnt)
-                gr.DrawString(CStr(_elapsedSeconds) & StringTable.GetString(1027668268), fnt, Brushes.Gray, _banner.Points + _banner.Level / 2 - bc.Width / 2, _banner.CorrectAnswers + _banner.WrongAnswers + 8)
+                fnt = New Font(_baseFontFamily, 8 + _baseSizeOffset, FontStyle.Bold)
+                textSize = gr.MeasureString(CStr(_attemptNumber) & StringTable.GetString(1027668268), fnt)
+                gr.DrawString(CStr(_attemptNumber) & StringTable.GetString(1027668268), fnt, Brushes.Gray, _banner.Left + _banner.Width / 2 - textSize.Width / 2, _banner.Top + _banner.Height + 8)
 
-                gr.FillRectangle(New SolidBrush(Color.FromArgb(200, Color.Black)), _counterBounds)
+                gr.FillRectangle(New SolidBrush(Color.FromArgb(200, Color.Black)), _answerPanelBounds)
 
                 ' Navigation buttons are only re-evaluated while the current question is
                 ' unanswered. Otherwise they keep their last state.
-                If _answered = False Then
+                If _isPaused = False Then
                     If _currentQuestion = 0 Then
                         PreviousButton.Enabled = False
                         FirstButton.Enabled = False
@@ -123,7 +123,7 @@ Partial Public Class Form1
 
                     ' In review mode the last valid index is _questionCount - 1. Otherwise
                     ' Next/Last stay enabled until _currentQuestion reaches _questionCount.
-                    If (_isBusy = False And _currentQuestion = _questionCount) Or (_isBusy = True And _currentQuestion = _questionCount - 1) Then
+                    If (_isReviewMode = False And _currentQuestion = _questionCount) Or (_isReviewMode = True And _currentQuestion = _questionCount - 1) Then
                         NextButton.Enabled = False
                         LastButton.Enabled = False
                     Else
@@ -132,72 +132,72 @@ Partial Public Class Form1
                     End If
                 End If
 
-                If _isBusy Then
+                If _isReviewMode Then
 
-                    fnt = New Font(_baseFontFamily, 10 + _baseFontSize, FontStyle.Bold)
+                    fnt = New Font(_baseFontFamily, 10 + _baseSizeOffset, FontStyle.Bold)
                     Dim sb As New SolidBrush(Color.FromArgb(200, Color.PaleGreen))
-                    Dim lidx As Short = _counterBounds.Left + 10
+                    Dim legendX As Short = _answerPanelBounds.Left + 10
 
-                    gr.FillRectangle(sb, lidx, _counterBounds.Top + _counterBounds.Height + 10, 10, 10)
-                    lidx += 15
-                    gr.DrawString(StringTable.GetString(1027668287), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
-                    bc = gr.MeasureString(StringTable.GetString(1027668287), fnt)
-                    lidx += bc.Width + 20
+                    gr.FillRectangle(sb, legendX, _answerPanelBounds.Top + _answerPanelBounds.Height + 10, 10, 10)
+                    legendX += 15
+                    gr.DrawString(StringTable.GetString(1027668287), fnt, sb, legendX, _answerPanelBounds.Top + _answerPanelBounds.Height + 8)
+                    textSize = gr.MeasureString(StringTable.GetString(1027668287), fnt)
+                    legendX += textSize.Width + 20
 
                     sb = New SolidBrush(Color.FromArgb(200, Color.Crimson))
-                    gr.FillRectangle(sb, lidx, _counterBounds.Top + _counterBounds.Height + 10, 10, 10)
-                    lidx += 15
-                    gr.DrawString(StringTable.GetString(1027668242), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
-                    bc = gr.MeasureString(StringTable.GetString(1027668242), fnt)
-                    lidx += bc.Width + 20
+                    gr.FillRectangle(sb, legendX, _answerPanelBounds.Top + _answerPanelBounds.Height + 10, 10, 10)
+                    legendX += 15
+                    gr.DrawString(StringTable.GetString(1027668242), fnt, sb, legendX, _answerPanelBounds.Top + _answerPanelBounds.Height + 8)
+                    textSize = gr.MeasureString(StringTable.GetString(1027668242), fnt)
+                    legendX += textSize.Width + 20
 
                     sb = New SolidBrush(Color.FromArgb(200, Color.Orange))
-                    gr.FillRectangle(sb, lidx, _counterBounds.Top + _counterBounds.Height + 10, 10, 10)
-                    lidx += 15
-                    gr.DrawString(StringTable.GetString(1027668303), fnt, sb, lidx, _counterBounds.Top + _counterBounds.Height + 8)
+                    gr.FillRectangle(sb, legendX, _answerPanelBounds.Top + _answerPanelBounds.Height + 10, 10, 10)
+                    legendX += 15
+                    gr.DrawString(StringTable.GetString(1027668303), fnt, sb, legendX, _answerPanelBounds.Top + _answerPanelBounds.Height + 8)
 
 
                     fnt = New Font(_buttonFamily, 22 + _buttonSizeOffset, FontStyle.Italic Or FontStyle.Bold)
-                    bc = gr.MeasureString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt)
+                    textSize = gr.MeasureString(CStr(_resultSummary.SuccessRate) & StringTable.GetString(1027668163), fnt)
 
-                    Dim barva_pozadi As Color
+                    Dim scoreColor As Color
 
-                    If _progressState.Weight < 50 Then
-                        barva_pozadi = Color.Crimson
+                    If _resultSummary.SuccessRate < 50 Then
+                        scoreColor = Color.Crimson
                     Else
-                        barva_pozadi = Color.SeaGreen
+                        scoreColor = Color.SeaGreen
                     End If
 
                     ' Two black copies offset by one pixel either way, drawn before the coloured
                     ' one, give the text a shadow edge. The same pattern is used for the title and
                     ' author below.
-                    gr.DrawString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt, Brushes.Black, ClientSize.Width - bc.Width - 51.0F, ClientSize.Height - 151)
-                    gr.DrawString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt, Brushes.Black, ClientSize.Width - bc.Width - 49.0F, ClientSize.Height - 149)
-                    gr.DrawString(CStr(_progressState.Weight) & StringTable.GetString(1027668163), fnt, New SolidBrush(barva_pozadi), ClientSize.Width - bc.Width - 50.0F, ClientSize.Height - 150)
+                    gr.DrawString(CStr(_resultSummary.SuccessRate) & StringTable.GetString(1027668163), fnt, Brushes.Black, ClientSize.Width - textSize.Width - 51.0F, ClientSize.Height - 151)
+                    gr.DrawString(CStr(_resultSummary.SuccessRate) & StringTable.GetString(1027668163), fnt, Brushes.Black, ClientSize.Width - textSize.Width - 49.0F, ClientSize.Height - 149)
+                    gr.DrawString(CStr(_resultSummary.SuccessRate) & StringTable.GetString(1027668163), fnt, New SolidBrush(scoreColor), ClientSize.Width - textSize.Width - 50.0F, ClientSize.Height - 150)
 
                     fnt = New Font(_buttonFamily, 17 + _buttonSizeOffset, FontStyle.Italic)
-                    bc = gr.MeasureString(_progressState.Title, fnt)
-                    gr.DrawString(_progressState.Title, fnt, Brushes.Black, ClientSize.Width - bc.Width - 31.0F, ClientSize.Height - 111)
-                    gr.DrawString(_progressState.Title, fnt, Brushes.Black, ClientSize.Width - bc.Width - 29.0F, ClientSize.Height - 109)
-                    gr.DrawString(_progressState.Title, fnt, Brushes.Yellow, ClientSize.Width - bc.Width - 30.0F, ClientSize.Height - 110)
+                    textSize = gr.MeasureString(_resultSummary.ScoreText, fnt)
+                    gr.DrawString(_resultSummary.ScoreText, fnt, Brushes.Black, ClientSize.Width - textSize.Width - 31.0F, ClientSize.Height - 111)
+                    gr.DrawString(_resultSummary.ScoreText, fnt, Brushes.Black, ClientSize.Width - textSize.Width - 29.0F, ClientSize.Height - 109)
+                    gr.DrawString(_resultSummary.ScoreText, fnt, Brushes.Yellow, ClientSize.Width - textSize.Width - 30.0F, ClientSize.Height - 110)
 
                     fnt = New Font(_buttonFamily, 15 + _buttonSizeOffset, FontStyle.Italic)
-                    bc = gr.MeasureString(_progressState.Author, fnt)
-                    gr.DrawString(_progressState.Author, fnt, Brushes.Black, ClientSize.Width - bc.Width - 29.0F, ClientSize.Height - 79)
-                    gr.DrawString(_progressState.Author, fnt, Brushes.Black, ClientSize.Width - bc.Width - 31.0F, ClientSize.Height - 81)
-                    gr.DrawString(_progressState.Author, fnt, Brushes.DarkOrange, ClientSize.Width - bc.Width - 30.0F, ClientSize.Height - 80)
+                    textSize = gr.MeasureString(_resultSummary.TimeText, fnt)
+                    gr.DrawString(_resultSummary.TimeText, fnt, Brushes.Black, ClientSize.Width - textSize.Width - 29.0F, ClientSize.Height - 79)
+                    gr.DrawString(_resultSummary.TimeText, fnt, Brushes.Black, ClientSize.Width - textSize.Width - 31.0F, ClientSize.Height - 81)
+                    gr.DrawString(_resultSummary.TimeText, fnt, Brushes.DarkOrange, ClientSize.Width - textSize.Width - 30.0F, ClientSize.Height - 80)
                 End If
 
                 ' The result image is skipped while the answer is locked.
-                If _isAnswerLocked = False And _answerList.Count > 0 Then DrawResultImage(gr)
+                If _isAnswerLocked = False And _questions.Count > 0 Then DrawQuestionText(gr)
 
-                Dim jmeno As New System.Drawing.Font(_buttonFamily, 17 + _buttonSizeOffset, FontStyle.Italic)
-                Dim jmeno_size As New System.Drawing.SizeF(gr.MeasureString(_currentAnswer, jmeno))
-                Dim jmeno_rect As New System.Drawing.Rectangle(0, 0, jmeno_size.Width, jmeno_size.Height)
-                Dim jmeno_gradient As New Drawing2D.LinearGradientBrush(jmeno_rect, Color.White, Color.FromArgb(100, 100, 100), Drawing2D.LinearGradientMode.Vertical)
-                gr.DrawString(_currentAnswer, jmeno, Brushes.Black, 21.0F, ClientSize.Height - jmeno_size.Height - 9.0F)
-                gr.DrawString(_currentAnswer, jmeno, Brushes.Black, 19.0F, ClientSize.Height - jmeno_size.Height - 11.0F)
-                gr.DrawString(_currentAnswer, jmeno, jmeno_gradient, 20.0F, ClientSize.Height - jmeno_size.Height - 10.0F)
+                Dim topicFont As New System.Drawing.Font(_buttonFamily, 17 + _buttonSizeOffset, FontStyle.Italic)
+                Dim topicSize As New System.Drawing.SizeF(gr.MeasureString(_currentTopicName, topicFont))
+                Dim topicRect As New System.Drawing.Rectangle(0, 0, topicSize.Width, topicSize.Height)
+                Dim topicBrush As New Drawing2D.LinearGradientBrush(topicRect, Color.White, Color.FromArgb(100, 100, 100), Drawing2D.LinearGradientMode.Vertical)
+                gr.DrawString(_currentTopicName, topicFont, Brushes.Black, 21.0F, ClientSize.Height - topicSize.Height - 9.0F)
+                gr.DrawString(_currentTopicName, topicFont, Brushes.Black, 19.0F, ClientSize.Height - topicSize.Height - 11.0F)
+                gr.DrawString(_currentTopicName, topicFont, topicBrush, 20.0F, ClientSize.Height - topicSize.Height - 10.0F)
 
                 Dim alpha As Short = 230
                 If _doba = denni_doba.Night Then alpha = 70
@@ -205,16 +205,16 @@ Partial Public Class Form1
                 ' This is the sweep angle of the progress pie in degrees. Question 3 of 10 gives
                 ' (3*100/10)*3.6 = 108.
                 Dim uhel As Single = ((_currentQuestion + 1) * 100 / _questionCount) * 3.6
-                Dim pol As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, Color.MidnightBlue), Color.FromArgb(alpha, Color.DeepSkyBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
-                Dim pieFont As New System.Drawing.Font(_baseFontFamily, 12 + _baseFontSize, System.Drawing.FontStyle.Bold)
+                Dim progressBrush As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, Color.MidnightBlue), Color.FromArgb(alpha, Color.DeepSkyBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
+                Dim pieFont As New System.Drawing.Font(_baseFontFamily, 12 + _baseSizeOffset, System.Drawing.FontStyle.Bold)
                 Dim vel As New System.Drawing.SizeF(gr.MeasureString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont))
                 ' Alpha is restored to 230 after the progress brush is built, so only the progress
                 ' pie is dimmed at night. The result slices below always use 230.
                 alpha = 230
 
-                If _isBusy = False Then
+                If _isReviewMode = False Then
 
-                    gr.FillPie(pol, _pieBounds, -90, uhel)
+                    gr.FillPie(progressBrush, _pieBounds, -90, uhel)
                     ' On the last question the outline is a full ellipse rather than a pie
                     ' outline.
                     If _currentQuestion + 1 = _questionCount Then
@@ -236,9 +236,9 @@ Partial Public Class Form1
                     Dim s_zelena As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, 0, 50, 0), Color.FromArgb(alpha, 34, 178, 34), Drawing2D.LinearGradientMode.BackwardDiagonal)
                     Dim s_cervena As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, 50, 0, 0), Color.FromArgb(alpha, 178, 34, 34), Drawing2D.LinearGradientMode.BackwardDiagonal)
 
-                    For i As Short = 0 To CShort(_answerCounts.Length - 1)
-                        If _answerCounts(i) = StringTable.GetString(1027653960) Then poc_spravne += 1
-                        If _answerCounts(i) = StringTable.GetString(1027653912) Then poc_spatne += 1
+                    For i As Short = 0 To CShort(_questionCorrect.Length - 1)
+                        If _questionCorrect(i) = StringTable.GetString(1027653960) Then poc_spravne += 1
+                        If _questionCorrect(i) = StringTable.GetString(1027653912) Then poc_spatne += 1
                     Next
 
                     ' The majority colour fills the whole disc first, and a tie counts as green.
@@ -249,8 +249,8 @@ Partial Public Class Form1
                         gr.FillPie(s_cervena, _pieBounds, -90, 360)
                     End If
 
-                    For i As Short = 0 To CShort(_answerCounts.Length - 1)
-                        If _answerCounts(i) = StringTable.GetString(1027653960) Then
+                    For i As Short = 0 To CShort(_questionCorrect.Length - 1)
+                        If _questionCorrect(i) = StringTable.GetString(1027653960) Then
                             If poc_spravne < poc_spatne Then gr.FillPie(s_zelena, _pieBounds, i * uhel - 90, uhel)
                         Else
                             If poc_spravne >= poc_spatne Then gr.FillPie(s_cervena, _pieBounds, i * uhel - 90, uhel)
@@ -259,15 +259,15 @@ Partial Public Class Form1
                         ' The current question's slice gets an almost transparent white overlay
                         ' (alpha 10).
                         If i = _currentQuestion Then
-                            Dim pamule As New SolidBrush(Color.FromArgb(10, Color.White))
-                            gr.FillPie(pamule, _pieBounds, i * uhel - 90, uhel)
-                            pamule.Dispose()
+                            Dim highlight As New SolidBrush(Color.FromArgb(10, Color.White))
+                            gr.FillPie(highlight, _pieBounds, i * uhel - 90, uhel)
+                            highlight.Dispose()
                         End If
 
-                        If _answerCounts(i) = StringTable.GetString(1027653960) Then
-                            Dim pera_hor As New Pen(Color.FromArgb(0, 50, 0), 2)
-                            gr.DrawArc(pera_hor, _pieBounds, i * uhel - 90, uhel)
-                            pera_hor.Dispose()
+                        If _questionCorrect(i) = StringTable.GetString(1027653960) Then
+                            Dim pera_zel As New Pen(Color.FromArgb(0, 50, 0), 2)
+                            gr.DrawArc(pera_zel, _pieBounds, i * uhel - 90, uhel)
+                            pera_zel.Dispose()
                         Else
                             Dim pera_cer As New Pen(Color.FromArgb(50, 0, 0), 2)
                             gr.DrawArc(pera_cer, _pieBounds, i * uhel - 90, uhel)
@@ -281,7 +281,7 @@ Partial Public Class Form1
                     gr.DrawString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont, Brushes.WhiteSmoke, _pieBounds.Left + _pieBounds.Width / 2 - vel.Width / 2, _pieBounds.Top + _pieBounds.Height / 2 - vel.Height / 2)
                 End If
 
-                pol.Dispose()
+                progressBrush.Dispose()
                 pieFont.Dispose()
             End If
 
@@ -289,7 +289,7 @@ Partial Public Class Form1
 
             ' The composed screen before this one is let go; the shared backgrounds of Images stay.
             Dim previous As Image = BackgroundImage
-            BackgroundImage = bk
+            BackgroundImage = screenImage
             If previous IsNot Nothing AndAlso previous IsNot Images.DayBackground AndAlso previous IsNot Images.NightBackground Then previous.Dispose()
         Catch ex As Exception
             ErrorLog.Write(ex.ToString)
@@ -312,7 +312,7 @@ Partial Public Class Form1
 #Region "Udalosti"
 
 
-    Private Sub OnConfirmClick(ByVal sender As Object, ByVal e As EventArgs) Handles AboutOkButton.Click
+    Private Sub OnConfirmClick(ByVal sender As Object, ByVal e As EventArgs) Handles SubscreenOkButton.Click
         Select Case podobrazovka
             Case menu_tlacitka.temata
 
@@ -335,45 +335,45 @@ Partial Public Class Form1
         ' Every confirm returns to the bare menu, whichever subscreen was open.
         menu_bled(True)
         podobrazovka = menu_tlacitka.None
-        AboutOkButton.Visible = False
+        SubscreenOkButton.Visible = False
         Redraw()
     End Sub
 
-    Private Sub OnStartClick(ByVal sender As Object, ByVal e As EventArgs) Handles RestartButton.Click
-        _isBusy = False
-        modul_tisk_znovu()
+    Private Sub OnRestartClick(ByVal sender As Object, ByVal e As EventArgs) Handles RestartButton.Click
+        _isReviewMode = False
+        ResetClock()
         ResetScroll(False, False)
         ' Both arrays are sized to exactly one entry per question. With _questionCount = 0 they
         ' become empty arrays.
         ReDim _answers(_questionCount - 1)
-        ReDim _answerCounts(_questionCount - 1)
+        ReDim _questionCorrect(_questionCount - 1)
         For i As Short = 0 To CShort(_answers.Length - 1)
             _answers(i) = String.Empty
-            _answerCounts(i) = 0
+            _questionCorrect(i) = 0
         Next
         _dataLoader.SelectedIndex = 0
         _dataLoader.CurrentItem = 0
         BadAnswerButton.Visible = False
         SecondTimer.Interval = 1000
-        _answered = False
-        _currentQuestionIndex = 0
-        _banner.PlayerName = FormatTime(0, False)
-        _elapsedSeconds += 1
+        _isPaused = False
+        _bannerHovered = 0
+        _banner.Text = FormatTime(0, False)
+        _attemptNumber += 1
         _currentQuestion = 0
         ShowQuestion()
         Redraw()
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As EventArgs) Handles OtherQuestionsButton.Click
+    Private Sub OnOtherQuestionsClick(ByVal sender As Object, ByVal e As EventArgs) Handles OtherQuestionsButton.Click
         mazani_policek(False)
-        _isBusy = False
-        _anyRun = False
+        _isReviewMode = False
+        _anyTopicLoaded = False
         SecondTimer.Interval = 1000
-        _answered = False
-        _currentQuestionIndex = 0
-        _banner.PlayerName = FormatTime(0, False)
+        _isPaused = False
+        _bannerHovered = 0
+        _banner.Text = FormatTime(0, False)
         BadAnswerButton.Visible = False
-        _anyRun = True
+        _anyTopicLoaded = True
         StartTest()
     End Sub
 
@@ -388,16 +388,16 @@ Partial Public Class Form1
 
     Private Sub OnHoverEnded(ByVal sender As Object, ByVal e As EventArgs) Handles CasPicture.MouseLeave
         ' Hover effects only touch the banner before an answer is given and outside review mode.
-        If _isBusy = False And _answered = False Then
-            _currentQuestionIndex = 0
-            _banner.PlayerName = FormatTime(0, False)
+        If _isReviewMode = False And _isPaused = False Then
+            _bannerHovered = 0
+            _banner.Text = FormatTime(0, False)
         End If
     End Sub
 
     Private Sub OnHoverStarted(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CasPicture.MouseMove
-        If _isBusy = False And _answered = False Then
-            _currentQuestionIndex = 1
-            _banner.PlayerName = StringTable.GetString(1027668475)
+        If _isReviewMode = False And _isPaused = False Then
+            _bannerHovered = 1
+            _banner.Text = StringTable.GetString(1027668475)
         End If
     End Sub
 
@@ -428,12 +428,12 @@ Partial Public Class Form1
 
 #Region "Vysledky"
 
-    Private Sub SaveResult(ByVal topic As String, ByVal score As Single, ByVal total As Short, ByVal correct As Short)
+    Private Sub SaveResult(ByVal playerName As String, ByVal score As Single, ByVal total As Short, ByVal correct As Short)
 
-        Dim btV As StreamWriter
+        Dim writer As StreamWriter
         Dim jmeno As String = ErrorLog.AppendSeparator(Application.UserAppDataPath) & StringTable.GetString(1027668436)
-        Dim ob(0) As String
-        Dim obf(0) As String
+        Dim lines(0) As String
+        Dim keptLines(0) As String
         Dim nacteno As Short = 0
         Dim nacteno_final As Short = 0
         Dim nacteno_soub As StreamReader
@@ -441,48 +441,48 @@ Partial Public Class Form1
         If File.Exists(jmeno) Then
             nacteno_soub = New StreamReader(jmeno, System.Text.Encoding.UTF8)
             While nacteno_soub.EndOfStream = False
-                ReDim Preserve ob(nacteno)
-                ob(nacteno) = nacteno_soub.ReadLine
+                ReDim Preserve lines(nacteno)
+                lines(nacteno) = nacteno_soub.ReadLine
                 nacteno += 1
             End While
 
-            Array.Reverse(ob)
-            nacteno_final = CShort(ob.GetUpperBound(0))
+            Array.Reverse(lines)
+            nacteno_final = CShort(lines.GetUpperBound(0))
 
             If nacteno_final > 5 Then nacteno_final = 5
-            ReDim obf(nacteno_final)
+            ReDim keptLines(nacteno_final)
             For i As Short = 0 To nacteno_final
-                obf(i) = ob(i)
+                keptLines(i) = lines(i)
             Next
 
-            Array.Reverse(obf)
+            Array.Reverse(keptLines)
 
             nacteno_soub.Close()
         End If
 
         ' The file is overwritten, not appended to. Opening happens outside the Try, so a failure
         ' to open reaches the caller, while failures while writing are logged.
-        btV = New StreamWriter(jmeno, False, System.Text.Encoding.UTF8)
+        writer = New StreamWriter(jmeno, False, System.Text.Encoding.UTF8)
 
         Try
 
             ' When no file existed, slot 0 stays Nothing and the new record lands in slot 1. The
             ' empty first line this produces is skipped by LoadResults because it lacks four
             ' fields.
-            ReDim Preserve obf(nacteno_final + 1)
-            ' Field order is topic, total, correct, score. LoadResults splits each line on '|' and
-            ' keeps only lines with exactly four parts in this order, and Redraw compares the
-            ' fourth with 50.
-            obf(nacteno_final + 1) = topic & StringTable.GetString(1027667021) & total & StringTable.GetString(1027667021) & correct & StringTable.GetString(1027667021) & score
+            ReDim Preserve keptLines(nacteno_final + 1)
+            ' Field order is the player's name, total, correct, score. LoadResults splits each line
+            ' on '|' and keeps only lines with exactly four parts in this order, and Redraw
+            ' compares the fourth with 50.
+            keptLines(nacteno_final + 1) = playerName & StringTable.GetString(1027667021) & total & StringTable.GetString(1027667021) & correct & StringTable.GetString(1027667021) & score
             ' Every record, including the last, ends with the separator, so each record stands on
             ' its own line.
-            btV.Write(Join(obf, StringTable.GetString(1027654993)) & StringTable.GetString(1027654993))
-            btV.Close()
+            writer.Write(Join(keptLines, StringTable.GetString(1027654993)) & StringTable.GetString(1027654993))
+            writer.Close()
 
         Catch ex As Exception
             ' The writer is closed on a failure too, so the file is not left locked.
             ErrorLog.Write(ex.ToString)
-            btV.Close()
+            writer.Close()
         End Try
 
     End Sub
@@ -515,7 +515,7 @@ Partial Public Class Form1
                     ReDim Preserve vysledky_pole(i)(2)
                     ReDim Preserve vysledky_pole(i)(3)
 
-                    ' Long topic names are cut to 30 characters and given a suffix so that the
+                    ' Long names are cut to 30 characters and given a suffix so that the
                     ' results column keeps its width.
                     If vys(0).Length > 30 Then
                         vysledky_pole(i)(0) = vys(0).Substring(0, 30) & StringTable.GetString(1027667246)
@@ -558,10 +558,10 @@ Partial Public Class Form1
 #End Region
 
 
-    Private Sub OnPreviousClick(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
+    Private Sub OnFirstClick(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
         predchozi_otazka(True)
     End Sub
-    Private Sub OnNextClick(ByVal sender As Object, ByVal e As EventArgs) Handles LastButton.Click
+    Private Sub OnLastClick(ByVal sender As Object, ByVal e As EventArgs) Handles LastButton.Click
         dalsi_otazka(True)
     End Sub
 

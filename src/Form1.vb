@@ -16,7 +16,7 @@ Partial Public Class Form1
 
     Private _scrollDragPoint As Point
     Private _baseFontFamily As FontFamily
-    Private _baseFontSize As Short
+    Private _baseSizeOffset As Short
     Private _buttonFamily As FontFamily
     Private _buttonSizeOffset As Short
 
@@ -35,7 +35,7 @@ Partial Public Class Form1
     Friend WithEvents NextButton As System.Windows.Forms.Button
     Friend WithEvents PreviousButton As System.Windows.Forms.Button
     Friend WithEvents MenuButton As System.Windows.Forms.Button
-    Friend WithEvents AboutOkButton As System.Windows.Forms.Button
+    Friend WithEvents SubscreenOkButton As System.Windows.Forms.Button
     Friend WithEvents RestartButton As System.Windows.Forms.Button
     Friend WithEvents OtherQuestionsButton As System.Windows.Forms.Button
     Friend WithEvents DeselectAllTopicsButton As System.Windows.Forms.Button 'btnTemataDeselectAll
@@ -142,20 +142,20 @@ Partial Public Class Form1
 #Region "deklarace proměnných"
 
 
-    Private _answered As Boolean
-    Private _currentQuestionIndex As Short
+    Private _isPaused As Boolean
+    Private _bannerHovered As Short
     Private _banner As BannerLayout
-    Private _bannerBounds As Rectangle
+    Private _timeBarBounds As Rectangle
     Private _pieBounds As Rectangle
     Private _textArea As RectangleF
     Private _answerBounds As Rectangle  'jedna otázka  ...rám vymazávací
-    Private _counterBounds As Rectangle ' čas
+    Private _answerPanelBounds As Rectangle ' čas
     Private _answerBoxNames As ArrayList
 
-    Private _baseFontSize2 As Byte
-    Private _answerCount As Short
+    Private _questionFontSize As Byte
+    Private _textScrollOffset As Short
     Private _isAnswerLocked As Boolean
-    Private _selectedAnswers As Collections.ArrayList 'pro detekování slida
+    Private _questionKinds As Collections.ArrayList 'pro detekování slida
     Private _questionCount As Short
 
 #End Region
@@ -169,7 +169,7 @@ Partial Public Class Form1
     Public _screen As obrazovky
     Public podobrazovka As menu_tlacitka
     Private _frameBounds As Rectangle
-    Private _answerList As ArrayList
+    Private _questions As ArrayList
     Private _currentQuestion As Short
 #End Region
 
@@ -181,22 +181,22 @@ Partial Public Class Form1
     ''' Both arrays stay Nothing until they are assigned, so reading them earlier throws.
     ''' </summary>
     Dim _answers() As String
-    Dim _answerCounts() As Short
-    Private _isBusy As Boolean
+    Dim _questionCorrect() As Short
+    Private _isReviewMode As Boolean
 
 
-    Private _anyRun As Boolean
-    Private _answerTable()() As String
-    Private _currentAnswer As String
+    Private _anyTopicLoaded As Boolean
+    Private _wordLayout()() As String
+    Private _currentTopicName As String
 
 
     Public vysledky_pole()() As String
     Public vysledky_pole_num As Short
 
-    Dim _progressState As ResultData
-    Dim _elapsedSeconds As Short
+    Dim _resultSummary As ResultData
+    Dim _attemptNumber As Short
 
-    Dim _gameState As PageScroll
+    Dim _scroll As PageScroll
     Dim _statusText As String
     Public _doba As denni_doba
 
@@ -208,7 +208,7 @@ Partial Public Class Form1
         ans_mista = New ArrayList : ans_mistaCZ = New ArrayList : ans_umeni = New ArrayList : ans_autori = New ArrayList : ans_dila = New ArrayList : ans_umelci = New ArrayList
         dila_autori = New ArrayList : autori = New ArrayList : dila = New ArrayList : otazky = New ArrayList : vyber = New ArrayList : texty = New ArrayList : stoleti = New ArrayList
         datumy = New ArrayList : mista = New ArrayList : mistaCZ = New ArrayList : bordel = New ArrayList : hrdinove = New ArrayList : hadanky = New ArrayList : umeni = New ArrayList
-        umelci = New ArrayList : pocet_vseho_dobe = New ArrayList : _answerBoxNames = New ArrayList : _answerList = New ArrayList : _selectedAnswers = New ArrayList
+        umelci = New ArrayList : pocet_vseho_dobe = New ArrayList : _answerBoxNames = New ArrayList : _questions = New ArrayList : _questionKinds = New ArrayList
         ' 27 topics: a name (not part of these sources) and the selection flag; the unregistered
         ' version starts with the first two selected.
         ReDim arr_temata(26, 1)
@@ -232,12 +232,12 @@ Partial Public Class Form1
         TimeRemaining = casMAX
         ' Layout of the test screen: question text above the navigation buttons, answer boxes in
         ' the panel below them, the progress pie on the right and the subscreen frame in the middle.
-        _baseFontSize2 = 14
+        _questionFontSize = 14
         _textArea = New RectangleF(21, 56, 515, 228)
-        _counterBounds = New Rectangle(15, 318, 545, 200)
+        _answerPanelBounds = New Rectangle(15, 318, 545, 200)
         _pieBounds = New Rectangle(610, 60, 160, 160)
         _frameBounds = New Rectangle(300, 110, 400, 380)
-        _bannerBounds = New Rectangle(0, 0, 200, 18)
+        _timeBarBounds = New Rectangle(0, 0, 200, 18)
         _dataLoader = New MenuBuilder
         _dataLoader.Pending = New ArrayList
     End Sub
@@ -269,7 +269,7 @@ Partial Public Class Form1
         Me.DeselectAllTopicsButton = New System.Windows.Forms.Button()
         Me.SelectAllTopicsButton = New System.Windows.Forms.Button()
         Me.TopicsCheckList = New System.Windows.Forms.CheckedListBox()
-        Me.AboutOkButton = New System.Windows.Forms.Button()
+        Me.SubscreenOkButton = New System.Windows.Forms.Button()
         Me.RestartButton = New System.Windows.Forms.Button()
         Me.OtherQuestionsButton = New System.Windows.Forms.Button()
         Me.FirstButton = New System.Windows.Forms.Button()
@@ -359,16 +359,16 @@ Partial Public Class Form1
         Me.TopicsCheckList.Size = New System.Drawing.Size(331, 315)
         Me.TopicsCheckList.TabIndex = 2
         '
-        'AboutOkButton
+        'SubscreenOkButton
         '
-        Me.AboutOkButton.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
-        Me.AboutOkButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.AboutOkButton.Location = New System.Drawing.Point(968, 52)
-        Me.AboutOkButton.Name = StringTable.GetString(1027655260)
-        Me.AboutOkButton.Size = New System.Drawing.Size(75, 21)
-        Me.AboutOkButton.TabIndex = 2
-        Me.AboutOkButton.Text = StringTable.GetString(1027655347)
-        Me.AboutOkButton.UseVisualStyleBackColor = True
+        Me.SubscreenOkButton.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left
+        Me.SubscreenOkButton.Font = New System.Drawing.Font(StringTable.GetString(1027655239), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.SubscreenOkButton.Location = New System.Drawing.Point(968, 52)
+        Me.SubscreenOkButton.Name = StringTable.GetString(1027655260)
+        Me.SubscreenOkButton.Size = New System.Drawing.Size(75, 21)
+        Me.SubscreenOkButton.TabIndex = 2
+        Me.SubscreenOkButton.Text = StringTable.GetString(1027655347)
+        Me.SubscreenOkButton.UseVisualStyleBackColor = True
         '
         'RestartButton
         '
@@ -481,7 +481,7 @@ Partial Public Class Form1
         Me.Controls.Add(Me.FirstButton)
         Me.Controls.Add(Me.DeselectAllTopicsButton)
         Me.Controls.Add(Me.SelectAllTopicsButton)
-        Me.Controls.Add(Me.AboutOkButton)
+        Me.Controls.Add(Me.SubscreenOkButton)
         Me.Controls.Add(Me.TopicsCheckList)
         Me.Controls.Add(Me.OtherQuestionsButton)
         Me.Controls.Add(Me.RestartButton)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The program's message box: a text and OK, or Yes and No (typ 0 or 1). Form1.ShowMessage sets
-''' it up and reads its DialogResult.
+''' The program's message box: a text and OK, or Yes and No (typ OK or YesNo). Form1.ShowMessage
+''' sets it up and reads its DialogResult.
 ''' </summary>
 Public Class MessageDialog
     Inherits System.Windows.Forms.Form
@@ -8,7 +8,7 @@ Public Class MessageDialog
     Friend WithEvents MessageLabel As System.Windows.Forms.Label
     Friend WithEvents FirstButton As System.Windows.Forms.Button
     Friend WithEvents SecondButton As System.Windows.Forms.Button
-    Public typ As Integer = 0
+    Public typ As Form1.MessageButtons = Form1.MessageButtons.OK
 
     Public Sub New()
         Me.MessageLabel = New System.Windows.Forms.Label()
@@ -51,7 +51,7 @@ Public Class MessageDialog
     End Sub
 
     Private Sub OnFirstClick(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
-        DialogResult = If(typ = 0, DialogResult.OK, DialogResult.Yes)
+        DialogResult = If(typ = Form1.MessageButtons.OK, DialogResult.OK, DialogResult.Yes)
     End Sub
 
     Private Sub OnSecondClick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButton.Click

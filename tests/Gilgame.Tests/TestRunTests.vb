@@ -12,12 +12,12 @@ Public Class TestRunTests
     ''' Puts the given questions in place of the test's and shows the first of them.
     ''' </summary>
     Private Shared Sub Ask(ByVal form As Form1, ByVal ParamArray questions()() As String)
-        Dim list As ArrayList = CType(Ui.Field(form, "_answerList"), ArrayList)
+        Dim list As ArrayList = CType(Ui.Field(form, "_questions"), ArrayList)
         list.Clear()
         list.AddRange(questions)
         Ui.SetField(form, "_questionCount", CShort(questions.Length))
         Ui.SetField(form, "_answers", Enumerable.Repeat(String.Empty, questions.Length).ToArray())
-        Ui.SetField(form, "_answerCounts", New Short(questions.Length - 1) {})
+        Ui.SetField(form, "_questionCorrect", New Short(questions.Length - 1) {})
         Ui.SetField(form, "_currentQuestion", 1S)
         form.FirstButton.Enabled = True
         form.FirstButton.PerformClick()
@@ -47,7 +47,7 @@ Public Class TestRunTests
                    form.NextButton.PerformClick()
                    form.PreviousButton.PerformClick()
                    Assert.Equal(0S, Position(form))
-                   Assert.False(CBool(Ui.Field(form, "_isBusy")))
+                   Assert.False(CBool(Ui.Field(form, "_isReviewMode")))
                End Sub)
     End Sub
 
@@ -59,9 +59,9 @@ Public Class TestRunTests
                        Ui.Tick(form, Texts(Ui.Current(form)(3)))
                        form.NextButton.PerformClick()
                    Next
-                   Assert.True(CBool(Ui.Field(form, "_isBusy")))
-                   Assert.Equal(100.0F, Ui.Weight(form))
-                   Assert.Equal({1S, 1S, 1S}, CType(Ui.Field(form, "_answerCounts"), Short()))
+                   Assert.True(CBool(Ui.Field(form, "_isReviewMode")))
+                   Assert.Equal(100.0F, Ui.SuccessRate(form))
+                   Assert.Equal({1S, 1S, 1S}, CType(Ui.Field(form, "_questionCorrect"), Short()))
                    Assert.False(form.BadAnswerButton.Visible)
                    Assert.False(form.SecondTimer.Enabled)
                    Dim right As HashSet(Of String) = Texts(Ui.Current(form)(3))
@@ -82,8 +82,8 @@ Public Class TestRunTests
                        form.NextButton.PerformClick()
                    Next
                    ' Six right choices, of which one missed, one extra and one unanswered.
-                   Assert.Equal(50.0F, Ui.Weight(form))
-                   Assert.Equal({1S, 0S, 0S, 0S}, CType(Ui.Field(form, "_answerCounts"), Short()))
+                   Assert.Equal(50.0F, Ui.SuccessRate(form))
+                   Assert.Equal({1S, 0S, 0S, 0S}, CType(Ui.Field(form, "_questionCorrect"), Short()))
                    Assert.True(form.BadAnswerButton.Visible)
                    form.FirstButton.PerformClick()
                    form.NextButton.PerformClick()
@@ -104,7 +104,7 @@ Public Class TestRunTests
                    Assert.Equal(2, form.TimeRemaining)
                    Ui.AnswerBoxes(form)(0).Checked = True
                    Ui.Tick(form, 2)
-                   Assert.True(CBool(Ui.Field(form, "_isBusy")))
+                   Assert.True(CBool(Ui.Field(form, "_isReviewMode")))
                    Assert.False(form.SecondTimer.Enabled)
                    Assert.False(form.CasPicture.Visible)
                    Assert.Equal(Ui.AnswerBoxes(form)(0).Text, CType(Ui.Field(form, "_answers"), String())(0))
@@ -116,7 +116,7 @@ Public Class TestRunTests
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 3)
                    Ui.Raise(form.CasPicture, "OnMouseMove", Ui.Click())
-                   Assert.Equal(StringTable.GetString(1027668475), Ui.Field(Ui.Field(form, "_banner"), "PlayerName"))
+                   Assert.Equal(StringTable.GetString(1027668475), Ui.Field(Ui.Field(form, "_banner"), "Text"))
                    Ui.Raise(form.CasPicture, "OnMouseClick", Ui.Click())
                    Assert.All(Ui.AnswerBoxes(form), Sub(box) Assert.False(box.Visible))
                    Assert.False(form.NextButton.Enabled)
@@ -129,7 +129,7 @@ Public Class TestRunTests
                    Ui.Raise(form.CasPicture, "OnMouseLeave", EventArgs.Empty)
                    Ui.Tick(form)
                    Assert.Equal(left - 1, form.TimeRemaining)
-                   Assert.NotEqual(StringTable.GetString(1027668475), Ui.Field(Ui.Field(form, "_banner"), "PlayerName"))
+                   Assert.NotEqual(StringTable.GetString(1027668475), Ui.Field(Ui.Field(form, "_banner"), "Text"))
                End Sub)
     End Sub
 
@@ -139,16 +139,16 @@ Public Class TestRunTests
                    Ui.StartTest(form, 1)
                    Ask(form, {"k", "short", "A|B", "A", "0"}, {"k", " short", "A|B", "A", "0"}, {"k", String.Join(" ", Enumerable.Repeat("slovo", 300)), "A|B", "A", "0"})
                    Assert.False(form.ScrollPictureBox.Visible)
-                   Dim layout As String = CStr(Ui.Field(form, "_answerTable")(0)(2))
+                   Dim layout As String = CStr(Ui.Field(form, "_wordLayout")(0)(2))
                    ' A leading space changes nothing in the layout.
                    form.NextButton.PerformClick()
-                   Assert.Equal(layout, CStr(Ui.Field(form, "_answerTable")(0)(2)))
+                   Assert.Equal(layout, CStr(Ui.Field(form, "_wordLayout")(0)(2)))
                    form.NextButton.PerformClick()
                    Assert.True(form.ScrollPictureBox.Visible)
                    Ui.Raise(form.ScrollPictureBox, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 10, 0))
                    Ui.Raise(form.ScrollPictureBox, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, 60, 0))
                    Ui.Raise(form.ScrollPictureBox, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 60, 0))
-                   Assert.Equal(-50S, Ui.Field(form, "_answerCount"))
+                   Assert.Equal(-50S, Ui.Field(form, "_textScrollOffset"))
                End Sub)
     End Sub
 
@@ -163,14 +163,14 @@ Public Class TestRunTests
                    Next
                    form.BadAnswerButton.PerformClick()
                    Assert.Equal({wrong}, Ui.Questions(form).Select(Function(question) question(1)))
-                   Assert.False(CBool(Ui.Field(form, "_isBusy")))
+                   Assert.False(CBool(Ui.Field(form, "_isReviewMode")))
                    Assert.True(form.SecondTimer.Enabled)
                    Assert.Equal(form.casMAX, form.TimeRemaining)
                    form.NextButton.PerformClick()
                    form.RestartButton.PerformClick()
                    Assert.Equal({wrong}, Ui.Questions(form).Select(Function(question) question(1)))
                    Assert.Equal({String.Empty}, CType(Ui.Field(form, "_answers"), String()))
-                   Assert.False(CBool(Ui.Field(form, "_isBusy")))
+                   Assert.False(CBool(Ui.Field(form, "_isReviewMode")))
                    form.OtherQuestionsButton.PerformClick()
                    Assert.Equal(3, Ui.Questions(form).Count)
                    Dim asked As New List(Of String)

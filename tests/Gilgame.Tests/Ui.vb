@@ -121,7 +121,7 @@ Friend Module Ui
     ''' The entries of the test: kind, text, offered answers, right answers, topic.
     ''' </summary>
     Public Function Questions(ByVal form As Form1) As List(Of String())
-        Return CType(Field(form, "_answerList"), ArrayList).Cast(Of String()).ToList()
+        Return CType(Field(form, "_questions"), ArrayList).Cast(Of String()).ToList()
     End Function
 
     Public Function Current(ByVal form As Form1) As String()
@@ -141,8 +141,8 @@ Friend Module Ui
         Next
     End Sub
 
-    Public Function Weight(ByVal form As Form1) As Single
-        Return CSng(Field(Field(form, "_progressState"), "Weight"))
+    Public Function SuccessRate(ByVal form As Form1) As Single
+        Return CSng(Field(Field(form, "_resultSummary"), "SuccessRate"))
     End Function
 
 End Module
