@@ -351,8 +351,8 @@ Partial Public Class Form1
             _answers(i) = String.Empty
             _questionCorrect(i) = 0
         Next
-        _dataLoader.SelectedIndex = 0
-        _dataLoader.CurrentItem = 0
+        _dataLoader.CurrentAuthor = 0
+        _dataLoader.CurrentWork = 0
         BadAnswerButton.Visible = False
         SecondTimer.Interval = 1000
         _isPaused = False

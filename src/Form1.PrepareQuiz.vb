@@ -329,27 +329,27 @@ Partial Public Class Form1
                   If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027667447) Else questionText &= StringTable.GetString(1027667393)
                   questionText &= IIf(negated, StringTable.GetString(1027667411), String.Empty) & StringTable.GetString(1027667418)
                   ' The feminine suffix is appended only when column 4 of the author equals
-                  ' MenuBuilder.Gender.zena.
-                  If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027656373)
+                  ' MenuBuilder.Gender.Female.
+                  If autori(authorIndex)(4) = MenuBuilder.Gender.Female Then questionText &= StringTable.GetString(1027656373)
                   questionText = questionText & Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(1) & StringTable.GetString(1027667229)
                 Case 1
                   questionText = StringTable.GetString(1027666483)
                   If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027666493) Else questionText &= StringTable.GetString(1027666442)
                   If negated Then
                     If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027666537) Else questionText &= StringTable.GetString(1027666508)
-                    If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027666611) Else questionText &= StringTable.GetString(1027666617)
+                    If autori(authorIndex)(4) = MenuBuilder.Gender.Female Then questionText &= StringTable.GetString(1027666611) Else questionText &= StringTable.GetString(1027666617)
                     questionText &= StringTable.GetString(1027666560)
                     questionText = questionText & Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(1) & StringTable.GetString(1027656277)
                   Else
                     questionText &= StringTable.GetString(1027666455)
-                    If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027666530) Else questionText &= StringTable.GetString(1027656373)
+                    If autori(authorIndex)(4) = MenuBuilder.Gender.Female Then questionText &= StringTable.GetString(1027666530) Else questionText &= StringTable.GetString(1027656373)
                     questionText = questionText & Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(2) & StringTable.GetString(1027656277)
                   End If
                 Case 2 'rodově neutrální otázka
                   questionText = StringTable.GetString(1027667434)
                   If correctAnswers.Count > 1 Then questionText &= StringTable.GetString(1027656381) Else questionText &= StringTable.GetString(1027656443)
                   questionText &= StringTable.GetString(1027666572) & IIf(negated, StringTable.GetString(1027667411), String.Empty) & StringTable.GetString(1027667418)
-                  If autori(authorIndex)(4) = MenuBuilder.Gender.zena Then questionText &= StringTable.GetString(1027656373)
+                  If autori(authorIndex)(4) = MenuBuilder.Gender.Female Then questionText &= StringTable.GetString(1027656373)
                   questionText &= Space(1) & StringTable.GetString(1027666469) & autori(authorIndex)(1) & StringTable.GetString(1027656277)
               End Select
             Else

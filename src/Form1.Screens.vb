@@ -103,59 +103,59 @@ Partial Public Class Form1
                                 ' still sets _anyTopicLoaded.
                                 Select Case topic
                                     Case 0
-                                        _dataLoader.InitializeLevel(topic)
+                                        _dataLoader.LoadTopic00(topic)
                                     Case 1
-                                        _dataLoader.InitializeAdvanced(topic)
+                                        _dataLoader.LoadTopic01(topic)
                                     Case 2
-                                        _dataLoader.BuildStandardLayout(topic)
+                                        _dataLoader.LoadTopic02(topic)
                                     Case 3
-                                        _dataLoader.Initialize(topic)
+                                        _dataLoader.LoadTopic03(topic)
                                     Case 4
-                                        _dataLoader.BuildFemaleLayout(topic)
+                                        _dataLoader.LoadTopic04(topic)
                                     Case 5
-                                        _dataLoader.BuildAdvancedLayout(topic)
+                                        _dataLoader.LoadTopic05(topic)
                                     Case 6
-                                        _dataLoader.BuildSideMenu(topic)
+                                        _dataLoader.LoadTopic06(topic)
                                     Case 7
-                                        _dataLoader.Populate(topic)
+                                        _dataLoader.LoadTopic07(topic)
                                     Case 8
-                                        _dataLoader.InitSectionTwo(topic)
+                                        _dataLoader.LoadTopic08(topic)
                                     Case 9
-                                        _dataLoader.BuildOptionsMenu2(topic)
+                                        _dataLoader.LoadTopic09(topic)
                                     Case 10
-                                        _dataLoader.InitSectionOne(topic)
+                                        _dataLoader.LoadTopic10(topic)
                                     Case 11
-                                        _dataLoader.BuildContactSection(topic)
+                                        _dataLoader.LoadTopic11(topic)
                                     Case 12
-                                        _dataLoader.InitSectionThree(topic)
+                                        _dataLoader.LoadTopic12(topic)
                                     Case 13
-                                        _dataLoader.BuildPersonalSection(topic)
+                                        _dataLoader.LoadTopic13(topic)
                                     Case 14
-                                        _dataLoader.BuildMainMenu2(topic)
+                                        _dataLoader.LoadTopic14(topic)
                                     Case 15
-                                        _dataLoader.BuildStartMenu2(topic)
+                                        _dataLoader.LoadTopic15(topic)
                                     Case 16
-                                        _dataLoader.BuildLevelMenu2(topic)
+                                        _dataLoader.LoadTopic16(topic)
                                     Case 17
-                                        _dataLoader.BuildResultsMenu(topic)
+                                        _dataLoader.LoadTopic17(topic)
                                     Case 18
-                                        _dataLoader.BuildLevelMenu(topic)
+                                        _dataLoader.LoadTopic18(topic)
                                     Case 19
-                                        _dataLoader.BuildOptionsMenu(topic)
+                                        _dataLoader.LoadTopic19(topic)
                                     Case 20
-                                        _dataLoader.BuildStartMenu(topic)
+                                        _dataLoader.LoadTopic20(topic)
                                     Case 21
-                                        _dataLoader.BuildSummarySection(topic)
+                                        _dataLoader.LoadTopic21(topic)
                                     Case 22
-                                        _dataLoader.BuildFamilySection(topic)
+                                        _dataLoader.LoadTopic22(topic)
                                     Case 23
-                                        _dataLoader.BuildSecondaryMenu(topic)
+                                        _dataLoader.LoadTopic23(topic)
                                     Case 24
-                                        _dataLoader.PopulateAdvanced(topic)
+                                        _dataLoader.LoadTopic24(topic)
                                     Case 25
-                                        _dataLoader.BuildMainMenu(topic)
+                                        _dataLoader.LoadTopic25(topic)
                                     Case 26
-                                        _dataLoader.BuildAuthorEntries(topic)
+                                        _dataLoader.LoadTopic26(topic)
                                 End Select
                             Catch loadEx As Exception
                                 ErrorLog.Write(loadEx.ToString)
@@ -422,12 +422,12 @@ Partial Public Class Form1
             If _anyTopicLoaded Then
                 ' Every loader counter is zeroed before PrepareQuiz, so each run starts from the
                 ' beginning rather than from the previous run's positions.
-                _dataLoader.SelectedIndex = 0
-                _dataLoader.CurrentItem = 0
-                _dataLoader.Phase = 0
-                _dataLoader.TitleCount = 0
-                _dataLoader.PlaceCount = 0
-                _dataLoader.ItemCount = 0
+                _dataLoader.CurrentAuthor = 0
+                _dataLoader.CurrentWork = 0
+                _dataLoader.CurrentHero = 0
+                _dataLoader.CurrentPlace = 0
+                _dataLoader.CurrentCzechPlace = 0
+                _dataLoader.ArtCount = 0
                 _dataLoader.Cursor = 0
                 _dataLoader.CenturyCount = 0
                 _attemptNumber = 1

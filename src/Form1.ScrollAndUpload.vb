@@ -42,8 +42,8 @@ Partial Public Class Form1
             _answers(i) = String.Empty
             _questionCorrect(i) = 0
         Next
-        _dataLoader.SelectedIndex = 0
-        _dataLoader.CurrentItem = 0
+        _dataLoader.CurrentAuthor = 0
+        _dataLoader.CurrentWork = 0
         BadAnswerButton.Visible = False
         _isPaused = False
         _bannerHovered = 0

@@ -283,7 +283,7 @@ Partial Public Class Form1
             Dim bannerFont As Font = New Font(_baseFontFamily, 9 + Me._baseSizeOffset, FontStyle.Bold)
             If Not _isReviewMode Then
                 ' The dark block starts at _timeBarBounds.Width and runs to the right edge: with
-                ' Level 200 and bounds width 150 it spans x 150 to 200.
+                ' Width 200 and bounds width 150 it spans x 150 to 200.
                 Dim darkBrush As New SolidBrush(Color.FromArgb(20, 0, 0))
                 g.FillRectangle(darkBrush, New Rectangle(_banner.Width - (_banner.Width - _timeBarBounds.Width), 0, _banner.Width - _timeBarBounds.Width, _banner.Height))
                 darkBrush.Dispose()
@@ -300,7 +300,7 @@ Partial Public Class Form1
 
                 Dim textSize As SizeF = g.MeasureString(_banner.Text, bannerFont)
                 g.DrawRectangle(Pens.Black, New Rectangle(0, 0, _banner.Width - 1, _banner.Height - 1))
-                ' Centred horizontally: Level 200 and text 80 wide put it at x 60.
+                ' Centred horizontally: Width 200 and text 80 wide put it at x 60.
                 g.DrawString(_banner.Text, bannerFont, Brushes.White, CSng(_banner.Width / 2 - textSize.Width / 2), 1)
             Else
                 Dim textSize As SizeF = g.MeasureString(_banner.Text, bannerFont)

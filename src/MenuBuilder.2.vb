@@ -6,11 +6,11 @@ Partial Public NotInheritable Class MenuBuilder
     ''' throws InvalidCastException. A fractional value is rounded to even, so 2.5 gives 2 and 3.5
     ''' gives 4.
     ''' </summary>
-    Public Sub Initialize(ByVal e As Object)
+    Public Sub LoadTopic03(ByVal e As Object)
 
-        ' Level is assigned first. If the conversion throws, Hint and SelectedIndex keep their old
+        ' CurrentTopic is assigned first. If the conversion throws, CurrentAuthorKey and CurrentAuthor keep their old
         ' values and no items are added.
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
         ' Položky zapsané předchozím tématem nepatří k otázkám níže, které se ptají z kontextu.
         Pending.Clear()
 
@@ -19,28 +19,28 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027629643), Category2.Primary, True, False, [Variant].Default, Nothing, String.Empty)
         ' The mistakes registered below follow this question in call order. Moving the question
         ' would change which items come after it.
-        AddQuestion(StringTable.GetString(1027629731), ChoiceKind.Multiple, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027629731), ChoiceKind.Work, True, Nothing, False)
 
         ' Six spelling mistakes are registered back to back, all with True. Their order is the
         ' order they are added in.
-        RegisterMistakeCz(StringTable.GetString(1027629818), True)
+        RegisterCzechPlace(StringTable.GetString(1027629818), True)
 
-        RegisterMistakeCz(StringTable.GetString(1027629766), True)
+        RegisterCzechPlace(StringTable.GetString(1027629766), True)
 
-        RegisterMistakeCz(StringTable.GetString(1027629779), True)
+        RegisterCzechPlace(StringTable.GetString(1027629779), True)
 
-        RegisterMistakeCz(StringTable.GetString(1027629858), True)
+        RegisterCzechPlace(StringTable.GetString(1027629858), True)
 
-        RegisterMistakeCz(StringTable.GetString(1027629835), True)
+        RegisterCzechPlace(StringTable.GetString(1027629835), True)
 
-        RegisterMistakeCz(StringTable.GetString(1027629851), True)
+        RegisterCzechPlace(StringTable.GetString(1027629851), True)
 
-        ' This is the only question in the class with ChoiceKind.Text. The rest use Multiple or
-        ' Single.
-        AddQuestion(StringTable.GetString(1027629930), ChoiceKind.Text, True, Nothing, False)
+        ' This is the only question in the class with ChoiceKind.CzechPlace. The rest use Work or
+        ' Author.
+        AddQuestion(StringTable.GetString(1027629930), ChoiceKind.CzechPlace, True, Nothing, False)
 
         AddEntry(StringTable.GetString(1027629959), Category2.Primary, True, False, [Variant].Default, Nothing, String.Empty)
-        AddQuestion(StringTable.GetString(1027629978), ChoiceKind.Multiple, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027629978), ChoiceKind.Work, True, Nothing, False)
 
         ' The entry added right after an author is placed next to that author in call order. Keep
         ' each RegisterAuthor above its own AddEntry calls when reordering.
@@ -106,7 +106,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' its own entry, so either can be moved without splitting a pair.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor(StringTable.GetString(1027631636), StringTable.GetString(1027631699), Category.General, Gender.Male, String.Empty, True)
-            ' This string resource is also used by the entry at 323 in BuildFemaleLayout.
+            ' This string resource is also used by the entry at 323 in LoadTopic04.
             AddEntry(StringTable.GetString(1027652592), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027631756), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
@@ -131,7 +131,7 @@ Partial Public NotInheritable Class MenuBuilder
 
             RegisterAuthor(StringTable.GetString(1027634708), StringTable.GetString(1027634798), Category.General, Gender.Male, String.Empty, True)
             AddEntry(StringTable.GetString(1027634758), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
-            ' This is the last call in Initialize and is made only at advanced difficulty. It
+            ' This is the last call in LoadTopic03 and is made only at advanced difficulty. It
             ' passes False as the final argument and no entry follows it.
             RegisterAuthor(StringTable.GetString(1027634845), StringTable.GetString(1027634906), Category.General, Gender.Male, String.Empty, False)
         End If
@@ -142,11 +142,11 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Builds the standard lesson from an Integer. CShort throws OverflowException outside
     ''' -32768..32767. For example, 40000 throws and 7 stores 7.
     ''' </summary>
-    Public Sub BuildStandardLayout(ByVal e As Integer)
+    Public Sub LoadTopic02(ByVal e As Integer)
 
-        ' Level is assigned first. If CShort throws, the other two fields and the menu stay as
+        ' CurrentTopic is assigned first. If CShort throws, the other two fields and the menu stay as
         ' they were.
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
 
         RegisterAuthor(StringTable.GetString(1027634969), StringTable.GetString(1027635059), Category.General, Gender.Male, String.Empty, True)
 
@@ -190,7 +190,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         ' A single-choice question placed between author groups. Its position in the call order
         ' sets where it appears.
-        AddQuestion(StringTable.GetString(1027634556), ChoiceKind.Single, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027634556), ChoiceKind.Author, True, Nothing, False)
 
         RegisterAuthor(StringTable.GetString(1027634611), StringTable.GetString(1027634571), Category.General, Gender.Male, String.Empty, True)
 
@@ -219,7 +219,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027633863), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
             ' This question is added only at advanced difficulty, together with its author and
             ' entry. At other difficulties the lesson has only the questions at 151 and 227.
-            AddQuestion(StringTable.GetString(1027633930), ChoiceKind.Single, True, Nothing, False)
+            AddQuestion(StringTable.GetString(1027633930), ChoiceKind.Author, True, Nothing, False)
         End If
 
         RegisterAuthor(StringTable.GetString(1027634059), StringTable.GetString(1027634076), Category.General, Gender.Male, String.Empty, True)
@@ -275,21 +275,21 @@ Partial Public NotInheritable Class MenuBuilder
         End If
 
         ' The closing question is added after every entry, at every difficulty.
-        AddQuestion(StringTable.GetString(1027620897), ChoiceKind.Single, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027620897), ChoiceKind.Author, True, Nothing, False)
 
     End Sub
 
     ''' <summary>
-    ''' Builds the lesson that includes authors with Gender.zena. The argument handling matches
-    ''' BuildStandardLayout, with the same Short range.
+    ''' Builds the lesson that includes authors with Gender.Female. The argument handling matches
+    ''' LoadTopic02, with the same Short range.
     ''' </summary>
-    Public Sub BuildFemaleLayout(ByVal e As Integer)
+    Public Sub LoadTopic04(ByVal e As Integer)
 
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
 
-        ' At advanced difficulty, the first call registers an author with Gender.zena and the same
+        ' At advanced difficulty, the first call registers an author with Gender.Female and the same
         ' string resource for both names. False is passed and no entry follows.
-        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then RegisterAuthor(StringTable.GetString(1027633262), StringTable.GetString(1027633262), Category.General, Gender.zena, String.Empty, False)
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then RegisterAuthor(StringTable.GetString(1027633262), StringTable.GetString(1027633262), Category.General, Gender.Female, String.Empty, False)
 
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor(StringTable.GetString(1027633237), StringTable.GetString(1027633334), Category.General, Gender.Male, String.Empty, True)
@@ -343,8 +343,8 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027637190), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An author with Gender.zena added at every difficulty.
-        RegisterAuthor(StringTable.GetString(1027636261), StringTable.GetString(1027636287), Category.General, Gender.zena, String.Empty, True)
+        ' An author with Gender.Female added at every difficulty.
+        RegisterAuthor(StringTable.GetString(1027636261), StringTable.GetString(1027636287), Category.General, Gender.Female, String.Empty, True)
 
         AddEntry(StringTable.GetString(1027636241), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
@@ -366,7 +366,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027636447), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
         ' A single-choice question between author groups. It is added at every difficulty.
-        AddQuestion(StringTable.GetString(1027623720), ChoiceKind.Single, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027623720), ChoiceKind.Author, True, Nothing, False)
 
         RegisterAuthor(StringTable.GetString(1027636490), StringTable.GetString(1027636508), Category.General, Gender.Male, String.Empty, True)
 
@@ -388,7 +388,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         RegisterAuthor(StringTable.GetString(1027636054), StringTable.GetString(1027636097), Category.General, Gender.Male, String.Empty, True)
 
-        ' Reuses the string resource of the advanced entry at 83 in Initialize.
+        ' Reuses the string resource of the advanced entry at 83 in LoadTopic03.
         AddEntry(StringTable.GetString(1027652592), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
         ' Two advanced-only authors, both with False and no entries.
@@ -414,7 +414,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero(StringTable.GetString(1027635626), StringTable.GetString(1027635587), True, True)
 
         ' A multiple-choice question. The five entries after it are added at every difficulty.
-        AddQuestion(StringTable.GetString(1027635610), ChoiceKind.Multiple, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027635610), ChoiceKind.Work, True, Nothing, False)
 
         AddEntry(StringTable.GetString(1027606145), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
@@ -443,9 +443,9 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Builds the advanced lesson. Unlike the other build methods, most authors here get a
     ''' localized string as the fifth argument instead of String.Empty.
     ''' </summary>
-    Public Sub BuildAdvancedLayout(ByVal e As Integer)
+    Public Sub LoadTopic05(ByVal e As Integer)
 
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
 
         ' The fifth argument comes from its own string resource. The exception is the author at
         ' 454, which passes String.Empty.

@@ -6,11 +6,11 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Difficulty.pokrocila, so any other setting gives a shorter list with the remaining calls in
     ''' the same order.
     ''' </summary>
-    Public Sub BuildPersonalSection(ByVal e As Integer)
-        ' The three fields are reset before anything is added, so a section never inherits Hint or
-        ' SelectedIndex from the one built before it. CShort checks the range: e = 3 gives Level
+    Public Sub LoadTopic13(ByVal e As Integer)
+        ' The three fields are reset before anything is added, so a section never inherits CurrentAuthorKey or
+        ' CurrentAuthor from the one built before it. CShort checks the range: e = 3 gives CurrentTopic
         ' 3, while e = 40000 throws OverflowException and nothing in the section is added.
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
         ' No argument ties an entry to an author. In this code the only link is call order, so
         ' moving a call changes which RegisterAuthor it follows.
         RegisterAuthor(StringTable.GetString(1027604890), StringTable.GetString(1027604981), Category.Standard, Gender.Male, String.Empty, True)
@@ -40,32 +40,32 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds this level's section. Unlike BuildPersonalSection, it interleaves AddQuestion calls.
+    ''' Builds this level's section. Unlike LoadTopic13, it interleaves AddQuestion calls.
     ''' Their option arrays reuse the exact StringTable ids of entries added just before them.
     ''' </summary>
-    Public Sub BuildContactSection(ByVal e As Integer)
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+    Public Sub LoadTopic11(ByVal e As Integer)
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
         ' These first entries pass False as the fourth argument, unlike the later entries in this
         ' method and in the other sections.
         AddEntry(StringTable.GetString(1027606793), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027646398), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty)
         ' The option array repeats the two ids added on the line above. Changing an entry id
         ' without changing it here breaks the match.
-        AddQuestion(StringTable.GetString(1027606906), ChoiceKind.Many, False, New String() {StringTable.GetString(1027606793), StringTable.GetString(1027646398)}, False)
+        AddQuestion(StringTable.GetString(1027606906), ChoiceKind.Work, False, New String() {StringTable.GetString(1027606793), StringTable.GetString(1027646398)}, False)
         AddEntry(StringTable.GetString(1027645986), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027646904), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027646957), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty)
         ' The options are the three entries added just above. This question passes True as its
         ' last argument, where the one before passes False.
-        AddQuestion(StringTable.GetString(1027646057), ChoiceKind.Many, False, New String() {StringTable.GetString(1027645986), StringTable.GetString(1027646904), StringTable.GetString(1027646957)}, True)
+        AddQuestion(StringTable.GetString(1027646057), ChoiceKind.Work, False, New String() {StringTable.GetString(1027645986), StringTable.GetString(1027646904), StringTable.GetString(1027646957)}, True)
         AddEntry(StringTable.GetString(1027646080), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027646189), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027646168), Category2.Normal, True, False, [Variant].Normal, Nothing, String.Empty)
-        AddQuestion(StringTable.GetString(1027646270), ChoiceKind.Many, False, New String() {StringTable.GetString(1027646080), StringTable.GetString(1027646189), StringTable.GetString(1027646168)}, True)
+        AddQuestion(StringTable.GetString(1027646270), ChoiceKind.Work, False, New String() {StringTable.GetString(1027646080), StringTable.GetString(1027646189), StringTable.GetString(1027646168)}, True)
         ' Across this file, AddQuestion gets True as its third argument exactly when the option
         ' array is Nothing, and False when an array is given.
-        RegisterAuthor(StringTable.GetString(1027607005), StringTable.GetString(1027610128), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027610191), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddQuestion(StringTable.GetString(1027610273), ChoiceKind.Many, True, Nothing, False)
+        RegisterAuthor(StringTable.GetString(1027607005), StringTable.GetString(1027610128), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027610191), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddQuestion(StringTable.GetString(1027610273), ChoiceKind.Work, True, Nothing, False)
         AddEntry(StringTable.GetString(1027610436), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027610459), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027610536), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027610521), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027610602), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : RegisterAuthor(StringTable.GetString(1027610589), StringTable.GetString(1027609602), Category.Standard, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027609707), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027609776), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027609905), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027609859), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
-        ' Same author and entry ids as in BuildPersonalSection, but with Category2.Normal. The two
+        ' Same author and entry ids as in LoadTopic13, but with Category2.Normal. The two
         ' sections keep separate copies, so editing one does not change the other.
         RegisterAuthor(StringTable.GetString(1027607067), StringTable.GetString(1027607146), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027607167), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027607127), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027609882), StringTable.GetString(1027609983), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027610018), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027610051), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027610078), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -109,14 +109,14 @@ Partial Public NotInheritable Class MenuBuilder
     ''' If the reset changes, the four Build methods and this one must change together.
     ''' </summary>
     Public Sub ResetState(ByVal e As Integer)
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
     End Sub
 
     ''' <summary>
     ''' Has no SET_OBTIZNOST check, so this section comes out the same at every difficulty.
     ''' </summary>
-    Public Sub BuildFamilySection(ByVal e As Integer)
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
+    Public Sub LoadTopic22(ByVal e As Integer)
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
         RegisterAuthor(StringTable.GetString(1027611250), StringTable.GetString(1027611215), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027611310), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611270), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027611367), StringTable.GetString(1027611380), Category.Standard, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027611343), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611454), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611402), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611418), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611503), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611462), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -133,9 +133,9 @@ Partial Public NotInheritable Class MenuBuilder
     ''' RegisterAuthor argument instead of String.Empty. The last two authors pass String.Empty, as
     ''' the other sections do.
     ''' </summary>
-    Public Sub BuildSummarySection(ByVal e As Integer)
-        Level = CShort(e) : Hint = String.Empty : SelectedIndex = -1
-        RegisterAuthor(StringTable.GetString(1027614513), StringTable.GetString(1027614465), Category.Standard, Gender.Male, StringTable.GetString(1027614481), True) : AddQuestion(StringTable.GetString(1027614561), ChoiceKind.One, True, Nothing, False)
+    Public Sub LoadTopic21(ByVal e As Integer)
+        CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
+        RegisterAuthor(StringTable.GetString(1027614513), StringTable.GetString(1027614465), Category.Standard, Gender.Male, StringTable.GetString(1027614481), True) : AddQuestion(StringTable.GetString(1027614561), ChoiceKind.Author, True, Nothing, False)
         AddEntry(StringTable.GetString(1027614625), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027614604), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027614697), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027614661), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027613754), StringTable.GetString(1027613709), Category.Standard, Gender.Male, StringTable.GetString(1027613798), True) : AddEntry(StringTable.GetString(1027613814), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' This block and the next line test the same setting separately. Either both are added or
         ' neither is.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            AddQuestion(StringTable.GetString(1027613324), ChoiceKind.One, True, Nothing, False) : AddEntry(StringTable.GetString(1027613507), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027613606), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027613623), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
+            AddQuestion(StringTable.GetString(1027613324), ChoiceKind.Author, True, Nothing, False) : AddEntry(StringTable.GetString(1027613507), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027613606), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027613623), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027613638), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027612709), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027612675), StringTable.GetString(1027612694), Category.Standard, Gender.Male, StringTable.GetString(1027612783), True) : AddEntry(StringTable.GetString(1027612788), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027612845), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027612807), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -154,13 +154,13 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027612908), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
             ' The options are entry ids from this section. The first comes from the line above,
             ' the other two from the author group just before this block.
-            AddQuestion(StringTable.GetString(1027612925), ChoiceKind.Many, False, New String() {StringTable.GetString(1027612908), StringTable.GetString(1027612807), StringTable.GetString(1027612845)}, False)
+            AddQuestion(StringTable.GetString(1027612925), ChoiceKind.Work, False, New String() {StringTable.GetString(1027612908), StringTable.GetString(1027612807), StringTable.GetString(1027612845)}, False)
             ' The first option id is an entry of that same author group. The other two are ids
             ' that the next conditional line adds as entries.
-            AddQuestion(StringTable.GetString(1027613098), ChoiceKind.Many, False, New String() {StringTable.GetString(1027612788), StringTable.GetString(1027616273), StringTable.GetString(1027616376)}, False)
+            AddQuestion(StringTable.GetString(1027613098), ChoiceKind.Work, False, New String() {StringTable.GetString(1027612788), StringTable.GetString(1027616273), StringTable.GetString(1027616376)}, False)
         End If
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027616337), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027616273), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027616376), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
-        ' Same author ids as in BuildContactSection, here with a fifth argument. The hero and one
+        ' Same author ids as in LoadTopic11, here with a fifth argument. The hero and one
         ' entry below also repeat ids from that section.
         RegisterAuthor(StringTable.GetString(1027611861), StringTable.GetString(1027611960), Category.Standard, Gender.Male, StringTable.GetString(1027616424), True) : AddEntry(StringTable.GetString(1027616440), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero(StringTable.GetString(1027612024), StringTable.GetString(1027611997), True, True) : AddEntry(StringTable.GetString(1027616401), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027612005), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -168,21 +168,21 @@ Partial Public NotInheritable Class MenuBuilder
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027616453), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027616547), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027616534), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027616597), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         ' All six calls run before the AddQuestion below them, in this fixed order, at every
         ' setting.
-        RegisterMistakeCz(StringTable.GetString(1027616676), True) : RegisterMistakeCz(StringTable.GetString(1027616695), True) : RegisterMistakeCz(StringTable.GetString(1027629851), True)
-        RegisterMistakeCz(StringTable.GetString(1027616641), True) : RegisterMistakeCz(StringTable.GetString(1027616653), True) : RegisterMistakeCz(StringTable.GetString(1027616664), True)
-        ' Follows the six RegisterMistakeCz calls and passes Nothing with True, in line with the
+        RegisterCzechPlace(StringTable.GetString(1027616676), True) : RegisterCzechPlace(StringTable.GetString(1027616695), True) : RegisterCzechPlace(StringTable.GetString(1027629851), True)
+        RegisterCzechPlace(StringTable.GetString(1027616641), True) : RegisterCzechPlace(StringTable.GetString(1027616653), True) : RegisterCzechPlace(StringTable.GetString(1027616664), True)
+        ' Follows the six RegisterCzechPlace calls and passes Nothing with True, in line with the
         ' rule for questions without an option array.
-        AddQuestion(StringTable.GetString(1027616745), ChoiceKind.tri, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027616745), ChoiceKind.CzechPlace, True, Nothing, False)
         ' The option array holds two author ids: the author registered earlier in this method and
         ' the one registered at the start of this line. Both RegisterAuthor ids must stay as they
         ' are for the options to match.
-        RegisterAuthor(StringTable.GetString(1027615860), StringTable.GetString(1027615821), Category.Standard, Gender.Female, StringTable.GetString(1027615910), True) : AddEntry(StringTable.GetString(1027615923), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddQuestion(StringTable.GetString(1027615932), ChoiceKind.One, False, New String() {StringTable.GetString(1027611861), StringTable.GetString(1027615860)}, True)
+        RegisterAuthor(StringTable.GetString(1027615860), StringTable.GetString(1027615821), Category.Standard, Gender.Female, StringTable.GetString(1027615910), True) : AddEntry(StringTable.GetString(1027615923), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddQuestion(StringTable.GetString(1027615932), ChoiceKind.Author, False, New String() {StringTable.GetString(1027611861), StringTable.GetString(1027615860)}, True)
         ' The eight mistakes and their question sit in one block. At any other setting, neither
         ' the mistakes nor the question is added.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            RegisterMistake(StringTable.GetString(1027616119), True) : RegisterMistake(StringTable.GetString(1027616066), True) : RegisterMistake(StringTable.GetString(1027616076), True) : RegisterMistake(StringTable.GetString(1027616095), True)
-            RegisterMistake(StringTable.GetString(1027616168), True) : RegisterMistake(StringTable.GetString(1027616185), True) : RegisterMistake(StringTable.GetString(1027616132), True) : RegisterMistake(StringTable.GetString(1027616151), True)
-            AddQuestion(StringTable.GetString(1027616225), ChoiceKind.dva, True, Nothing, False)
+            RegisterPlace(StringTable.GetString(1027616119), True) : RegisterPlace(StringTable.GetString(1027616066), True) : RegisterPlace(StringTable.GetString(1027616076), True) : RegisterPlace(StringTable.GetString(1027616095), True)
+            RegisterPlace(StringTable.GetString(1027616168), True) : RegisterPlace(StringTable.GetString(1027616185), True) : RegisterPlace(StringTable.GetString(1027616132), True) : RegisterPlace(StringTable.GetString(1027616151), True)
+            AddQuestion(StringTable.GetString(1027616225), ChoiceKind.Place, True, Nothing, False)
         End If
         RegisterAuthor(StringTable.GetString(1027615338), StringTable.GetString(1027615359), Category.Standard, Gender.Male, StringTable.GetString(1027615315), True) : AddEntry(StringTable.GetString(1027615320), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027615423), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then

@@ -5,19 +5,19 @@ Option Infer Off
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' Builds the start menu for level e. Level, Hint and SelectedIndex are reset before any
+    ''' Builds the start menu for level e. CurrentTopic, CurrentAuthorKey and CurrentAuthor are reset before any
     ''' registration, as in the other Build methods. Worked count: 9 authors at basic difficulty and
     ''' 14 at advanced, because five guarded blocks each add one author.
     ''' </summary>
-    Public Sub BuildStartMenu(ByVal e As Integer)
+    Public Sub LoadTopic20(ByVal e As Integer)
         ' CShort enforces the Short range: e = 7 gives 7, while e = 40000 throws an
         ' OverflowException before anything is registered. The other Build methods convert the
         ' same way.
-        Level = CShort(e)
+        CurrentTopic = CShort(e)
         ' This is reset to an empty string, not Nothing.
-        Hint = String.Empty
+        CurrentAuthorKey = String.Empty
         ' Every Build method sets this to -1 before any entry is added.
-        SelectedIndex = -1
+        CurrentAuthor = -1
         ' This author is registered unconditionally, so the menu has at least one author at any
         ' difficulty.
         RegisterAuthor(StringTable.GetString(1027618024), StringTable.GetString(1027617993), Category.a, Gender.Male, StringTable.GetString(1027618090), True)
@@ -128,10 +128,10 @@ Partial Public NotInheritable Class MenuBuilder
     ''' only, it mixes Category values d, f, e, j, l, c, m and b. Worked count: 13 authors at basic
     ''' difficulty and 19 at advanced.
     ''' </summary>
-    Public Sub BuildOptionsMenu(ByVal e As Integer)
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic19(ByVal e As Integer)
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         RegisterAuthor(StringTable.GetString(1027619797), StringTable.GetString(1027618856), Category.d, Gender.Male, StringTable.GetString(1027618817), True)
         AddEntry(StringTable.GetString(1027618833), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027618916), StringTable.GetString(1027618936), Category.d, Gender.Male, StringTable.GetString(1027618898), True)
@@ -218,10 +218,10 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Builds the level menu for level e. Worked count: 10 authors at basic difficulty and 12 at
     ''' advanced.
     ''' </summary>
-    Public Sub BuildLevelMenu(ByVal e As Integer)
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic18(ByVal e As Integer)
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         RegisterAuthor(StringTable.GetString(1027720027), StringTable.GetString(1027720126), Category.a, Gender.Male, String.Empty, True)
         ' This entry, the advanced one after it and the next author's first entry use Category2.a.
         ' Every other entry in this menu uses Category2.b.
@@ -239,18 +239,18 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor(StringTable.GetString(1027719539), StringTable.GetString(1027719496), Category.a, Gender.Male, String.Empty, True)
         ' At advanced difficulty an AddQuestion comes before this author's first entry. At basic
         ' difficulty the author goes straight to the AddEntry below.
-        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddQuestion(StringTable.GetString(1027719599), ChoiceKind.a, True, Nothing, False)
+        If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddQuestion(StringTable.GetString(1027719599), ChoiceKind.Author, True, Nothing, False)
         AddEntry(StringTable.GetString(1027722800), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027722755), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027722854), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         End If
-        ' This author is registered with Gender.zena; the results menu has the only other such
+        ' This author is registered with Gender.Female; the results menu has the only other such
         ' call.
-        RegisterAuthor(StringTable.GetString(1027722874), StringTable.GetString(1027722828), Category.a, Gender.zena, String.Empty, True)
+        RegisterAuthor(StringTable.GetString(1027722874), StringTable.GetString(1027722828), Category.a, Gender.Female, String.Empty, True)
         AddEntry(StringTable.GetString(1027722918), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            ' Uses the same author keys as the advanced-only author in BuildStartMenu. Here the
+            ' Uses the same author keys as the advanced-only author in LoadTopic20. Here the
             ' fifth argument is empty and only three of that author's entries are listed, in a
             ' different order. Editing the author in one menu leaves the other unchanged.
             RegisterAuthor(StringTable.GetString(1027616824), StringTable.GetString(1027616793), Category.a, Gender.Male, String.Empty, True)
@@ -261,7 +261,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor(StringTable.GetString(1027722941), StringTable.GetString(1027722980), Category.a, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027722961), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027723041), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
-        ' Repeats the author keys registered in BuildStartMenu. Here it passes String.Empty
+        ' Repeats the author keys registered in LoadTopic20. Here it passes String.Empty
         ' instead of a fifth key and has a single entry of its own.
         RegisterAuthor(StringTable.GetString(1027620023), StringTable.GetString(1027619979), Category.a, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027723063), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
@@ -276,7 +276,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027723221), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         End If
         RegisterAuthor(StringTable.GetString(1027612607), StringTable.GetString(1027612552), Category.a, Gender.Male, StringTable.GetString(1027722242), True)
-        AddQuestion(StringTable.GetString(1027722258), ChoiceKind.a, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027722258), ChoiceKind.Author, True, Nothing, False)
         AddEntry(StringTable.GetString(1027722391), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027612568), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         ' These three RegisterHero calls pass False, True, False as the last argument. Every other
@@ -286,17 +286,17 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero(StringTable.GetString(1027611670), StringTable.GetString(1027611717), True, False)
         AddEntry(StringTable.GetString(1027722494), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027722461), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
-        ' These calls run at advanced difficulty only: six RegisterMistakeCz calls, then an
-        ' AddQuestion with ChoiceKind.f and two more entries. At basic difficulty this author's
+        ' These calls run at advanced difficulty only: six RegisterCzechPlace calls, then an
+        ' AddQuestion with ChoiceKind.CzechPlace and two more entries. At basic difficulty this author's
         ' list ends with the entry just above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            RegisterMistakeCz(StringTable.GetString(1027629858), True)
-            RegisterMistakeCz(StringTable.GetString(1027722556), True)
-            RegisterMistakeCz(StringTable.GetString(1027722517), True)
-            RegisterMistakeCz(StringTable.GetString(1027616641), True)
-            RegisterMistakeCz(StringTable.GetString(1027722592), True)
-            RegisterMistakeCz(StringTable.GetString(1027722581), True)
-            AddQuestion(StringTable.GetString(1027722664), ChoiceKind.f, True, Nothing, False)
+            RegisterCzechPlace(StringTable.GetString(1027629858), True)
+            RegisterCzechPlace(StringTable.GetString(1027722556), True)
+            RegisterCzechPlace(StringTable.GetString(1027722517), True)
+            RegisterCzechPlace(StringTable.GetString(1027616641), True)
+            RegisterCzechPlace(StringTable.GetString(1027722592), True)
+            RegisterCzechPlace(StringTable.GetString(1027722581), True)
+            AddQuestion(StringTable.GetString(1027722664), ChoiceKind.CzechPlace, True, Nothing, False)
             AddEntry(StringTable.GetString(1027721769), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027721756), Category2.b, True, True, [Variant].a, Nothing, String.Empty)
         End If
@@ -306,10 +306,10 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Builds the results menu for level e, with every entry under Category2.c. Worked count: 10
     ''' authors at basic difficulty and 13 at advanced, added by three guarded blocks.
     ''' </summary>
-    Public Sub BuildResultsMenu(ByVal e As Integer)
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic17(ByVal e As Integer)
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         RegisterAuthor(StringTable.GetString(1027626946), StringTable.GetString(1027626021), Category.a, Gender.Male, StringTable.GetString(1027625998), True)
         AddEntry(StringTable.GetString(1027626014), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027626057), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
@@ -329,7 +329,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027625661), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027625628), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027625675), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
-        RegisterAuthor(StringTable.GetString(1027628654), StringTable.GetString(1027628613), Category.a, Gender.zena, String.Empty, True)
+        RegisterAuthor(StringTable.GetString(1027628654), StringTable.GetString(1027628613), Category.a, Gender.Female, String.Empty, True)
         AddEntry(StringTable.GetString(1027628636), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027628721), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
         ' This is the only RegisterAuthor call in the class whose last argument is False; every
@@ -340,7 +340,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027721803), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027719395), StringTable.GetString(1027719364), Category.a, Gender.Male, StringTable.GetString(1027721902), True)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027721918), Category2.c, True, True, [Variant].a, Nothing, String.Empty)
-        ' Uses the same entry key (1027605500) as BuildLevelMenu, but files it under Category2.c
+        ' Uses the same entry key (1027605500) as LoadTopic18, but files it under Category2.c
         ' like the rest of this menu. The author above repeats that menu's keys too, here with a
         ' fifth argument where the level menu passes String.Empty.
         AddEntry(StringTable.GetString(1027605500), Category2.c, True, True, [Variant].a, Nothing, String.Empty)

@@ -6,16 +6,16 @@ Partial Public NotInheritable Class MenuBuilder
     ''' difficulty is read again before each gated block. At basic level 17 figures are registered;
     ''' at advanced level there are 19.
     ''' </summary>
-    Public Sub InitSectionOne(e As Integer)
+    Public Sub LoadTopic10(e As Integer)
         ' With the default overflow checking, CShort throws OverflowException when e lies outside
-        ' -32768 to 32767. This is the first assignment, so on that failure Hint, SelectedIndex
-        ' and Level keep their earlier values and no figure is registered.
-        Level = CShort(e)
-        Hint = String.Empty
-        ' -1 lies outside any zero-based index range. Hint and SelectedIndex are reset at the
+        ' -32768 to 32767. This is the first assignment, so on that failure CurrentAuthorKey, CurrentAuthor
+        ' and CurrentTopic keep their earlier values and no figure is registered.
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        ' -1 lies outside any zero-based index range. CurrentAuthorKey and CurrentAuthor are reset at the
         ' start of every section load, so values from a previously loaded section do not carry
         ' over.
-        SelectedIndex = -1
+        CurrentAuthor = -1
         RegisterAuthor(StringTable.GetString(1027625446), StringTable.GetString(1027625466), Category.Basic, Gender.Male, StringTable.GetString(1027625421), True)
         ' Every AddEntry call in this file passes the same trailing values (True, True,
         ' [Variant].Normal, Nothing, String.Empty). Only the key and the Category2 value differ
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MenuBuilder
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             ' Questions created with True as the third argument pass Nothing as the option list.
             ' Only questions created with False carry an explicit key array.
-            AddQuestion(StringTable.GetString(1027730396), ChoiceKind.Simple, True, Nothing, False)
+            AddQuestion(StringTable.GetString(1027730396), ChoiceKind.Author, True, Nothing, False)
             AddEntry(StringTable.GetString(1027729506), Category2.Standard, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
         AddEntry(StringTable.GetString(1027729583), Category2.Standard, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -166,10 +166,10 @@ Partial Public NotInheritable Class MenuBuilder
     ''' every level. The Rare figure, the Bonus figure and the two Hidden figures are added only at
     ''' advanced difficulty, for 15 in all.
     ''' </summary>
-    Public Sub InitSectionTwo(e As Integer)
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic08(e As Integer)
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         ' This figure gets 3 entries at every level and 5 more at advanced difficulty, 8 in all.
         ' Its first three entries are also the members of the answer group below.
         RegisterAuthor(StringTable.GetString(1027729652), StringTable.GetString(1027729613), Category.Major, Gender.Male, StringTable.GetString(1027729701), True)
@@ -185,12 +185,12 @@ Partial Public NotInheritable Class MenuBuilder
         End If
         ' Both questions come after the whole entry list of the first figure, including its
         ' advanced entries, so at either level they follow that figure's last entry.
-        AddQuestion(StringTable.GetString(1027729864), ChoiceKind.Simple, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027729864), ChoiceKind.Author, True, Nothing, False)
         ' The three group keys are the same keys as the first three entries of the figure above.
         ' Those entries are added at every difficulty, so every group member is present at any
         ' level. The figure's advanced-only entries are not part of the group. Changing one of
         ' those entry keys means changing it here too.
-        AddQuestion(StringTable.GetString(1027733053), ChoiceKind.Group, False, New String() {StringTable.GetString(1027729717), StringTable.GetString(1027729675), StringTable.GetString(1027729694)}, True)
+        AddQuestion(StringTable.GetString(1027733053), ChoiceKind.Work, False, New String() {StringTable.GetString(1027729717), StringTable.GetString(1027729675), StringTable.GetString(1027729694)}, True)
         RegisterAuthor(StringTable.GetString(1027733154), StringTable.GetString(1027733179), Category.Major, Gender.Male, StringTable.GetString(1027733139), True)
         AddEntry(StringTable.GetString(1027733219), Category2.Standard, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
@@ -292,10 +292,10 @@ Partial Public NotInheritable Class MenuBuilder
     ''' use Category2.Alternate, unlike sections one and two. 14 figures are registered at every
     ''' level and 17 at advanced difficulty.
     ''' </summary>
-    Public Sub InitSectionThree(e As Integer)
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic12(e As Integer)
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         RegisterAuthor(StringTable.GetString(1027735333), StringTable.GetString(1027735356), Category.Major, Gender.Male, StringTable.GetString(1027735322), True)
         AddEntry(StringTable.GetString(1027735402), Category2.Alternate, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027735361), Category2.Alternate, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -333,7 +333,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' one whose name and second key are the same, and the one in the later gated block. At
         ' other levels the list still holds all five keys while only three of those figures are
         ' registered.
-        AddQuestion(StringTable.GetString(1027734887), ChoiceKind.Simple, False, New String() {StringTable.GetString(1027735427), StringTable.GetString(1027735333), StringTable.GetString(1027734734), StringTable.GetString(1027734611), StringTable.GetString(1027735444)}, False)
+        AddQuestion(StringTable.GetString(1027734887), ChoiceKind.Author, False, New String() {StringTable.GetString(1027735427), StringTable.GetString(1027735333), StringTable.GetString(1027734734), StringTable.GetString(1027734611), StringTable.GetString(1027735444)}, False)
         RegisterAuthor(StringTable.GetString(1027735014), StringTable.GetString(1027735035), Category.Minor, Gender.Male, StringTable.GetString(1027734990), True)
         AddEntry(StringTable.GetString(1027735006), Category2.Alternate, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
@@ -391,7 +391,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' No entry follows this figure. The question below comes next and then a new figure, so at
         ' any level this figure has no entries. Its last flag is False.
         RegisterAuthor(StringTable.GetString(1027604890), StringTable.GetString(1027604981), Category.Basic, Gender.Male, String.Empty, False)
-        AddQuestion(StringTable.GetString(1027733634), ChoiceKind.Simple, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027733634), ChoiceKind.Author, True, Nothing, False)
         RegisterAuthor(StringTable.GetString(1027607392), StringTable.GetString(1027607369), Category.Basic, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027607472), Category2.Alternate, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then

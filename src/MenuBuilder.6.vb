@@ -7,13 +7,13 @@ Partial Public NotInheritable Class MenuBuilder
     ''' AddQuestion calls. The advanced level adds 10 more authors and 23 more entries, for 22 and
     ''' 48 in total.
     ''' </summary>
-    Public Sub BuildMainMenu2(ByVal levelNumber As Integer)
+    Public Sub LoadTopic14(ByVal levelNumber As Integer)
         ' levelNumber must fit in a Short (-32768 to 32767). With VB's default overflow checking,
         ' CShort throws outside that range before any field or entry is touched.
-        Level = CShort(levelNumber)
-        Hint = String.Empty
+        CurrentTopic = CShort(levelNumber)
+        CurrentAuthorKey = String.Empty
         ' -1 clears the selection before the new entries are added.
-        SelectedIndex = -1
+        CurrentAuthor = -1
         ' CType(3, Category) converts a bare integer and does not check it against the enum's
         ' members. Renumbering Category silently changes what every such call passes.
         RegisterAuthor(StringTable.GetString(1027733905), StringTable.GetString(1027734002), CType(3, Category), Gender.Male, String.Empty, True)
@@ -28,7 +28,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor(StringTable.GetString(1027704327), StringTable.GetString(1027704344), CType(3, Category), Gender.Male, String.Empty, True)
         ' This question passes Nothing for its choices and True for the third argument, unlike the
         ' one further down.
-        AddQuestion(StringTable.GetString(1027704439), CType(0, ChoiceKind), True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027704439), ChoiceKind.Author, True, Nothing, False)
         AddEntry(StringTable.GetString(1027704560), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027704523), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027704540), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
@@ -62,7 +62,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' Four of the five choices reuse the ids passed as author titles above: 1027733905,
         ' 1027704590, 1027619248 and 1027703966. Sharing the ids keeps the wording of the choices
         ' identical to those titles. The list of choices does not depend on difficulty.
-        AddQuestion(StringTable.GetString(1027704027), CType(0, ChoiceKind), False, New String() {StringTable.GetString(1027733905), StringTable.GetString(1027704148), StringTable.GetString(1027619248), StringTable.GetString(1027703966), StringTable.GetString(1027704590)}, False)
+        AddQuestion(StringTable.GetString(1027704027), ChoiceKind.Author, False, New String() {StringTable.GetString(1027733905), StringTable.GetString(1027704148), StringTable.GetString(1027619248), StringTable.GetString(1027703966), StringTable.GetString(1027704590)}, False)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor(StringTable.GetString(1027704238), StringTable.GetString(1027704199), CType(3, Category), Gender.Male, String.Empty, True)
             AddEntry(StringTable.GetString(1027704223), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
@@ -135,22 +135,22 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027706795), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
         End If
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            ' The only author in this menu passed Gender.zena, and only at the advanced level.
-            RegisterAuthor(StringTable.GetString(1027706804), StringTable.GetString(1027706764), CType(2, Category), Gender.zena, String.Empty, True)
+            ' The only author in this menu passed Gender.Female, and only at the advanced level.
+            RegisterAuthor(StringTable.GetString(1027706804), StringTable.GetString(1027706764), CType(2, Category), Gender.Female, String.Empty, True)
             AddEntry(StringTable.GetString(1027706852), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
         End If
     End Sub
 
     ''' <summary>
-    ''' Fills the secondary menu and resets Level, Hint and SelectedIndex as the main menu does.
+    ''' Fills the secondary menu and resets CurrentTopic, CurrentAuthorKey and CurrentAuthor as the main menu does.
     ''' Every author here is passed Category 0. Author and hero calls are the same at every level:
     ''' 12 RegisterAuthor and 4 RegisterHero. Only three entries depend on difficulty, so there are
     ''' 30 AddEntry calls below the advanced level and 33 at it.
     ''' </summary>
-    Public Sub BuildSecondaryMenu(ByVal levelNumber As Integer)
-        Level = CShort(levelNumber)
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic23(ByVal levelNumber As Integer)
+        CurrentTopic = CShort(levelNumber)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         ' The only RegisterAuthor call in either builder whose fifth argument is a localized
         ' string and not String.Empty.
         RegisterAuthor(StringTable.GetString(1027652001), StringTable.GetString(1027652017), CType(0, Category), Gender.Male, StringTable.GetString(1027651968), True)
@@ -168,8 +168,8 @@ Partial Public NotInheritable Class MenuBuilder
         ' The six choices are the text ids of the six entries added under the first author, in a
         ' different order. Changing one of those entries' ids means changing the matching id here
         ' to keep the two in step.
-        AddQuestion(StringTable.GetString(1027622683), CType(1, ChoiceKind), False, New String() {StringTable.GetString(1027622540), StringTable.GetString(1027622527), StringTable.GetString(1027622622), StringTable.GetString(1027622557), StringTable.GetString(1027622910), StringTable.GetString(1027622584)}, False)
-        RegisterAuthor(StringTable.GetString(1027622871), StringTable.GetString(1027621940), CType(0, Category), Gender.zena, String.Empty, True)
+        AddQuestion(StringTable.GetString(1027622683), ChoiceKind.Work, False, New String() {StringTable.GetString(1027622540), StringTable.GetString(1027622527), StringTable.GetString(1027622622), StringTable.GetString(1027622557), StringTable.GetString(1027622910), StringTable.GetString(1027622584)}, False)
+        RegisterAuthor(StringTable.GetString(1027622871), StringTable.GetString(1027621940), CType(0, Category), Gender.Female, String.Empty, True)
         AddEntry(StringTable.GetString(1027621913), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
         ' The next call is RegisterAuthor, so no AddEntry call sits between this hero and that
         ' author.

@@ -7,26 +7,26 @@ Partial Public NotInheritable Class MenuBuilder
     Public Pending As ArrayList
 
     ''' <summary>
-    ''' Fills the catalogue for one period. Level, Hint and SelectedIndex are shared fields, so
+    ''' Fills the catalogue for one period. CurrentTopic, CurrentAuthorKey and CurrentAuthor are shared fields, so
     ''' every call below runs against the period set here and the author registered most recently
     ''' before it. Moving a call across a RegisterAuthor changes which author it follows.
     ''' </summary>
-    Public Sub BuildAuthorEntries(ByVal e As Integer)
-        Level = e
+    Public Sub LoadTopic26(ByVal e As Integer)
+        CurrentTopic = e
 
         ' Clears the author from any earlier build. A value left over from the previous period
         ' would otherwise apply until the first RegisterAuthor replaces it.
-        Hint = String.Empty
+        CurrentAuthorKey = String.Empty
         ' -1 means no author is selected. RegisterAuthor only ever sets a positive, one-based
         ' position, so the two cannot be confused.
-        SelectedIndex = -1
+        CurrentAuthor = -1
 
         RegisterAuthor(StringTable.GetString(1027706020), StringTable.GetString(1027705997), Category.General, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027704972), Category2.Secondary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027705027), Category2.Secondary, True, True, [Variant].Normal, Nothing, String.Empty)
 
         RegisterAuthor(StringTable.GetString(1027612607), StringTable.GetString(1027612552), Category.General, Gender.Male, StringTable.GetString(1027722242), True)
-        AddQuestion(StringTable.GetString(1027722258), ChoiceKind.Basic, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027722258), ChoiceKind.Author, True, Nothing, False)
         AddEntry(StringTable.GetString(1027722391), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027612568), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
@@ -40,14 +40,14 @@ Partial Public NotInheritable Class MenuBuilder
         ' follow the author registered above it.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
 
-            RegisterMistakeCz(StringTable.GetString(1027629858), True)
-            RegisterMistakeCz(StringTable.GetString(1027722556), True)
-            RegisterMistakeCz(StringTable.GetString(1027722517), True)
-            RegisterMistakeCz(StringTable.GetString(1027616641), True)
-            RegisterMistakeCz(StringTable.GetString(1027722592), True)
-            RegisterMistakeCz(StringTable.GetString(1027722581), True)
+            RegisterCzechPlace(StringTable.GetString(1027629858), True)
+            RegisterCzechPlace(StringTable.GetString(1027722556), True)
+            RegisterCzechPlace(StringTable.GetString(1027722517), True)
+            RegisterCzechPlace(StringTable.GetString(1027616641), True)
+            RegisterCzechPlace(StringTable.GetString(1027722592), True)
+            RegisterCzechPlace(StringTable.GetString(1027722581), True)
 
-            AddQuestion(StringTable.GetString(1027722664), ChoiceKind.Style, True, Nothing, False)
+            AddQuestion(StringTable.GetString(1027722664), ChoiceKind.CzechPlace, True, Nothing, False)
             AddEntry(StringTable.GetString(1027721769), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027721756), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
@@ -92,10 +92,10 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027612908), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
             ' The list uses the same string ids as the entries just above, so these texts must
             ' stay identical for the group to match them.
-            AddQuestion(StringTable.GetString(1027612925), ChoiceKind.Group, False, New String() {StringTable.GetString(1027612908), StringTable.GetString(1027612807), StringTable.GetString(1027612845)}, False)
+            AddQuestion(StringTable.GetString(1027612925), ChoiceKind.Work, False, New String() {StringTable.GetString(1027612908), StringTable.GetString(1027612807), StringTable.GetString(1027612845)}, False)
             ' Two of these ids, 1027616273 and 1027616376, are added as entries only in the next
             ' block, after this question is built.
-            AddQuestion(StringTable.GetString(1027613098), ChoiceKind.Group, False, New String() {StringTable.GetString(1027612788), StringTable.GetString(1027616273), StringTable.GetString(1027616376)}, False)
+            AddQuestion(StringTable.GetString(1027613098), ChoiceKind.Work, False, New String() {StringTable.GetString(1027612788), StringTable.GetString(1027616273), StringTable.GetString(1027616376)}, False)
         End If
 
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
@@ -104,7 +104,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027616376), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
 
-        ' These authors exist only at advanced difficulty. The new-author count for this Level is
+        ' These authors exist only at advanced difficulty. The new-author count for this CurrentTopic is
         ' therefore three higher there than at other difficulties.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
 
@@ -114,7 +114,7 @@ Partial Public NotInheritable Class MenuBuilder
             RegisterAuthor(StringTable.GetString(1027705259), StringTable.GetString(1027705216), Category.General, Gender.Male, String.Empty, True)
             AddEntry(StringTable.GetString(1027705313), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
-            RegisterAuthor(StringTable.GetString(1027705304), StringTable.GetString(1027708466), Category.General, Gender.zena, String.Empty, True)
+            RegisterAuthor(StringTable.GetString(1027705304), StringTable.GetString(1027708466), Category.General, Gender.Female, String.Empty, True)
             AddEntry(StringTable.GetString(1027708420), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
         End If
@@ -123,7 +123,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027708483), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027708493), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
-        RegisterAuthor(StringTable.GetString(1027708590), StringTable.GetString(1027708546), Category.General, Gender.zena, String.Empty, True)
+        RegisterAuthor(StringTable.GetString(1027708590), StringTable.GetString(1027708546), Category.General, Gender.Female, String.Empty, True)
         AddEntry(StringTable.GetString(1027708566), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
         RegisterAuthor(StringTable.GetString(1027620182), StringTable.GetString(1027620277), Category.General, Gender.Male, StringTable.GetString(1027620248), True)
@@ -172,21 +172,21 @@ Partial Public NotInheritable Class MenuBuilder
         End If
 
         ' Registered at every difficulty, unlike the advanced-only block near the first author.
-        RegisterMistakeCz(StringTable.GetString(1027616676), True)
-        RegisterMistakeCz(StringTable.GetString(1027616695), True)
-        RegisterMistakeCz(StringTable.GetString(1027629851), True)
-        RegisterMistakeCz(StringTable.GetString(1027616641), True)
+        RegisterCzechPlace(StringTable.GetString(1027616676), True)
+        RegisterCzechPlace(StringTable.GetString(1027616695), True)
+        RegisterCzechPlace(StringTable.GetString(1027629851), True)
+        RegisterCzechPlace(StringTable.GetString(1027616641), True)
 
-        RegisterMistakeCz(StringTable.GetString(1027616653), True)
-        RegisterMistakeCz(StringTable.GetString(1027616664), True)
+        RegisterCzechPlace(StringTable.GetString(1027616653), True)
+        RegisterCzechPlace(StringTable.GetString(1027616664), True)
 
-        AddQuestion(StringTable.GetString(1027616745), ChoiceKind.Style, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027616745), ChoiceKind.CzechPlace, True, Nothing, False)
 
-        RegisterAuthor(StringTable.GetString(1027615860), StringTable.GetString(1027615821), Category.General, Gender.zena, StringTable.GetString(1027615910), True)
+        RegisterAuthor(StringTable.GetString(1027615860), StringTable.GetString(1027615821), Category.General, Gender.Female, StringTable.GetString(1027615910), True)
         AddEntry(StringTable.GetString(1027615923), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         ' The two names use the same ids as the name arguments of the authors registered earlier.
         ' A lookup by name depends on those texts staying identical.
-        AddQuestion(StringTable.GetString(1027615932), ChoiceKind.Basic, False, New String() {StringTable.GetString(1027611861), StringTable.GetString(1027615860)}, True)
+        AddQuestion(StringTable.GetString(1027615932), ChoiceKind.Author, False, New String() {StringTable.GetString(1027611861), StringTable.GetString(1027615860)}, True)
 
         RegisterAuthor(StringTable.GetString(1027615708), StringTable.GetString(1027614768), Category.General, Gender.Male, StringTable.GetString(1027614731), True)
         AddEntry(StringTable.GetString(1027614736), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -231,8 +231,8 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero(StringTable.GetString(1027707817), StringTable.GetString(1027707829), True, True)
         RegisterHero(StringTable.GetString(1027707777), StringTable.GetString(1027707798), True, True)
 
-        ' This entry comes before the next RegisterAuthor, so it still runs while Hint and
-        ' SelectedIndex point at the author registered above.
+        ' This entry comes before the next RegisterAuthor, so it still runs while CurrentAuthorKey and
+        ' CurrentAuthor point at the author registered above.
         AddEntry(StringTable.GetString(1027707881), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027707841), StringTable.GetString(1027707864), Category.General, Gender.Male, String.Empty, True)
 
@@ -241,7 +241,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         ' Two more authors are counted for this period only at advanced difficulty.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            RegisterAuthor(StringTable.GetString(1027706909), StringTable.GetString(1027706992), Category.General, Gender.zena, String.Empty, True)
+            RegisterAuthor(StringTable.GetString(1027706909), StringTable.GetString(1027706992), Category.General, Gender.Female, String.Empty, True)
             AddEntry(StringTable.GetString(1027706955), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
             AddEntry(StringTable.GetString(1027707044), Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -271,14 +271,14 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the list of art items and one Line question for a period. No author is registered
-    ''' here, so the question is added with Hint empty and SelectedIndex -1.
+    ''' Builds the list of art items and one art question for a period. No author is registered
+    ''' here, so the question is added with CurrentAuthorKey empty and CurrentAuthor -1.
     ''' </summary>
-    Public Sub Populate(ByVal e As Integer)
-        Level = e
+    Public Sub LoadTopic07(ByVal e As Integer)
+        CurrentTopic = e
 
-        Hint = String.Empty
-        SelectedIndex = -1
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterArt(StringTable.GetString(1027710506))
         RegisterArt(StringTable.GetString(1027710527))
@@ -294,7 +294,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterArt(StringTable.GetString(1027710692))
         ' Runs after every RegisterArt so that all twelve items are already registered when the
         ' question is built.
-        AddQuestion(StringTable.GetString(1027710719), ChoiceKind.Line, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027710719), ChoiceKind.Art, True, Nothing, False)
     End Sub
 
     ''' <summary>
@@ -316,32 +316,32 @@ Partial Public NotInheritable Class MenuBuilder
         If found = -1 Then
 
             'pridej autora
-            Form1.autori.Add(New String() {ControlStyler.MakeKey(name), name, fullName, category, gender, extra, isAsked, Level, 0, String.Empty, String.Empty, String.Empty})
+            Form1.autori.Add(New String() {ControlStyler.MakeKey(name), name, fullName, category, gender, extra, isAsked, CurrentTopic, 0, String.Empty, String.Empty, String.Empty})
             ' Counts authors the quiz never asks about. Every call in this class passes True, so
             ' none of them increases this count.
             If isAsked = False Then Form1.pocet_netazanych_autoru += 1
 
-            Hint = ControlStyler.MakeKey(name)
+            CurrentAuthorKey = ControlStyler.MakeKey(name)
             ' The author was just appended, so Count is its one-based position. For example, the
             ' third author gives 3. A value above 32767 does not fit the Short field.
-            SelectedIndex = Form1.autori.Count
+            CurrentAuthor = Form1.autori.Count
             ' arr_autori must grow in step with autori. The found branch turns an index from
             ' arr_autori into a position in autori, and that only works while both lists hold the
             ' same authors in the same order.
             Form1.arr_autori.Add(name)
 
-            ' Counts new authors per period at slot 0 for this Level. Level must be a valid index
+            ' Counts new authors per period at slot 0 for this CurrentTopic. CurrentTopic must be a valid index
             ' into pocet_vseho_dobe. Names that are already known never reach this line, so
             ' repeats are not counted twice.
-            Form1.pocet_vseho_dobe(Level)(0) = CInt(Form1.pocet_vseho_dobe(Level)(0)) + 1
+            Form1.pocet_vseho_dobe(CurrentTopic)(0) = CInt(Form1.pocet_vseho_dobe(CurrentTopic)(0)) + 1
 
         Else
 
             'autor nalezen
-            Hint = ControlStyler.MakeKey(name)
+            CurrentAuthorKey = ControlStyler.MakeKey(name)
             ' Converts the zero-based index from arr_autori to the same one-based position the
             ' new-author branch uses. For example, found = 2 gives 3.
-            SelectedIndex = (found + 1)
+            CurrentAuthor = (found + 1)
 
         End If
 

@@ -1,11 +1,11 @@
 Imports scg = System.Collections.Generic
 
 Partial Public NotInheritable Class MenuBuilder
-    Public CurrentItem As Short
-    Public TitleCount As Short
-    Public PlaceCount As Short
-    Public Phase As Short
-    Public ItemCount As Short
+    Public CurrentWork As Short
+    Public CurrentPlace As Short
+    Public CurrentCzechPlace As Short
+    Public CurrentHero As Short
+    Public ArtCount As Short
     Public Anchor As Short
     Public Cursor As Short
     Public CenturyCount As Short
@@ -15,19 +15,19 @@ Partial Public NotInheritable Class MenuBuilder
     ''' </summary>
     ''' <param name="nazev">název místa</param>
     ''' <param name="tazane">jestli je toto místo tázané</param>
-    Public Sub RegisterMistakeCz(ByVal nazev As String, ByVal tazane As Boolean)
+    Public Sub RegisterCzechPlace(ByVal nazev As String, ByVal tazane As Boolean)
         Dim index As Short = CShort(FindIndex(nazev, Form1.arr_mistacz.ToArray))
         If index = -1 Then
             Form1.arr_mistacz.Add(nazev)
-            Form1.mistaCZ.Add(New String() {nazev, tazane, Level})
-            PlaceCount = Form1.mistaCZ.Count
+            Form1.mistaCZ.Add(New String() {nazev, tazane, CurrentTopic})
+            CurrentCzechPlace = Form1.mistaCZ.Count
             If Not tazane Then Form1.pocet_netazanych_mistcz += 1S
         Else
-            ' A duplicate name only sets PlaceCount to its 1-based position. The stored flag,
+            ' A duplicate name only sets CurrentCzechPlace to its 1-based position. The stored flag,
             ' level and unasked counter stay as first registered.
-            PlaceCount = index + 1S
+            CurrentCzechPlace = index + 1S
         End If
-        Pending.Add(New String() {StringTable.GetString(1027656668), (PlaceCount - 1).ToString})
+        Pending.Add(New String() {StringTable.GetString(1027656668), (CurrentCzechPlace - 1).ToString})
     End Sub
 
     ''' <summary>
@@ -35,17 +35,17 @@ Partial Public NotInheritable Class MenuBuilder
     ''' </summary>
     ''' <param name="nazev">název místa</param>
     ''' <param name="tazane">jestli je toto místo tázané</param>
-    Public Sub RegisterMistake(ByVal nazev As String, ByVal tazane As Boolean)
+    Public Sub RegisterPlace(ByVal nazev As String, ByVal tazane As Boolean)
         Dim index As Short = CShort(FindIndex(nazev, Form1.arr_mista.ToArray))
         If index = -1 Then
             Form1.arr_mista.Add(nazev)
-            Form1.mista.Add(New String() {nazev, tazane, Level})
-            TitleCount = Form1.mista.Count
+            Form1.mista.Add(New String() {nazev, tazane, CurrentTopic})
+            CurrentPlace = Form1.mista.Count
             If Not tazane Then Form1.pocet_netazanych_mist += 1S
         Else
-            TitleCount = index + 1S
+            CurrentPlace = index + 1S
         End If
-        Pending.Add(New String() {StringTable.GetString(1027655769), (TitleCount - 1).ToString})
+        Pending.Add(New String() {StringTable.GetString(1027655769), (CurrentPlace - 1).ToString})
     End Sub
 
     ''' <summary>
@@ -58,78 +58,78 @@ Partial Public NotInheritable Class MenuBuilder
     Public Sub RegisterHero(ByVal jmeno As String, ByVal popis As String, ByVal tazany As Boolean, ByVal priznak As Boolean)
         Dim index As Integer = Array.IndexOf(Form1.arr_hrdinove.ToArray, jmeno)
         If index = -1 Then
-            ' SelectedIndex and CurrentItem are 1-based, so subtracting 1 gives the autori and
+            ' CurrentAuthor and CurrentWork are 1-based, so subtracting 1 gives the autori and
             ' dila row. A value of 0 or less means no author or no work, which leaves columns 5
             ' and 6 empty.
-            Form1.hrdinove.Add(New String() {jmeno, popis, (SelectedIndex - 1).ToString & StringTable.GetString(1027656205) & (CurrentItem - 1).ToString, tazany, Level, If(SelectedIndex - 1 > -1, (SelectedIndex - 1).ToString, String.Empty), If(CurrentItem - 1 > -1, (CurrentItem - 1).ToString, String.Empty), priznak.ToString})
+            Form1.hrdinove.Add(New String() {jmeno, popis, (CurrentAuthor - 1).ToString & StringTable.GetString(1027656205) & (CurrentWork - 1).ToString, tazany, CurrentTopic, If(CurrentAuthor - 1 > -1, (CurrentAuthor - 1).ToString, String.Empty), If(CurrentWork - 1 > -1, (CurrentWork - 1).ToString, String.Empty), priznak.ToString})
             ' arr_hrdinove must keep the same order as hrdinove, because the index found in it is
             ' used to address hrdinove rows.
             Form1.arr_hrdinove.Add(jmeno)
-            ' Phase first holds the new hero's 0-based index so it can be written into the author
+            ' CurrentHero first holds the new hero's 0-based index so it can be written into the author
             ' and work link lists. It is raised to the 1-based position afterwards.
-            Phase = Form1.hrdinove.Count - 1
+            CurrentHero = Form1.hrdinove.Count - 1
             If Not tazany Then Form1.pocet_netazanych_hrdinu += 1S
-            If SelectedIndex - 1 > -1 Then
+            If CurrentAuthor - 1 > -1 Then
                 ' Each link list is split on "|", a number is added only if it is missing, and a
                 ' separator goes before it only when the list is not empty.
-                If Array.IndexOf(Form1.autori(SelectedIndex - 1)(11).ToString.Split("|"c), Phase.ToString) = -1 Then Form1.autori(SelectedIndex - 1)(11) &= IIf(Form1.autori(SelectedIndex - 1)(11) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & Phase.ToString
+                If Array.IndexOf(Form1.autori(CurrentAuthor - 1)(11).ToString.Split("|"c), CurrentHero.ToString) = -1 Then Form1.autori(CurrentAuthor - 1)(11) &= IIf(Form1.autori(CurrentAuthor - 1)(11) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & CurrentHero.ToString
             End If
-            If CurrentItem - 1 > -1 Then
-                If Array.IndexOf(Form1.dila(CurrentItem - 1)(8).ToString.Split("|"c), Phase.ToString) = -1 Then Form1.dila(CurrentItem - 1)(8) &= IIf(Form1.dila(CurrentItem - 1)(8) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & Phase.ToString
+            If CurrentWork - 1 > -1 Then
+                If Array.IndexOf(Form1.dila(CurrentWork - 1)(8).ToString.Split("|"c), CurrentHero.ToString) = -1 Then Form1.dila(CurrentWork - 1)(8) &= IIf(Form1.dila(CurrentWork - 1)(8) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & CurrentHero.ToString
             End If
-            ' Phase ends as the hero's 1-based position in both branches. For example, with 4
-            ' heroes already stored, the new one has index 4 and Phase becomes 5.
-            Phase += 1
+            ' CurrentHero ends as the hero's 1-based position in both branches. For example, with 4
+            ' heroes already stored, the new one has index 4 and CurrentHero becomes 5.
+            CurrentHero += 1
         Else
             Dim casti As String() = Form1.hrdinove(index)(2).ToString.Split("|"c)
-            Dim tgjr As String = SelectedIndex - 1 & StringTable.GetString(1027656205) & (CurrentItem - 1).ToString
+            Dim autorDilo As String = CurrentAuthor - 1 & StringTable.GetString(1027656205) & (CurrentWork - 1).ToString
             ' Links are added only for an author-work pair not yet in column 2. Repeating a pair
             ' changes nothing.
-            If Array.IndexOf(casti, tgjr) = -1 Then
-                Form1.hrdinove(index)(2) &= StringTable.GetString(1027667021) & tgjr
-                If SelectedIndex - 1 > -1 Then
-                    If Array.IndexOf(Form1.hrdinove(index)(5).ToString.Split("|"c), (SelectedIndex - 1).ToString) = -1 Then Form1.hrdinove(index)(5) &= IIf(Form1.hrdinove(index)(5) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & (SelectedIndex - 1).ToString
-                    If Array.IndexOf(Form1.autori(SelectedIndex - 1)(11).ToString.Split("|"c), index.ToString) = -1 Then Form1.autori(SelectedIndex - 1)(11) &= IIf(Form1.autori(SelectedIndex - 1)(11) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & index.ToString
+            If Array.IndexOf(casti, autorDilo) = -1 Then
+                Form1.hrdinove(index)(2) &= StringTable.GetString(1027667021) & autorDilo
+                If CurrentAuthor - 1 > -1 Then
+                    If Array.IndexOf(Form1.hrdinove(index)(5).ToString.Split("|"c), (CurrentAuthor - 1).ToString) = -1 Then Form1.hrdinove(index)(5) &= IIf(Form1.hrdinove(index)(5) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & (CurrentAuthor - 1).ToString
+                    If Array.IndexOf(Form1.autori(CurrentAuthor - 1)(11).ToString.Split("|"c), index.ToString) = -1 Then Form1.autori(CurrentAuthor - 1)(11) &= IIf(Form1.autori(CurrentAuthor - 1)(11) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & index.ToString
                 End If
-                If CurrentItem - 1 > -1 Then
-                    If Array.IndexOf(Form1.hrdinove(index)(6).ToString.Split("|"c), (CurrentItem - 1).ToString) = -1 Then Form1.hrdinove(index)(6) &= IIf(Form1.hrdinove(index)(6) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & (CurrentItem - 1).ToString
-                    If Array.IndexOf(Form1.dila(CurrentItem - 1)(8).ToString.Split("|"c), index.ToString) = -1 Then Form1.dila(CurrentItem - 1)(8) &= IIf(Form1.dila(CurrentItem - 1)(8) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & index.ToString
+                If CurrentWork - 1 > -1 Then
+                    If Array.IndexOf(Form1.hrdinove(index)(6).ToString.Split("|"c), (CurrentWork - 1).ToString) = -1 Then Form1.hrdinove(index)(6) &= IIf(Form1.hrdinove(index)(6) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & (CurrentWork - 1).ToString
+                    If Array.IndexOf(Form1.dila(CurrentWork - 1)(8).ToString.Split("|"c), index.ToString) = -1 Then Form1.dila(CurrentWork - 1)(8) &= IIf(Form1.dila(CurrentWork - 1)(8) <> String.Empty, StringTable.GetString(1027667021), String.Empty) & index.ToString
                 End If
             End If
-            Phase = index + 1
+            CurrentHero = index + 1
         End If
     End Sub
 
     Public Sub RegisterArt(ByVal nazev As String)
-        Form1.umeni.Add(New String() {nazev, Level})
-        ' Names are not checked for duplicates, so ItemCount counts calls.
-        ItemCount += 1S
+        Form1.umeni.Add(New String() {nazev, CurrentTopic})
+        ' Names are not checked for duplicates, so ArtCount counts calls.
+        ArtCount += 1S
         Pending.Add(New String() {StringTable.GetString(1027655877), (Form1.umeni.Count - 1).ToString})
     End Sub
 
     ''' <summary>
-    ''' Přidá dílo, nebo najde znovu stejné dílo téhož autora, a udělá ho aktuálním (CurrentItem)
+    ''' Přidá dílo, nebo najde znovu stejné dílo téhož autora, a udělá ho aktuálním (CurrentWork)
     ''' </summary>
     Public Sub AddEntry(ByVal nazev As String, ByVal kategorie As Category2, ByVal tazane As Boolean, ByVal autora As Boolean, ByVal varianta As [Variant], ByVal souvisejici As String, ByVal extra As String)
         Dim f As Form1 = Form1
         ' Dílo patří aktuálnímu autorovi, jen když se o to žádá a nějaký autor je vybrán.
-        Dim autor As Short = If(autora AndAlso SelectedIndex > 0, SelectedIndex - 1S, -1S)
+        Dim autor As Short = If(autora AndAlso CurrentAuthor > 0, CurrentAuthor - 1S, -1S)
         ' arr_aut_dila drží "název|autor" ve stejném pořadí jako dila: stejný název téhož autora
         ' (nebo stejný název bez autora) je totéž dílo.
         Dim index As Short = FindIndex(nazev & StringTable.GetString(1027667021) & autor, f.arr_aut_dila.ToArray)
         If index = -1 Then
             index = f.dila.Count
-            f.dila.Add(New String() {ControlStyler.MakeKey(nazev), nazev, String.Empty, String.Empty, tazane, Level, autor, String.Empty, String.Empty})
+            f.dila.Add(New String() {ControlStyler.MakeKey(nazev), nazev, String.Empty, String.Empty, tazane, CurrentTopic, autor, String.Empty, String.Empty})
             f.arr_dila.Add(nazev)
             f.arr_aut_dila.Add(nazev & StringTable.GetString(1027667021) & autor)
             If autor > -1 Then
                 f.autori(autor)(8) = CInt(f.autori(autor)(8)) + 1
                 f.autori(autor)(9) &= StringTable.GetString(1027667021) & index
             End If
-            f.pocet_vseho_dobe(Level)(1) = CInt(f.pocet_vseho_dobe(Level)(1)) + 1
+            f.pocet_vseho_dobe(CurrentTopic)(1) = CInt(f.pocet_vseho_dobe(CurrentTopic)(1)) + 1
             If Not tazane Then f.pocet_netazanych_del += 1S
         End If
-        CurrentItem = index + 1S
+        CurrentWork = index + 1S
         Pending.Add(New String() {StringTable.GetString(1027655731), index.ToString})
         ' Související dílo se propojí oběma směry (i u autorů, aby nebylo mezi špatnými odpověďmi),
         ' jen když už je zapsané.
@@ -153,8 +153,8 @@ Partial Public NotInheritable Class MenuBuilder
         Dim typy As String() = {StringTable.GetString(1027656644), StringTable.GetString(1027655731), StringTable.GetString(1027655769), StringTable.GetString(1027656668), StringTable.GetString(1027655877)}
         Dim ids As New ArrayList
         If zKontextu Then
-            If druh = ChoiceKind.Basic Then
-                If SelectedIndex > 0 Then ids.Add((SelectedIndex - 1).ToString)
+            If druh = ChoiceKind.Author Then
+                If CurrentAuthor > 0 Then ids.Add((CurrentAuthor - 1).ToString)
             Else
                 For Each polozka As String() In Pending
                     If polozka(0) = typy(druh) AndAlso Not ids.Contains(polozka(1)) Then ids.Add(polozka(1))
@@ -163,13 +163,13 @@ Partial Public NotInheritable Class MenuBuilder
         Else
             ' Název, který ještě není zapsaný (dílo přidané až po otázce), se vynechá.
             For Each odpoved As String In odpovedi
-                Dim index As Short = FindIndex(odpoved, If(druh = ChoiceKind.Basic, f.arr_autori, f.arr_dila).ToArray)
+                Dim index As Short = FindIndex(odpoved, If(druh = ChoiceKind.Author, f.arr_autori, f.arr_dila).ToArray)
                 If index > -1 AndAlso Not ids.Contains(index.ToString) Then ids.Add(index.ToString)
             Next
         End If
         Pending.Clear()
         ' Otázka bez jediné platné odpovědi se nepřidá.
-        If ids.Count > 0 Then f.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, StringTable.GetString(1027667021)), Level, vsechny})
+        If ids.Count > 0 Then f.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, StringTable.GetString(1027667021)), CurrentTopic, vsechny})
     End Sub
 
     ''' <summary>
@@ -186,14 +186,14 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Nulifikuje název a vybraný index
     ''' </summary>
     Private Sub Reset()
-        Hint = String.Empty
+        CurrentAuthorKey = String.Empty
         ' Setting -1 means no author is selected.
-        SelectedIndex = -1S
+        CurrentAuthor = -1S
         Pending.Clear()
     End Sub
 
     Public Sub RegisterRiddle(ByVal text As String)
-        Form1.hadanky.Add(New String() {text, SelectedIndex - 1, Level})
+        Form1.hadanky.Add(New String() {text, CurrentAuthor - 1, CurrentTopic})
     End Sub
 
     ''' <summary>
@@ -202,46 +202,33 @@ Partial Public NotInheritable Class MenuBuilder
     Public Sub SelectIndex(ByVal volba As IndexChoice)
         ' Any other choice leaves Anchor unchanged.
         Select Case volba
-            Case IndexChoice.žena
-                Anchor = SelectedIndex
-            Case IndexChoice.muž
-                Anchor = CurrentItem
+            Case IndexChoice.Author
+                Anchor = CurrentAuthor
+            Case IndexChoice.Work
+                Anchor = CurrentWork
         End Select
     End Sub
 
 #Region "Enumy"
     Public Enum Gender As Integer
         Male = 0
-        zena = 1
         Female = 1
     End Enum
 
     Public Enum IndexChoice As Integer
-        muž = 0
-        žena = 1
+        Work = 0
+        Author = 1
     End Enum
 
     ''' <summary>
-    ''' Druh odpovědi vlastní otázky. Jména se soubor od souboru liší, druh dává hodnota:
-    ''' 0 autoři, 1 díla, 2 místa, 3 místa v ČR, 4 umění.
+    ''' Druh odpovědi vlastní otázky: 0 autoři, 1 díla, 2 místa, 3 místa v ČR, 4 umění.
     ''' </summary>
     Public Enum ChoiceKind As Integer
-        Basic = 0
-        One = 0
-        a = 0
-        NewExpr = 0
-        [Single] = 0
-        Simple = 0
-        Group = 1
-        Many = 1
-        ListExpr = 1
-        Multiple = 1
-        dva = 2
-        Style = 3
-        tri = 3
-        f = 3
-        Text = 3
-        Line = 4
+        Author = 0
+        Work = 1
+        Place = 2
+        CzechPlace = 3
+        Art = 4
     End Enum
 
     Public Enum Category As Integer

@@ -3,10 +3,10 @@ Partial Public NotInheritable Class MenuBuilder
     ''' <summary>
     ''' Téma 1: starověk a středověk
     ''' </summary>
-    Public Sub InitializeLevel(ByVal e As Integer)
-        Level = e
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic00(ByVal e As Integer)
+        CurrentTopic = e
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterAuthor("Homér", "Homér", Category.Poetry, Gender.Male, String.Empty, True)
         AddEntry("Ilias", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -31,7 +31,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry("Aeneis", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Dido", "Dido, královna Kartága", True, True)
         RegisterHero("Turnus", "Turnus, král Rutulů", True, True)
-        AddQuestion("Který epos líčí cestu Trójanů z dobyté Tróje do Itálie?", ChoiceKind.Group, True, Nothing, True)
+        AddQuestion("Který epos líčí cestu Trójanů z dobyté Tróje do Itálie?", ChoiceKind.Work, True, Nothing, True)
         AddEntry("Bukolika", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry("Georgika", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -45,13 +45,13 @@ Partial Public NotInheritable Class MenuBuilder
         End If
 
         RegisterAuthor("Dante Alighieri", "Dante Alighieri", Category.Poetry, Gender.Male, String.Empty, True)
-        AddQuestion("Který básník zemřel roku 1321 ve vyhnanství v Ravenně?", ChoiceKind.Basic, True, Nothing, True)
+        AddQuestion("Který básník zemřel roku 1321 ve vyhnanství v Ravenně?", ChoiceKind.Author, True, Nothing, True)
         AddEntry("Božská komedie", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Beatrice", "Beatrice, Dantova milovaná", True, True)
         AddEntry("Nový život", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Beatrice", "Beatrice, Dantova milovaná", True, True)
 
-        RegisterAuthor("Christine de Pizan", "Christine de Pizan", Category.Prose, Gender.zena, String.Empty, True)
+        RegisterAuthor("Christine de Pizan", "Christine de Pizan", Category.Prose, Gender.Female, String.Empty, True)
         AddEntry("Kniha o Městě dam", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Kniha tří ctností", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
@@ -65,19 +65,19 @@ Partial Public NotInheritable Class MenuBuilder
         End If
 
         ' Aischylos je jen u pokročilé obtížnosti, jinak se vynechá.
-        AddQuestion("Kteří z uvedených autorů psali starořecky?", ChoiceKind.Basic, False, New String() {"Homér", "Sofoklés", "Aischylos"}, True)
+        AddQuestion("Kteří z uvedených autorů psali starořecky?", ChoiceKind.Author, False, New String() {"Homér", "Sofoklés", "Aischylos"}, True)
     End Sub
 
     ''' <summary>
     ''' Téma 2: renesance, klasicismus a osvícenství
     ''' </summary>
-    Public Sub InitializeAdvanced(ByVal e As Integer)
-        Level = e
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic01(ByVal e As Integer)
+        CurrentTopic = e
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterAuthor("William Shakespeare", "William Shakespeare", Category.Drama, Gender.Male, String.Empty, True)
-        AddQuestion("Který dramatik psal hry pro londýnské divadlo Globe?", ChoiceKind.Basic, True, Nothing, True)
+        AddQuestion("Který dramatik psal hry pro londýnské divadlo Globe?", ChoiceKind.Author, True, Nothing, True)
         AddEntry("Hamlet", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Hamlet", "Hamlet, dánský princ", True, True)
         RegisterHero("Ofélie", "Ofélie, Poloniova dcera", True, True)
@@ -93,7 +93,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry("Důmyslný rytíř don Quijote de la Mancha", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Don Quijote", "Don Quijote, chudý šlechtic, který se vydal hledat rytířská dobrodružství", True, True)
         RegisterHero("Sancho Panza", "Sancho Panza, zbrojnoš dona Quijota", True, True)
-        AddQuestion("Který román paroduje rytířské romány?", ChoiceKind.Group, True, Nothing, True)
+        AddQuestion("Který román paroduje rytířské romány?", ChoiceKind.Work, True, Nothing, True)
         AddEntry("Příkladné novely", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
         RegisterAuthor("Molière", "Jean-Baptiste Poquelin Molière", Category.Drama, Gender.Male, String.Empty, True)
@@ -116,7 +116,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry("Utrpení mladého Werthera", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Werther", "Werther, mladík nešťastně zamilovaný do Lotty", True, True)
 
-        RegisterAuthor("Madame de La Fayette", "Marie-Madeleine de La Fayette", Category.Prose, Gender.zena, String.Empty, True)
+        RegisterAuthor("Madame de La Fayette", "Marie-Madeleine de La Fayette", Category.Prose, Gender.Female, String.Empty, True)
         AddEntry("Kněžna de Clèves", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Kněžna de Montpensier", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
@@ -132,13 +132,13 @@ Partial Public NotInheritable Class MenuBuilder
         End If
 
         ' Corneille je jen u pokročilé obtížnosti, jinak se vynechá.
-        AddQuestion("Kteří z uvedených autorů byli francouzští dramatici 17. století?", ChoiceKind.Basic, False, New String() {"Molière", "Jean Racine", "Pierre Corneille"}, True)
+        AddQuestion("Kteří z uvedených autorů byli francouzští dramatici 17. století?", ChoiceKind.Author, False, New String() {"Molière", "Jean Racine", "Pierre Corneille"}, True)
     End Sub
 
-    Public Sub BuildOptionsMenu2(ByVal e As Integer)
-        Level = e
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic09(ByVal e As Integer)
+        CurrentTopic = e
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterAuthor("Victor Hugo", "Victor Hugo", Category.Prose, Gender.Male, String.Empty, True)
         AddEntry("Chrám Matky Boží v Paříži", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -156,16 +156,16 @@ Partial Public NotInheritable Class MenuBuilder
         End If
     End Sub
 
-    Public Sub BuildStartMenu2(ByVal e As Integer)
-        Level = e
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic15(ByVal e As Integer)
+        CurrentTopic = e
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterAuthor("Honoré de Balzac", "Honoré de Balzac", Category.Prose, Gender.Male, String.Empty, True)
         AddEntry("Otec Goriot", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         AddEntry("Evženie Grandetová", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
 
-        RegisterAuthor("Božena Němcová", "Božena Němcová", Category.Prose, Gender.zena, String.Empty, True)
+        RegisterAuthor("Božena Němcová", "Božena Němcová", Category.Prose, Gender.Female, String.Empty, True)
         AddEntry("Babička", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero("Barunka", "Barunka, babiččina vnučka", True, True)
         AddEntry("Divá Bára", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -177,10 +177,10 @@ Partial Public NotInheritable Class MenuBuilder
         End If
     End Sub
 
-    Public Sub BuildLevelMenu2(ByVal e As Integer)
-        Level = e
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic16(ByVal e As Integer)
+        CurrentTopic = e
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterAuthor("Franz Kafka", "Franz Kafka", Category.Prose, Gender.Male, String.Empty, True)
         AddEntry("Proces", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -196,10 +196,10 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry("Sbohem, armádo!", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)
     End Sub
 
-    Public Sub PopulateAdvanced(ByVal e As Integer)
-        Level = e
-        Hint = String.Empty
-        SelectedIndex = -1
+    Public Sub LoadTopic24(ByVal e As Integer)
+        CurrentTopic = e
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         RegisterAuthor("Karel Čapek", "Karel Čapek", Category.Prose, Gender.Male, String.Empty, True)
         AddEntry("R.U.R.", Category2.Primary, True, True, [Variant].Normal, Nothing, String.Empty)

@@ -4,40 +4,40 @@ Partial Public NotInheritable Class MenuBuilder
     ''' This is cleared to String.Empty at the start of each builder. Nothing else in this class
     ''' sets it.
     ''' </summary>
-    Public Hint As String
+    Public CurrentAuthorKey As String
     ''' <summary>
     ''' Both builders set this to -1 before adding anything. It is Short, so the values it can hold
     ''' are limited to that range.
     ''' </summary>
-    Public SelectedIndex As Short
+    Public CurrentAuthor As Short
     ''' <summary>
     ''' This holds the builder's argument e after CShort, so it keeps the last value passed to
     ''' either builder.
     ''' </summary>
-    Public Level As Short
+    Public CurrentTopic As Short
 
     ''' <summary>
-    ''' This builds both scenes of the main script. Level takes e, Hint is cleared and SelectedIndex
+    ''' This builds both scenes of the main script. CurrentTopic takes e, CurrentAuthorKey is cleared and CurrentAuthor
     ''' is set to -1 before any speaker, line or choice is added. Those three fields are set only at
     ''' the top, so anything that changes them during the build keeps the change until the next call
     ''' to a builder.
     ''' </summary>
-    Public Sub BuildMainMenu(ByVal e As Integer)
+    Public Sub LoadTopic25(ByVal e As Integer)
         ' CShort needs e to fit in a Short, from -32768 to 32767. A value such as 40000 throws
-        ' OverflowException here, before Hint and SelectedIndex are reset and before any speaker
+        ' OverflowException here, before CurrentAuthorKey and CurrentAuthor are reset and before any speaker
         ' or line is added.
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
 
         ' Speakers with a localized fifth argument and those with String.Empty are mixed
         ' throughout. Each call passes its own value, and none is carried over from an earlier
         ' call.
         RegisterAuthor(StringTable.GetString(1027639990), StringTable.GetString(1027639943), Category.Mext, Gender.Male, StringTable.GetString(1027639953), True)
         AddEntry(StringTable.GetString(1027640052), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
-        AddQuestion(StringTable.GetString(1027640009), ChoiceKind.ListExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027640009), ChoiceKind.Work, True, Nothing, False)
         AddEntry(StringTable.GetString(1027640248), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
-        AddQuestion(StringTable.GetString(1027640201), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027640201), ChoiceKind.Author, True, Nothing, False)
         ' Lines inside this block are added only when SET_OBTIZNOST equals Difficulty.pokrocila.
         ' Any other value skips them, so the entries and questions outside every such block make
         ' up the whole script at other difficulties. The same check is repeated before each
@@ -52,8 +52,8 @@ Partial Public NotInheritable Class MenuBuilder
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027639652), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         End If
-        AddQuestion(StringTable.GetString(1027639679), ChoiceKind.NewExpr, True, Nothing, False)
-        AddQuestion(StringTable.GetString(1027639746), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027639679), ChoiceKind.Author, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027639746), ChoiceKind.Author, True, Nothing, False)
 
         RegisterAuthor(StringTable.GetString(1027643377), StringTable.GetString(1027643335), Category.Mext, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027643350), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -76,7 +76,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027642162), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027642133), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            ' This is the only AddEntry in BuildMainMenu with False as the third argument. All the
+            ' This is the only AddEntry in LoadTopic25 with False as the third argument. All the
             ' others in this method pass True.
             AddEntry(StringTable.GetString(1027642223), Category2.Dashed_Vibrate, False, True, [Variant].[Nothing], Nothing, String.Empty)
         End If
@@ -107,7 +107,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027621826), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027621846), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
         End If
-        AddQuestion(StringTable.GetString(1027620897), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027620897), ChoiceKind.Author, True, Nothing, False)
         ' This speaker is registered after the question above it, so the entries that follow it
         ' come after that choice in the sequence.
         RegisterAuthor(StringTable.GetString(1027620938), StringTable.GetString(1027621039), Category.Dots, Gender.Male, String.Empty, True)
@@ -169,25 +169,25 @@ Partial Public NotInheritable Class MenuBuilder
         ' scene.
         AddEntry(StringTable.GetString(1027649286), Category2.Dashed_Vibrate, True, False, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027649309), Category2.Dashed_Vibrate, True, False, [Variant].[Nothing], Nothing, String.Empty)
-        AddQuestion(StringTable.GetString(1027649396), ChoiceKind.ListExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027649396), ChoiceKind.Work, True, Nothing, False)
         RegisterAuthor(StringTable.GetString(1027624243), StringTable.GetString(1027624210), Category.Dots, Gender.Male, String.Empty, True)
-        AddQuestion(StringTable.GetString(1027624315), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027624315), ChoiceKind.Author, True, Nothing, False)
         RegisterAuthor(StringTable.GetString(1027624350), StringTable.GetString(1027624441), Category.Dark_Rays_1, Gender.Male, StringTable.GetString(1027624410), True)
         AddEntry(StringTable.GetString(1027623466), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         RegisterHero(StringTable.GetString(1027623478), StringTable.GetString(1027623435), True, True)
         RegisterAuthor(StringTable.GetString(1027623449), StringTable.GetString(1027623537), Category.Dark_Rays_1, Gender.Male, StringTable.GetString(1027623503), True)
         AddEntry(StringTable.GetString(1027623519), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027623604), StringTable.GetString(1027623667), Category.Dots, Gender.Male, String.Empty, False)
-        AddQuestion(StringTable.GetString(1027623720), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027623720), ChoiceKind.Author, True, Nothing, False)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            ' The same speaker and lines appear again in BuildSideMenu under the same difficulty
+            ' The same speaker and lines appear again in LoadTopic06 under the same difficulty
             ' check.
             RegisterAuthor(StringTable.GetString(1027623857), StringTable.GetString(1027623906), Category.Dots, Gender.Male, StringTable.GetString(1027651661), True)
             AddEntry(StringTable.GetString(1027623895), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027622922), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027623019), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         End If
-        ' This block is repeated in BuildSideMenu with the same keys, so an edit here has to be
+        ' This block is repeated in LoadTopic06 with the same keys, so an edit here has to be
         ' repeated there.
         RegisterAuthor(StringTable.GetString(1027622980), StringTable.GetString(1027623002), Category.Dots, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027623086), Category2.Symbols_MusicNote, True, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -236,7 +236,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor(StringTable.GetString(1027652257), StringTable.GetString(1027652278), Category.Dots, Gender.Male, String.Empty, True)
         ' This question comes directly after its speaker with no entry in between, the same as the
         ' other question-only speakers in this method.
-        AddQuestion(StringTable.GetString(1027652235), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027652235), ChoiceKind.Author, True, Nothing, False)
         RegisterAuthor(StringTable.GetString(1027625489), StringTable.GetString(1027625542), Category.Dots, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027625661), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027625628), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -255,7 +255,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027625098), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027625205), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027625163), StringTable.GetString(1027625250), Category.Dots, Gender.Male, StringTable.GetString(1027625278), True)
-        AddQuestion(StringTable.GetString(1027625230), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027625230), ChoiceKind.Author, True, Nothing, False)
         AddEntry(StringTable.GetString(1027625295), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027625310), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027625349), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -265,9 +265,9 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027628550), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027648066), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027628573), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
-        ' This is the only speaker registered with Gender.zena. Every other RegisterAuthor call
+        ' This is the only speaker registered with Gender.Female. Every other RegisterAuthor call
         ' passes Gender.Male.
-        RegisterAuthor(StringTable.GetString(1027628654), StringTable.GetString(1027628613), Category.Dots, Gender.zena, String.Empty, True)
+        RegisterAuthor(StringTable.GetString(1027628654), StringTable.GetString(1027628613), Category.Dots, Gender.Female, String.Empty, True)
         AddEntry(StringTable.GetString(1027628636), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027628721), Category2.Dashed_Vibrate, True, True, [Variant].[Nothing], Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027628692), StringTable.GetString(1027628777), Category.Corners_Drop_R, Gender.Male, String.Empty, True)
@@ -282,22 +282,22 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' This starts the same way as BuildMainMenu, setting Level, Hint and SelectedIndex, but it
+    ''' This starts the same way as LoadTopic25, setting CurrentTopic, CurrentAuthorKey and CurrentAuthor, but it
     ''' makes no Reset call. Everything added here forms one continuous sequence.
     ''' </summary>
-    Public Sub BuildSideMenu(ByVal e As Integer)
-        ' The same narrowing applies as in BuildMainMenu. A value of e outside the Short range
+    Public Sub LoadTopic06(ByVal e As Integer)
+        ' The same narrowing applies as in LoadTopic25. A value of e outside the Short range
         ' throws before any field is changed.
-        Level = CShort(e)
-        Hint = String.Empty
-        SelectedIndex = -1
+        CurrentTopic = CShort(e)
+        CurrentAuthorKey = String.Empty
+        CurrentAuthor = -1
         ' This speaker and the one in the advanced-only block below both pass False as the last
         ' argument and are followed directly by a question with no entry in between.
         RegisterAuthor(StringTable.GetString(1027628071), StringTable.GetString(1027628089), Category.Dots, Gender.Male, String.Empty, False)
-        AddQuestion(StringTable.GetString(1027628051), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027628051), ChoiceKind.Author, True, Nothing, False)
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor(StringTable.GetString(1027628180), StringTable.GetString(1027628285), Category.Dots, Gender.Male, String.Empty, False)
-            AddQuestion(StringTable.GetString(1027628322), ChoiceKind.NewExpr, True, Nothing, False)
+            AddQuestion(StringTable.GetString(1027628322), ChoiceKind.Author, True, Nothing, False)
         End If
         RegisterAuthor(StringTable.GetString(1027628419), StringTable.GetString(1027628437), Category.Dots, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027628524), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -306,7 +306,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' entries. In most blocks the False entries follow the True ones.
         AddEntry(StringTable.GetString(1027627620), Category2.Error, False, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027627695), Category2.Error, False, True, [Variant].[Nothing], Nothing, String.Empty)
-        AddQuestion(StringTable.GetString(1027627764), ChoiceKind.NewExpr, True, Nothing, False)
+        AddQuestion(StringTable.GetString(1027627764), ChoiceKind.Author, True, Nothing, False)
         RegisterAuthor(StringTable.GetString(1027627845), StringTable.GetString(1027627864), Category.Dots, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027627953), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027628000), Category2.Error, False, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -341,7 +341,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027630811), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
         End If
         ' This speaker, its two lines and its two advanced-only extras use the same keys and
-        ' arguments as the block in BuildMainMenu after the Reset call. An edit to one copy has to
+        ' arguments as the block in LoadTopic25 after the Reset call. An edit to one copy has to
         ' be repeated in the other to keep them the same.
         RegisterAuthor(StringTable.GetString(1027622980), StringTable.GetString(1027623002), Category.Dots, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027623086), Category2.Symbols_MusicNote, True, True, [Variant].[Nothing], Nothing, String.Empty)
@@ -369,7 +369,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027630395), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027630360), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)
             ' These are the same speaker and three lines, with the same keys, as the advanced-only
-            ' block in BuildMainMenu after the Reset call. Here they are also added only at
+            ' block in LoadTopic25 after the Reset call. Here they are also added only at
             ' Difficulty.pokrocila.
             RegisterAuthor(StringTable.GetString(1027623857), StringTable.GetString(1027623906), Category.Dots, Gender.Male, StringTable.GetString(1027651661), True)
             AddEntry(StringTable.GetString(1027623895), Category2.Error, True, True, [Variant].[Nothing], Nothing, String.Empty)

@@ -3,7 +3,7 @@ Public Class DataTests
     ''' <summary>
     ''' The loader of each topic, as SwitchScreen calls them.
     ''' </summary>
-    Private Shared ReadOnly Loaders() As String = {"InitializeLevel", "InitializeAdvanced", "BuildStandardLayout", "Initialize", "BuildFemaleLayout", "BuildAdvancedLayout", "BuildSideMenu", "Populate", "InitSectionTwo", "BuildOptionsMenu2", "InitSectionOne", "BuildContactSection", "InitSectionThree", "BuildPersonalSection", "BuildMainMenu2", "BuildStartMenu2", "BuildLevelMenu2", "BuildResultsMenu", "BuildLevelMenu", "BuildOptionsMenu", "BuildStartMenu", "BuildSummarySection", "BuildFamilySection", "BuildSecondaryMenu", "PopulateAdvanced", "BuildMainMenu", "BuildAuthorEntries"}
+    Private Shared ReadOnly Loaders() As String = {"LoadTopic00", "LoadTopic01", "LoadTopic02", "LoadTopic03", "LoadTopic04", "LoadTopic05", "LoadTopic06", "LoadTopic07", "LoadTopic08", "LoadTopic09", "LoadTopic10", "LoadTopic11", "LoadTopic12", "LoadTopic13", "LoadTopic14", "LoadTopic15", "LoadTopic16", "LoadTopic17", "LoadTopic18", "LoadTopic19", "LoadTopic20", "LoadTopic21", "LoadTopic22", "LoadTopic23", "LoadTopic24", "LoadTopic25", "LoadTopic26"}
 
     ''' <summary>
     ''' Empties the lists as SwitchScreen does and loads the topics with the program's MenuBuilder.
@@ -102,7 +102,7 @@ Public Class DataTests
     Public Sub ARepeatedAuthorOrWorkIsFoundAgain()
         Ui.Run(Sub(form)
                    Dim loader As MenuBuilder = Load(form)
-                   loader.Level = 0
+                   loader.CurrentTopic = 0
                    For Each author As String In {"Homér", "Homér", "Vergilius"}
                        loader.RegisterAuthor(author, author, MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
                        loader.AddEntry("Ilias", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
@@ -112,7 +112,7 @@ Public Class DataTests
                    Assert.Equal(2, form.dila.Count)
                    Assert.Equal({0}, Ids(form.autori(0)(9)))
                    Assert.Equal({1}, Ids(form.autori(1)(9)))
-                   Assert.Equal(2S, loader.CurrentItem)
+                   Assert.Equal(2S, loader.CurrentWork)
                    AssertConsistent(form)
                End Sub)
     End Sub
@@ -148,7 +148,7 @@ Public Class DataTests
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 1)
                    Dim loader As MenuBuilder = Load(form)
-                   loader.Level = 0
+                   loader.CurrentTopic = 0
                    For Each works As String() In {New String() {"Homér", "Ilias", "Odysseia", "Margites"}, New String() {"Vergilius", "Aeneis", "Georgica"}}
                        loader.RegisterAuthor(works(0), works(0), MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
                        For Each title As String In works.Skip(1)
@@ -171,15 +171,15 @@ Public Class DataTests
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 1)
                    Dim loader As MenuBuilder = Load(form)
-                   loader.Level = 0
+                   loader.CurrentTopic = 0
                    loader.RegisterAuthor("Homér", "Homér", MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
                    For Each name As String In {"Ithaka", "Trója", "Sparta", "Athény"}
-                       loader.RegisterMistake(name, True)
-                       If name <> "Athény" Then loader.AddQuestion("Kde?", MenuBuilder.ChoiceKind.dva, True, Nothing, False)
+                       loader.RegisterPlace(name, True)
+                       If name <> "Athény" Then loader.AddQuestion("Kde?", MenuBuilder.ChoiceKind.Place, True, Nothing, False)
                    Next
                    For Each name As String In {"Laokoón", "Niké", "Venuše", "Diskobolos"}
                        loader.RegisterArt(name)
-                       If name <> "Diskobolos" Then loader.AddQuestion("Co?", MenuBuilder.ChoiceKind.Line, True, Nothing, False)
+                       If name <> "Diskobolos" Then loader.AddQuestion("Co?", MenuBuilder.ChoiceKind.Art, True, Nothing, False)
                    Next
                    Dim questions As List(Of String()) = Rebuild(form, 6, 3, False, False, True)
                    Assert.Equal(6, questions.Count)
@@ -192,7 +192,7 @@ Public Class DataTests
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 1)
                    Dim loader As MenuBuilder = Load(form)
-                   loader.Level = 0
+                   loader.CurrentTopic = 0
                    For Each author As String In {"Homér", "Vergilius", "Ovidius"}
                        loader.RegisterAuthor(author, author, MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
                        loader.AddEntry(author & " I", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
@@ -210,7 +210,7 @@ Public Class DataTests
         Ui.Run(Sub(form)
                    Ui.StartTest(form, 3)
                    Dim loader As MenuBuilder = Load(form)
-                   loader.Level = 0
+                   loader.CurrentTopic = 0
                    loader.RegisterAuthor("Homér", "Homér", MenuBuilder.Category.General, MenuBuilder.Gender.Male, String.Empty, True)
                    loader.AddEntry("Ilias", MenuBuilder.Category2.Primary, True, True, MenuBuilder.Variant.Normal, Nothing, String.Empty)
                    ' A work with no author can't be asked about its author.
