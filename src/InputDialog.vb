@@ -14,13 +14,13 @@ Public Class InputDialog
         End If
     End Sub
     Private Sub InputDialog_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim bbb As Graphics = CreateGraphics()
+        Dim g As Graphics = CreateGraphics()
         ' Subtracting one from width and height keeps the right and bottom edges of the one-pixel
         ' border inside the client area.
         Dim border As New Pen(Color.FromArgb(50, 50, 50))
-        bbb.DrawRectangle(border, 0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
+        g.DrawRectangle(border, 0, 0, Me.ClientRectangle.Width - 1, Me.ClientRectangle.Height - 1)
         border.Dispose()
-        bbb.Dispose()
+        g.Dispose()
     End Sub
     Sub New()
         InitializeComponent()

@@ -24,9 +24,9 @@ Partial Class OptionsForm
         Me.ClearResultsButton = New System.Windows.Forms.Button
         Me.SaveResultsCheck = New System.Windows.Forms.CheckBox
         Me.ShowResultsCheck = New System.Windows.Forms.CheckBox
-        Me.StripesGroup = New System.Windows.Forms.GroupBox
-        Me.StripeWorkCheck = New System.Windows.Forms.CheckBox
-        Me.StripedAuthorsCheck = New System.Windows.Forms.CheckBox
+        Me.ShortAnswersGroup = New System.Windows.Forms.GroupBox
+        Me.ShortWorkAnswersCheck = New System.Windows.Forms.CheckBox
+        Me.ShortAuthorAnswersCheck = New System.Windows.Forms.CheckBox
         Me.QuestionCountUpDown = New System.Windows.Forms.NumericUpDown
         Me.QuestionCountLabel = New System.Windows.Forms.Label
         Me.TimeWorkCheck = New System.Windows.Forms.CheckBox
@@ -39,7 +39,7 @@ Partial Class OptionsForm
         Me.TimeLimitCheck = New System.Windows.Forms.CheckBox
         Me.ColonLabel = New System.Windows.Forms.Label
         Me.MoreAnswersCheck = New System.Windows.Forms.CheckBox
-        Me.SearchGroup = New System.Windows.Forms.GroupBox
+        Me.QuestionTypesGroup = New System.Windows.Forms.GroupBox
         Me.FiguresCheck = New System.Windows.Forms.CheckBox
         Me.QuestionsCheck = New System.Windows.Forms.CheckBox
         Me.AuthorWorkCheck = New System.Windows.Forms.CheckBox
@@ -54,12 +54,12 @@ Partial Class OptionsForm
         Me.AppearanceCombo = New System.Windows.Forms.ComboBox
         Me.AppearanceLabel = New System.Windows.Forms.Label
         Me.ResultsGroup.SuspendLayout()
-        Me.StripesGroup.SuspendLayout()
+        Me.ShortAnswersGroup.SuspendLayout()
         CType(Me.QuestionCountUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TimeGroup.SuspendLayout()
         CType(Me.SecondsUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MinutesUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.SearchGroup.SuspendLayout()
+        Me.QuestionTypesGroup.SuspendLayout()
         Me.AnswersGroup.SuspendLayout()
         CType(Me.MaxAnswersUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MinAnswersUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -125,41 +125,41 @@ Partial Class OptionsForm
         Me.ShowResultsCheck.Text = "Show results"
         Me.ShowResultsCheck.UseVisualStyleBackColor = True
         '
-        'StripesGroup
+        'ShortAnswersGroup
         '
-        Me.StripesGroup.Controls.Add(Me.StripeWorkCheck)
-        Me.StripesGroup.Controls.Add(Me.StripedAuthorsCheck)
-        Me.StripesGroup.ForeColor = System.Drawing.Color.LightSkyBlue
-        Me.StripesGroup.Location = New System.Drawing.Point(236, 71)
-        Me.StripesGroup.Name = "grpStrohe"
-        Me.StripesGroup.Size = New System.Drawing.Size(126, 44)
-        Me.StripesGroup.TabIndex = 28
-        Me.StripesGroup.TabStop = False
-        Me.StripesGroup.Text = "Short answers only"
+        Me.ShortAnswersGroup.Controls.Add(Me.ShortWorkAnswersCheck)
+        Me.ShortAnswersGroup.Controls.Add(Me.ShortAuthorAnswersCheck)
+        Me.ShortAnswersGroup.ForeColor = System.Drawing.Color.LightSkyBlue
+        Me.ShortAnswersGroup.Location = New System.Drawing.Point(236, 71)
+        Me.ShortAnswersGroup.Name = "grpStrohe"
+        Me.ShortAnswersGroup.Size = New System.Drawing.Size(126, 44)
+        Me.ShortAnswersGroup.TabIndex = 28
+        Me.ShortAnswersGroup.TabStop = False
+        Me.ShortAnswersGroup.Text = "Short answers only"
         '
-        'StripeWorkCheck
+        'ShortWorkAnswersCheck
         '
-        Me.StripeWorkCheck.AutoSize = True
-        Me.StripeWorkCheck.ForeColor = System.Drawing.Color.White
-        Me.StripeWorkCheck.Location = New System.Drawing.Point(68, 19)
-        Me.StripeWorkCheck.Name = "chkStrohaDila"
-        Me.StripeWorkCheck.Size = New System.Drawing.Size(46, 17)
-        Me.StripeWorkCheck.TabIndex = 28
-        Me.StripeWorkCheck.Tag = ""
-        Me.StripeWorkCheck.Text = "Title"
-        Me.StripeWorkCheck.UseVisualStyleBackColor = True
+        Me.ShortWorkAnswersCheck.AutoSize = True
+        Me.ShortWorkAnswersCheck.ForeColor = System.Drawing.Color.White
+        Me.ShortWorkAnswersCheck.Location = New System.Drawing.Point(68, 19)
+        Me.ShortWorkAnswersCheck.Name = "chkStrohaDila"
+        Me.ShortWorkAnswersCheck.Size = New System.Drawing.Size(46, 17)
+        Me.ShortWorkAnswersCheck.TabIndex = 28
+        Me.ShortWorkAnswersCheck.Tag = ""
+        Me.ShortWorkAnswersCheck.Text = "Title"
+        Me.ShortWorkAnswersCheck.UseVisualStyleBackColor = True
         '
-        'StripedAuthorsCheck
+        'ShortAuthorAnswersCheck
         '
-        Me.StripedAuthorsCheck.AutoSize = True
-        Me.StripedAuthorsCheck.ForeColor = System.Drawing.Color.White
-        Me.StripedAuthorsCheck.Location = New System.Drawing.Point(10, 19)
-        Me.StripedAuthorsCheck.Name = "chkStroheAutori"
-        Me.StripedAuthorsCheck.Size = New System.Drawing.Size(54, 17)
-        Me.StripedAuthorsCheck.TabIndex = 27
-        Me.StripedAuthorsCheck.Tag = ""
-        Me.StripedAuthorsCheck.Text = "Author"
-        Me.StripedAuthorsCheck.UseVisualStyleBackColor = True
+        Me.ShortAuthorAnswersCheck.AutoSize = True
+        Me.ShortAuthorAnswersCheck.ForeColor = System.Drawing.Color.White
+        Me.ShortAuthorAnswersCheck.Location = New System.Drawing.Point(10, 19)
+        Me.ShortAuthorAnswersCheck.Name = "chkStroheAutori"
+        Me.ShortAuthorAnswersCheck.Size = New System.Drawing.Size(54, 17)
+        Me.ShortAuthorAnswersCheck.TabIndex = 27
+        Me.ShortAuthorAnswersCheck.Tag = ""
+        Me.ShortAuthorAnswersCheck.Text = "Author"
+        Me.ShortAuthorAnswersCheck.UseVisualStyleBackColor = True
         '
         'QuestionCountUpDown
         '
@@ -291,19 +291,19 @@ Partial Class OptionsForm
         Me.MoreAnswersCheck.Text = "answers may be repeated"
         Me.MoreAnswersCheck.UseVisualStyleBackColor = True
         '
-        'SearchGroup
+        'QuestionTypesGroup
         '
-        Me.SearchGroup.Controls.Add(Me.FiguresCheck)
-        Me.SearchGroup.Controls.Add(Me.QuestionsCheck)
-        Me.SearchGroup.Controls.Add(Me.AuthorWorkCheck)
-        Me.SearchGroup.Controls.Add(Me.WorkAuthorCheck)
-        Me.SearchGroup.ForeColor = System.Drawing.Color.LightSkyBlue
-        Me.SearchGroup.Location = New System.Drawing.Point(236, 121)
-        Me.SearchGroup.Name = "grpHledat"
-        Me.SearchGroup.Size = New System.Drawing.Size(126, 113)
-        Me.SearchGroup.TabIndex = 22
-        Me.SearchGroup.TabStop = False
-        Me.SearchGroup.Text = "Ask"
+        Me.QuestionTypesGroup.Controls.Add(Me.FiguresCheck)
+        Me.QuestionTypesGroup.Controls.Add(Me.QuestionsCheck)
+        Me.QuestionTypesGroup.Controls.Add(Me.AuthorWorkCheck)
+        Me.QuestionTypesGroup.Controls.Add(Me.WorkAuthorCheck)
+        Me.QuestionTypesGroup.ForeColor = System.Drawing.Color.LightSkyBlue
+        Me.QuestionTypesGroup.Location = New System.Drawing.Point(236, 121)
+        Me.QuestionTypesGroup.Name = "grpHledat"
+        Me.QuestionTypesGroup.Size = New System.Drawing.Size(126, 113)
+        Me.QuestionTypesGroup.TabIndex = 22
+        Me.QuestionTypesGroup.TabStop = False
+        Me.QuestionTypesGroup.Text = "Ask"
         '
         'FiguresCheck
         '
@@ -469,7 +469,7 @@ Partial Class OptionsForm
         Me.Controls.Add(Me.AppearanceLabel)
         Me.Controls.Add(Me.AppearanceCombo)
         Me.Controls.Add(Me.ResultsGroup)
-        Me.Controls.Add(Me.StripesGroup)
+        Me.Controls.Add(Me.ShortAnswersGroup)
         Me.Controls.Add(Me.TextSearchCheck)
         Me.Controls.Add(Me.OkButton)
         Me.Controls.Add(Me.QuestionCountUpDown)
@@ -477,7 +477,7 @@ Partial Class OptionsForm
         Me.Controls.Add(Me.QuestionCountLabel)
         Me.Controls.Add(Me.AnswersGroup)
         Me.Controls.Add(Me.DifficultyCombo)
-        Me.Controls.Add(Me.SearchGroup)
+        Me.Controls.Add(Me.QuestionTypesGroup)
         Me.Controls.Add(Me.TimeGroup)
         Me.DoubleBuffered = True
         Me.ForeColor = System.Drawing.Color.LightSkyBlue
@@ -489,15 +489,15 @@ Partial Class OptionsForm
         Me.Text = "options"
         Me.ResultsGroup.ResumeLayout(False)
         Me.ResultsGroup.PerformLayout()
-        Me.StripesGroup.ResumeLayout(False)
-        Me.StripesGroup.PerformLayout()
+        Me.ShortAnswersGroup.ResumeLayout(False)
+        Me.ShortAnswersGroup.PerformLayout()
         CType(Me.QuestionCountUpDown, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TimeGroup.ResumeLayout(False)
         Me.TimeGroup.PerformLayout()
         CType(Me.SecondsUpDown, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.MinutesUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.SearchGroup.ResumeLayout(False)
-        Me.SearchGroup.PerformLayout()
+        Me.QuestionTypesGroup.ResumeLayout(False)
+        Me.QuestionTypesGroup.PerformLayout()
         Me.AnswersGroup.ResumeLayout(False)
         Me.AnswersGroup.PerformLayout()
         CType(Me.MaxAnswersUpDown, System.ComponentModel.ISupportInitialize).EndInit()
@@ -511,9 +511,9 @@ Partial Class OptionsForm
     Friend WithEvents ClearResultsButton As System.Windows.Forms.Button
     Friend WithEvents SaveResultsCheck As System.Windows.Forms.CheckBox
     Friend WithEvents ShowResultsCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents StripesGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents StripeWorkCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents StripedAuthorsCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents ShortAnswersGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents ShortWorkAnswersCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents ShortAuthorAnswersCheck As System.Windows.Forms.CheckBox
     Friend WithEvents QuestionCountUpDown As System.Windows.Forms.NumericUpDown
     Friend WithEvents QuestionCountLabel As System.Windows.Forms.Label
     Friend WithEvents TimeWorkCheck As System.Windows.Forms.CheckBox
@@ -526,7 +526,7 @@ Partial Class OptionsForm
     Friend WithEvents TimeLimitCheck As System.Windows.Forms.CheckBox
     Friend WithEvents ColonLabel As System.Windows.Forms.Label
     Friend WithEvents MoreAnswersCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents SearchGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents QuestionTypesGroup As System.Windows.Forms.GroupBox
     Friend WithEvents FiguresCheck As System.Windows.Forms.CheckBox
     Friend WithEvents QuestionsCheck As System.Windows.Forms.CheckBox
     Friend WithEvents AuthorWorkCheck As System.Windows.Forms.CheckBox

@@ -1,5 +1,5 @@
 Public Class OptionsForm
-    Private Sub options(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub OptionsForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Text = Application.ProductName
         Dim original As Bitmap = New Bitmap(Form1.BackgroundImage)
         Dim image As Bitmap = New Bitmap(Width, Height)
@@ -56,8 +56,8 @@ Public Class OptionsForm
         QuestionCountUpDown.Maximum = Form1.MAX_POCET_OTAZEK
         QuestionCountUpDown.Value = Form1.SET_POCET_OTAZEK
 
-        StripedAuthorsCheck.Checked = Form1.SET_JED_OTAZKY_AUT
-        StripeWorkCheck.Checked = Form1.SET_JED_OTAZKY_DIL
+        ShortAuthorAnswersCheck.Checked = Form1.SET_JED_OTAZKY_AUT
+        ShortWorkAnswersCheck.Checked = Form1.SET_JED_OTAZKY_DIL
 
         ShowResultsCheck.Checked = Form1.SET_VYSLEDKY_ZOBRAZIT
         SaveResultsCheck.Checked = Form1.SET_VYSLEDKY_UKLADAT
@@ -163,14 +163,14 @@ Public Class OptionsForm
         SecondsUpDown.Enabled = TimeLimitCheck.Checked
     End Sub
 
-    Private Sub StripedAuthorsCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StripedAuthorsCheck.CheckedChanged
+    Private Sub StripedAuthorsCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShortAuthorAnswersCheck.CheckedChanged
         ' This writes to Form1 as soon as the box changes, before OK is pressed, and also when
         ' Load sets Checked.
-        Form1.SET_JED_OTAZKY_AUT = StripedAuthorsCheck.Checked
+        Form1.SET_JED_OTAZKY_AUT = ShortAuthorAnswersCheck.Checked
     End Sub
 
-    Private Sub StripeWorkCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StripeWorkCheck.CheckedChanged
-        Form1.SET_JED_OTAZKY_DIL = StripeWorkCheck.Checked
+    Private Sub StripeWorkCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShortWorkAnswersCheck.CheckedChanged
+        Form1.SET_JED_OTAZKY_DIL = ShortWorkAnswersCheck.Checked
     End Sub
 
     Private Sub ClearResultsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearResultsButton.Click
