@@ -80,10 +80,10 @@ Partial Public Class Form1
                                 sb = New SolidBrush(Color.FromArgb(34, 178, 34))
                             End If
                             fnt = New Font(_buttonFamily, 14 + _buttonSizeOffset, FontStyle.Italic)
-                            textSize = gr.MeasureString(CStr(vysledky_pole(i)(0)), fnt)
-                            gr.DrawString(CStr(vysledky_pole(i)(0)), fnt, Brushes.Yellow, columnX - textSize.Width, y)
-                            gr.DrawString(CStr(vysledky_pole(i)(3)) & StringTable.GetString(1027668163), fnt, sb, columnX, y)
-                            gr.DrawString(CStr(vysledky_pole(i)(2)) & StringTable.GetString(1027657414) & CStr(vysledky_pole(i)(1)), fnt, Brushes.Orange, columnX + 55, y)
+                            textSize = gr.MeasureString(vysledky_pole(i)(0), fnt)
+                            gr.DrawString(vysledky_pole(i)(0), fnt, Brushes.Yellow, columnX - textSize.Width, y)
+                            gr.DrawString(vysledky_pole(i)(3) & StringTable.GetString(1027668163), fnt, sb, columnX, y)
+                            gr.DrawString(vysledky_pole(i)(2) & StringTable.GetString(1027657414) & vysledky_pole(i)(1), fnt, Brushes.Orange, columnX + 55, y)
                             y -= CShort(textSize.Height + 5.0F)
                         Next
 
@@ -192,9 +192,8 @@ Partial Public Class Form1
                 If _isAnswerLocked = False And _questions.Count > 0 Then DrawQuestionText(gr)
 
                 Dim topicFont As New System.Drawing.Font(_buttonFamily, 17 + _buttonSizeOffset, FontStyle.Italic)
-                Dim topicSize As New System.Drawing.SizeF(gr.MeasureString(_currentTopicName, topicFont))
-                Dim topicRect As New System.Drawing.Rectangle(0, 0, topicSize.Width, topicSize.Height)
-                Dim topicBrush As New Drawing2D.LinearGradientBrush(topicRect, Color.White, Color.FromArgb(100, 100, 100), Drawing2D.LinearGradientMode.Vertical)
+                Dim topicSize As SizeF = gr.MeasureString(_currentTopicName, topicFont)
+                Dim topicBrush As New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, topicSize.Width, topicSize.Height), Color.White, Color.FromArgb(100, 100, 100), Drawing2D.LinearGradientMode.Vertical)
                 gr.DrawString(_currentTopicName, topicFont, Brushes.Black, 21.0F, ClientSize.Height - topicSize.Height - 9.0F)
                 gr.DrawString(_currentTopicName, topicFont, Brushes.Black, 19.0F, ClientSize.Height - topicSize.Height - 11.0F)
                 gr.DrawString(_currentTopicName, topicFont, topicBrush, 20.0F, ClientSize.Height - topicSize.Height - 10.0F)
@@ -207,7 +206,7 @@ Partial Public Class Form1
                 Dim uhel As Single = ((_currentQuestion + 1) * 100 / _questionCount) * 3.6
                 Dim progressBrush As New Drawing2D.LinearGradientBrush(_pieBounds, Color.FromArgb(alpha, Color.MidnightBlue), Color.FromArgb(alpha, Color.DeepSkyBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
                 Dim pieFont As New System.Drawing.Font(_baseFontFamily, 12 + _baseSizeOffset, System.Drawing.FontStyle.Bold)
-                Dim vel As New System.Drawing.SizeF(gr.MeasureString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont))
+                Dim vel As SizeF = gr.MeasureString(CStr(_currentQuestion + 1) & StringTable.GetString(1027657414) & CStr(_questionCount), pieFont)
                 ' Alpha is restored to 230 after the progress brush is built, so only the progress
                 ' pie is dimmed at night. The result slices below always use 230.
                 alpha = 230
@@ -501,11 +500,7 @@ Partial Public Class Form1
 
 
             While nacten.EndOfStream = False
-                Dim radka As String = nacten.ReadLine
-                Dim vys() As String
-                Dim ch(0) As Char
-                ch(0) = "|"c
-                vys = radka.Split(ch)
+                Dim vys() As String = nacten.ReadLine.Split("|"c)
                 ' Malformed lines are skipped without advancing i, so accepted records stay
                 ' contiguous and vysledky_pole_num equals their number.
                 If vys.Length = 4 Then

@@ -923,8 +923,8 @@ Partial Public Class Form1
                   ans_autori.Remove(ids(i))
                 Next
                 For i As Short = 0 To (correctCount - 1)
-                  correctAnswers.Add(ids(i).ToString)
-                  shownAnswers.Add(ids(i).ToString)
+                  correctAnswers.Add(ids(i))
+                  shownAnswers.Add(ids(i))
                 Next
                 For i As Short = 0 To (answerCount - correctCount - 1)
                   pick = Math.Round(Rnd() * (ans_autori.Count - 1))

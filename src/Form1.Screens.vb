@@ -35,19 +35,19 @@ Partial Public Class Form1
                         ' every control.
                         If Me.Controls.IndexOfKey(StringTable.GetString(1027664370) & CStr(i)) = -1 Then
                             Select Case i
-                                Case 1
+                                Case menu_tlacitka.spustit
                                     btn.Text = StringTable.GetString(1027664320)
                                     btn.Tag = menu_tlacitka.spustit
-                                Case 2
+                                Case menu_tlacitka.temata
                                     btn.Text = StringTable.GetString(1027664340)
                                     btn.Tag = menu_tlacitka.temata
-                                Case 3
+                                Case menu_tlacitka.parametry
                                     btn.Text = StringTable.GetString(1027667503)
                                     btn.Tag = menu_tlacitka.parametry
-                                Case 4
+                                Case menu_tlacitka.o_programu
                                     btn.Text = StringTable.GetString(1027667518)
                                     btn.Tag = menu_tlacitka.o_programu
-                                Case 5
+                                Case menu_tlacitka.konec
                                     btn.Text = StringTable.GetString(1027667468)
                                     btn.Tag = menu_tlacitka.konec
                             End Select
@@ -325,7 +325,7 @@ Partial Public Class Form1
             For i = 0 To CShort(arr_temata.GetUpperBound(0))
                 ' Items are numbered from 1, and numbers below 10 get a prefix string. Index 0
                 ' shows as 1 with the prefix, index 9 as 10 without it.
-                CallByName(TopicsCheckList.Items, StringTable.GetString(1027666971), CallType.Method, IIf(i + 1 < 10, StringTable.GetString(1027667041) & CStr(i + 1), i + 1) & StringTable.GetString(1027667048) & arr_temata(i, 0), IIf(arr_temata(i, 1) = StringTable.GetString(1027653960), True, False))
+                CallByName(TopicsCheckList.Items, StringTable.GetString(1027666971), CallType.Method, IIf(i + 1 < 10, StringTable.GetString(1027667041) & CStr(i + 1), i + 1) & StringTable.GetString(1027667048) & arr_temata(i, 0), arr_temata(i, 1) = StringTable.GetString(1027653960))
             Next
             CasPicture.Left = 265
             CasPicture.Top = 10

@@ -107,7 +107,7 @@ Partial Public Class Form1
         _scroll._offset = 0
         _scroll._savedOffset = 0
         _scroll._dragStartY = 0
-        _scroll._isDragging = Nothing
+        _scroll._isDragging = False
         ' This is reset before the rebuild below, so the stripes are drawn with no drag shift.
         _scroll._dragDelta = 0
         _scroll._minOffset = 0

@@ -111,34 +111,33 @@ Partial Public NotInheritable Class MenuBuilder
     ''' Přidá dílo, nebo najde znovu stejné dílo téhož autora, a udělá ho aktuálním (CurrentWork)
     ''' </summary>
     Public Sub AddEntry(ByVal nazev As String, ByVal kategorie As Category2, ByVal tazane As Boolean, ByVal autora As Boolean, ByVal varianta As [Variant], ByVal souvisejici As String, ByVal extra As String)
-        Dim f As Form1 = Form1
         ' Dílo patří aktuálnímu autorovi, jen když se o to žádá a nějaký autor je vybrán.
         Dim autor As Short = If(autora AndAlso CurrentAuthor > 0, CurrentAuthor - 1S, -1S)
         ' arr_aut_dila drží "název|autor" ve stejném pořadí jako dila: stejný název téhož autora
         ' (nebo stejný název bez autora) je totéž dílo.
-        Dim index As Short = FindIndex(nazev & StringTable.GetString(1027667021) & autor, f.arr_aut_dila.ToArray)
+        Dim index As Short = FindIndex(nazev & StringTable.GetString(1027667021) & autor, Form1.arr_aut_dila.ToArray)
         If index = -1 Then
-            index = f.dila.Count
-            f.dila.Add(New String() {ControlStyler.MakeKey(nazev), nazev, String.Empty, String.Empty, tazane, CurrentTopic, autor, String.Empty, String.Empty})
-            f.arr_dila.Add(nazev)
-            f.arr_aut_dila.Add(nazev & StringTable.GetString(1027667021) & autor)
+            index = Form1.dila.Count
+            Form1.dila.Add(New String() {ControlStyler.MakeKey(nazev), nazev, String.Empty, String.Empty, tazane, CurrentTopic, autor, String.Empty, String.Empty})
+            Form1.arr_dila.Add(nazev)
+            Form1.arr_aut_dila.Add(nazev & StringTable.GetString(1027667021) & autor)
             If autor > -1 Then
-                f.autori(autor)(8) = CInt(f.autori(autor)(8)) + 1
-                f.autori(autor)(9) &= StringTable.GetString(1027667021) & index
+                Form1.autori(autor)(8) = CInt(Form1.autori(autor)(8)) + 1
+                Form1.autori(autor)(9) &= StringTable.GetString(1027667021) & index
             End If
-            f.pocet_vseho_dobe(CurrentTopic)(1) = CInt(f.pocet_vseho_dobe(CurrentTopic)(1)) + 1
-            If Not tazane Then f.pocet_netazanych_del += 1S
+            Form1.pocet_vseho_dobe(CurrentTopic)(1) = CInt(Form1.pocet_vseho_dobe(CurrentTopic)(1)) + 1
+            If Not tazane Then Form1.pocet_netazanych_del += 1S
         End If
         CurrentWork = index + 1S
         Pending.Add(New String() {StringTable.GetString(1027655731), index.ToString})
         ' Související dílo se propojí oběma směry (i u autorů, aby nebylo mezi špatnými odpověďmi),
         ' jen když už je zapsané.
-        Dim druhe As Short = If(souvisejici Is Nothing, -1S, FindIndex(souvisejici, f.arr_dila.ToArray))
+        Dim druhe As Short = If(souvisejici Is Nothing, -1S, FindIndex(souvisejici, Form1.arr_dila.ToArray))
         If druhe > -1 AndAlso druhe <> index Then
             For Each dvojice As Short() In New Short()() {New Short() {index, druhe}, New Short() {druhe, index}}
-                If Array.IndexOf(f.dila(dvojice(0))(7).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.dila(dvojice(0))(7) &= StringTable.GetString(1027667021) & dvojice(1)
-                autor = f.dila(dvojice(0))(6)
-                If autor > -1 AndAlso Array.IndexOf(f.autori(autor)(10).ToString.Split("|"c), dvojice(1).ToString) = -1 Then f.autori(autor)(10) &= StringTable.GetString(1027667021) & dvojice(1)
+                If Array.IndexOf(Form1.dila(dvojice(0))(7).ToString.Split("|"c), dvojice(1).ToString) = -1 Then Form1.dila(dvojice(0))(7) &= StringTable.GetString(1027667021) & dvojice(1)
+                autor = Form1.dila(dvojice(0))(6)
+                If autor > -1 AndAlso Array.IndexOf(Form1.autori(autor)(10).ToString.Split("|"c), dvojice(1).ToString) = -1 Then Form1.autori(autor)(10) &= StringTable.GetString(1027667021) & dvojice(1)
             Next
         End If
     End Sub
@@ -148,7 +147,6 @@ Partial Public NotInheritable Class MenuBuilder
     ''' z kontextu: aktuální autor, jinak to, co bylo daného druhu zapsáno od minulé otázky či autora.
     ''' </summary>
     Public Sub AddQuestion(ByVal text As String, ByVal druh As ChoiceKind, ByVal zKontextu As Boolean, ByVal odpovedi As String(), ByVal vsechny As Boolean)
-        Dim f As Form1 = Form1
         ' Druhy odpovědí, jak je rozlišuje PrepareQuiz: autoři, díla, místa, místa v ČR, umění.
         Dim typy As String() = {StringTable.GetString(1027656644), StringTable.GetString(1027655731), StringTable.GetString(1027655769), StringTable.GetString(1027656668), StringTable.GetString(1027655877)}
         Dim ids As New ArrayList
@@ -163,13 +161,13 @@ Partial Public NotInheritable Class MenuBuilder
         Else
             ' Název, který ještě není zapsaný (dílo přidané až po otázce), se vynechá.
             For Each odpoved As String In odpovedi
-                Dim index As Short = FindIndex(odpoved, If(druh = ChoiceKind.Author, f.arr_autori, f.arr_dila).ToArray)
+                Dim index As Short = FindIndex(odpoved, If(druh = ChoiceKind.Author, Form1.arr_autori, Form1.arr_dila).ToArray)
                 If index > -1 AndAlso Not ids.Contains(index.ToString) Then ids.Add(index.ToString)
             Next
         End If
         Pending.Clear()
         ' Otázka bez jediné platné odpovědi se nepřidá.
-        If ids.Count > 0 Then f.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, StringTable.GetString(1027667021)), CurrentTopic, vsechny})
+        If ids.Count > 0 Then Form1.otazky.Add(New String() {String.Empty, typy(druh), text, Join(ids.ToArray, StringTable.GetString(1027667021)), CurrentTopic, vsechny})
     End Sub
 
     ''' <summary>
