@@ -1,8 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'nastaveni
-
     ''' <summary>
     ''' Hides every control on the form, menu and navigation buttons included. Callers must re-show
     ''' whatever the new screen needs.
@@ -359,8 +357,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub nacteni_doby()
         If SET_VZHLED = 0 Then
-            ' And binds tighter than Or, so this reads as hours 20 to 23 or hours 0 to 6. For
-            ' example 06:59 is night and 07:00 is day.
+            ' Night is the hours 20 to 23 and 0 to 6: 06:59 is night and 07:00 is day.
             If DateTime.Now.Hour >= 20 And DateTime.Now.Hour <= 23 Or DateTime.Now.Hour >= 0 And DateTime.Now.Hour <= 6 Then
                 _doba = denni_doba.Night
             Else
@@ -432,8 +429,6 @@ Partial Public Class Form1
                 _dataLoader.CenturyCount = 0
                 _attemptNumber = 1
                 PrepareQuiz()
-                ' ReDim with an upper bound of _questionCount - 1 gives exactly _questionCount
-                ' slots. A count of zero gives empty arrays.
                 ReDim _answers(_questionCount - 1)
                 ReDim _questionCorrect(_questionCount - 1)
                 For i = 0 To CShort(_answers.Length - 1)

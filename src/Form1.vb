@@ -2,10 +2,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Both timers are created with this container in InitializeComponent, so disposing it also
-    ''' stops and releases SecondTimer and HalfSecondTimer.
-    ''' </summary>
     Private _components As System.ComponentModel.IContainer
 
     Dim _dataLoader As MenuBuilder
@@ -21,14 +17,7 @@ Partial Public Class Form1
     Private _buttonSizeOffset As Short
 
 
-    ''' <summary>
-    ''' Its Interval is 1000 ms, so Tick fires about once a second while the timer is enabled.
-    ''' </summary>
     Friend WithEvents SecondTimer As System.Windows.Forms.Timer
-    ''' <summary>
-    ''' Its Interval is 500 ms, which is twice the rate of SecondTimer. It is also owned by
-    ''' _components.
-    ''' </summary>
     Friend WithEvents HalfSecondTimer As System.Windows.Forms.Timer
     'Tlačítka
 #Region "Buttony"
@@ -38,20 +27,17 @@ Partial Public Class Form1
     Friend WithEvents SubscreenOkButton As System.Windows.Forms.Button
     Friend WithEvents RestartButton As System.Windows.Forms.Button
     Friend WithEvents OtherQuestionsButton As System.Windows.Forms.Button
-    Friend WithEvents DeselectAllTopicsButton As System.Windows.Forms.Button 'btnTemataDeselectAll
-    Friend WithEvents SelectAllTopicsButton As System.Windows.Forms.Button 'btnTemataSelectAll
+    Friend WithEvents DeselectAllTopicsButton As System.Windows.Forms.Button
+    Friend WithEvents SelectAllTopicsButton As System.Windows.Forms.Button
     Friend WithEvents FirstButton As System.Windows.Forms.Button
     Friend WithEvents LastButton As System.Windows.Forms.Button
-    Friend WithEvents BadAnswerButton As System.Windows.Forms.Button ' btnBadAnswer
+    Friend WithEvents BadAnswerButton As System.Windows.Forms.Button
 #End Region
 
 
-    Friend WithEvents ScrollPictureBox As System.Windows.Forms.PictureBox ' pScroll
-    Friend WithEvents CasPicture As System.Windows.Forms.PictureBox ' picCas
-    ''' <summary>
-    ''' CheckOnClick is True, so a single click toggles a topic without first selecting the row.
-    ''' </summary>
-    Friend WithEvents TopicsCheckList As System.Windows.Forms.CheckedListBox ' chkTemata
+    Friend WithEvents ScrollPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents CasPicture As System.Windows.Forms.PictureBox
+    Friend WithEvents TopicsCheckList As System.Windows.Forms.CheckedListBox
 
 
 #Region "deklarace polí"
@@ -113,10 +99,6 @@ Partial Public Class Form1
     Public SET_POCET_OTAZEK As Short
     Public SET_OBTIZNOST As Difficulty
 
-    ''' <summary>
-    ''' In VB.NET the trailing As Boolean applies to all five names, so each of them is a Boolean
-    ''' that starts as False.
-    ''' </summary>
     Public SET_TYP_AD, SET_TYP_DA, SET_TYP_TX, SET_TYP_OT, SET_TYP_HR As Boolean
 
     Public SET_NA_CAS As Boolean
@@ -148,14 +130,14 @@ Partial Public Class Form1
     Private _timeBarBounds As Rectangle
     Private _pieBounds As Rectangle
     Private _textArea As RectangleF
-    Private _answerBounds As Rectangle  'jedna otázka  ...rám vymazávací
-    Private _answerPanelBounds As Rectangle ' čas
+    Private _answerBounds As Rectangle
+    Private _answerPanelBounds As Rectangle
     Private _answerBoxNames As ArrayList
 
     Private _questionFontSize As Byte
     Private _textScrollOffset As Short
     Private _isAnswerLocked As Boolean
-    Private _questionKinds As Collections.ArrayList 'pro detekování slida
+    Private _questionKinds As Collections.ArrayList
     Private _questionCount As Short
 
 #End Region
@@ -177,9 +159,6 @@ Partial Public Class Form1
     Public arr_temata(,) As String
     Public pocet_vseho_dobe As Collections.ArrayList
 
-    ''' <summary>
-    ''' Both arrays stay Nothing until they are assigned, so reading them earlier throws.
-    ''' </summary>
     Dim _answers() As String
     Dim _questionCorrect() As Short
     Private _isReviewMode As Boolean
@@ -209,8 +188,8 @@ Partial Public Class Form1
         dila_autori = New ArrayList : autori = New ArrayList : dila = New ArrayList : otazky = New ArrayList : vyber = New ArrayList : texty = New ArrayList : stoleti = New ArrayList
         datumy = New ArrayList : mista = New ArrayList : mistaCZ = New ArrayList : bordel = New ArrayList : hrdinove = New ArrayList : hadanky = New ArrayList : umeni = New ArrayList
         umelci = New ArrayList : pocet_vseho_dobe = New ArrayList : _answerBoxNames = New ArrayList : _questions = New ArrayList : _questionKinds = New ArrayList
-        ' 27 topics: a name (not part of these sources) and the selection flag; the unregistered
-        ' version starts with the first two selected.
+        ' 27 topics: a name and the selection flag; the unregistered version starts with the first
+        ' two selected.
         ReDim arr_temata(26, 1)
         For i As Short = 0 To 26
             arr_temata(i, 0) = String.Empty
@@ -242,19 +221,11 @@ Partial Public Class Form1
         _dataLoader.Pending = New ArrayList
     End Sub
 
-    ''' <summary>
-    ''' The debugger steps over this method instead of stopping inside it.
-    ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' When disposing is False the call comes from the finalizer, and other managed objects
-        ' must not be touched there, so _components is only released on an explicit Dispose.
         If disposing AndAlso _components IsNot Nothing Then
             _components.Dispose()
         End If
-        ' The base call disposes every control in Controls, such as the buttons, the topic list
-        ' and both picture boxes. They are not in _components, so removing this call would leave
-        ' their window handles alive.
         MyBase.Dispose(disposing)
     End Sub
 

@@ -175,7 +175,6 @@ Partial Public NotInheritable Class MenuBuilder
     ''' </summary>
     Public Function FindIndex(ByVal hledany As String, ByVal pole As Object) As Object
         Dim index As Short = -1S
-        ' CShort throws OverflowException if the list holds more than 32767 items.
         index = CShort(Array.IndexOf(CType(pole, Array), hledany))
         Return index
     End Function

@@ -1,10 +1,7 @@
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' Builds the opening lesson from an Object argument. CShort on an Object does a runtime
-    ''' conversion. A numeric string such as "5" gives 5, and Nothing gives 0. A non-numeric string
-    ''' throws InvalidCastException. A fractional value is rounded to even, so 2.5 gives 2 and 3.5
-    ''' gives 4.
+    ''' Loads topic e, which comes as an Object.
     ''' </summary>
     Public Sub LoadTopic03(ByVal e As Object)
 
@@ -139,13 +136,10 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the standard lesson from an Integer. CShort throws OverflowException outside
-    ''' -32768..32767. For example, 40000 throws and 7 stores 7.
+    ''' Loads topic e.
     ''' </summary>
     Public Sub LoadTopic02(ByVal e As Integer)
 
-        ' CurrentTopic is assigned first. If CShort throws, the other two fields and the menu stay as
-        ' they were.
         CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
 
         RegisterAuthor(StringTable.GetString(1027634969), StringTable.GetString(1027635059), Category.General, Gender.Male, String.Empty, True)
@@ -280,8 +274,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the lesson that includes authors with Gender.Female. The argument handling matches
-    ''' LoadTopic02, with the same Short range.
+    ''' Loads topic e, which includes authors with Gender.Female.
     ''' </summary>
     Public Sub LoadTopic04(ByVal e As Integer)
 
@@ -440,7 +433,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the advanced lesson. Unlike the other build methods, most authors here get a
+    ''' Loads topic e. Unlike the other loaders, most authors here get a
     ''' localized string as the fifth argument instead of String.Empty.
     ''' </summary>
     Public Sub LoadTopic05(ByVal e As Integer)

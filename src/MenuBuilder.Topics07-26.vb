@@ -7,8 +7,8 @@ Partial Public NotInheritable Class MenuBuilder
     Public Pending As ArrayList
 
     ''' <summary>
-    ''' Fills the catalogue for one period. CurrentTopic, CurrentAuthorKey and CurrentAuthor are shared fields, so
-    ''' every call below runs against the period set here and the author registered most recently
+    ''' Loads topic e. CurrentTopic, CurrentAuthorKey and CurrentAuthor are shared fields, so
+    ''' every call below runs against the topic set here and the author registered most recently
     ''' before it. Moving a call across a RegisterAuthor changes which author it follows.
     ''' </summary>
     Public Sub LoadTopic26(ByVal e As Integer)
@@ -271,7 +271,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the list of art items and one art question for a period. No author is registered
+    ''' Loads topic e: art items and one art question. No author is registered
     ''' here, so the question is added with CurrentAuthorKey empty and CurrentAuthor -1.
     ''' </summary>
     Public Sub LoadTopic07(ByVal e As Integer)

@@ -1,15 +1,12 @@
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' Fills section one. The calls run strictly in order, and each entry or question follows the
-    ''' figure it belongs to. Moving a line therefore moves that item to a different figure. The
-    ''' difficulty is read again before each gated block. At basic level 17 figures are registered;
+    ''' Loads topic e. The calls run strictly in order, and each entry or question follows the
+    ''' author it belongs to. Moving a line therefore moves that item to a different author. The
+    ''' difficulty is read again before each gated block. At basic level 17 authors are registered;
     ''' at advanced level there are 19.
     ''' </summary>
     Public Sub LoadTopic10(e As Integer)
-        ' With the default overflow checking, CShort throws OverflowException when e lies outside
-        ' -32768 to 32767. This is the first assignment, so on that failure CurrentAuthorKey, CurrentAuthor
-        ' and CurrentTopic keep their earlier values and no figure is registered.
         CurrentTopic = CShort(e)
         CurrentAuthorKey = String.Empty
         ' -1 lies outside any zero-based index range. CurrentAuthorKey and CurrentAuthor are reset at the
@@ -162,8 +159,8 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Fills section two, with the same ordering rule as section one. 11 figures are registered at
-    ''' every level. The Rare figure, the Bonus figure and the two Hidden figures are added only at
+    ''' Loads topic e, with the same ordering rule as topic 10. 11 authors are registered at
+    ''' every level. The Rare author, the Bonus author and the two Hidden authors are added only at
     ''' advanced difficulty, for 15 in all.
     ''' </summary>
     Public Sub LoadTopic08(e As Integer)
@@ -288,8 +285,8 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Fills section three, with the same ordering rule as the other sections. Most entries here
-    ''' use Category2.Alternate, unlike sections one and two. 14 figures are registered at every
+    ''' Loads topic e, with the same ordering rule as topics 8 and 10. Most entries here
+    ''' use Category2.Alternate, unlike those two. 14 authors are registered at every
     ''' level and 17 at advanced difficulty.
     ''' </summary>
     Public Sub LoadTopic12(e As Integer)

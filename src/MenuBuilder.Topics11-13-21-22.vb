@@ -1,26 +1,19 @@
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' Builds this level's authors and their entries. Every entry here is Category2.Important with
+    ''' Loads topic e: its authors and their works. Every entry here is Category2.Important with
     ''' [Variant].Normal. Items after a SET_OBTIZNOST check are added only when it equals
     ''' Difficulty.pokrocila, so any other setting gives a shorter list with the remaining calls in
     ''' the same order.
     ''' </summary>
     Public Sub LoadTopic13(ByVal e As Integer)
-        ' The three fields are reset before anything is added, so a section never inherits CurrentAuthorKey or
-        ' CurrentAuthor from the one built before it. CShort checks the range: e = 3 gives CurrentTopic
-        ' 3, while e = 40000 throws OverflowException and nothing in the section is added.
         CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
         ' No argument ties an entry to an author. In this code the only link is call order, so
         ' moving a call changes which RegisterAuthor it follows.
         RegisterAuthor(StringTable.GetString(1027604890), StringTable.GetString(1027604981), Category.Standard, Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027604949), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608116), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608169), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
-        ' In a single-line If, every statement joined by ':' after Then belongs to the condition.
-        ' All five AddEntry calls here are skipped unless SET_OBTIZNOST equals
-        ' Difficulty.pokrocila. Splitting this line would make the later calls unconditional.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027608128), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608144), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608253), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608205), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608306), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027608316), StringTable.GetString(1027608353), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027608324), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608435), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
-        ' Same single-line If rule: all three entries depend on the setting, not only the first.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027608404), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608488), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027608463), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027608468), StringTable.GetString(1027608521), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027607554), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027607651), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterAuthor(StringTable.GetString(1027607622), StringTable.GetString(1027607723), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027607688), Category2.Important, True, True, [Variant].Normal, Nothing, String.Empty)
@@ -40,7 +33,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds this level's section. Unlike LoadTopic13, it interleaves AddQuestion calls.
+    ''' Loads topic e. Unlike LoadTopic13, it interleaves AddQuestion calls.
     ''' Their option arrays reuse the exact StringTable ids of entries added just before them.
     ''' </summary>
     Public Sub LoadTopic11(ByVal e As Integer)
@@ -97,23 +90,21 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero(StringTable.GetString(1027611694), StringTable.GetString(1027611651), True, True) : RegisterHero(StringTable.GetString(1027611670), StringTable.GetString(1027611717), True, False)
         AddEntry(StringTable.GetString(1027611834), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : RegisterAuthor(StringTable.GetString(1027611861), StringTable.GetString(1027611960), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027612005), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         RegisterHero(StringTable.GetString(1027612024), StringTable.GetString(1027611997), True, True)
-        ' Block form of the same condition. All four calls inside depend on it, just as in the
-        ' single-line form.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor(StringTable.GetString(1027612042), StringTable.GetString(1027612141), Category.Standard, Gender.Male, String.Empty, True) : AddEntry(StringTable.GetString(1027612122), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611195), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty) : AddEntry(StringTable.GetString(1027611160), Category2.Normal, True, True, [Variant].Normal, Nothing, String.Empty)
         End If
     End Sub
 
     ''' <summary>
-    ''' Applies the same three-field reset that opens every Build method, without adding anything.
-    ''' If the reset changes, the four Build methods and this one must change together.
+    ''' Applies the same three-field reset that opens every loader, without adding anything.
+    ''' If the reset changes, the four loaders here and this one must change together.
     ''' </summary>
     Public Sub ResetState(ByVal e As Integer)
         CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
     End Sub
 
     ''' <summary>
-    ''' Has no SET_OBTIZNOST check, so this section comes out the same at every difficulty.
+    ''' Has no SET_OBTIZNOST check, so this topic comes out the same at every difficulty.
     ''' </summary>
     Public Sub LoadTopic22(ByVal e As Integer)
         CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1
@@ -129,9 +120,9 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the summary section. Most authors here get a StringTable id as the fifth
+    ''' Loads topic e. Most authors here get a StringTable id as the fifth
     ''' RegisterAuthor argument instead of String.Empty. The last two authors pass String.Empty, as
-    ''' the other sections do.
+    ''' the other topics do.
     ''' </summary>
     Public Sub LoadTopic21(ByVal e As Integer)
         CurrentTopic = CShort(e) : CurrentAuthorKey = String.Empty : CurrentAuthor = -1

@@ -1,21 +1,17 @@
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' Fills the main menu. The calls run in source order, so moving a line changes the order in
+    ''' Loads topic e. The calls run in source order, so moving a line changes the order in
     ''' which RegisterAuthor, AddEntry, RegisterHero and AddQuestion are reached. Below the advanced
     ''' level this makes 12 RegisterAuthor calls, 25 AddEntry calls, 1 RegisterHero call and 2
     ''' AddQuestion calls. The advanced level adds 10 more authors and 23 more entries, for 22 and
     ''' 48 in total.
     ''' </summary>
     Public Sub LoadTopic14(ByVal levelNumber As Integer)
-        ' levelNumber must fit in a Short (-32768 to 32767). With VB's default overflow checking,
-        ' CShort throws outside that range before any field or entry is touched.
         CurrentTopic = CShort(levelNumber)
         CurrentAuthorKey = String.Empty
         ' -1 clears the selection before the new entries are added.
         CurrentAuthor = -1
-        ' CType(3, Category) converts a bare integer and does not check it against the enum's
-        ' members. Renumbering Category silently changes what every such call passes.
         RegisterAuthor(StringTable.GetString(1027733905), StringTable.GetString(1027734002), CType(3, Category), Gender.Male, String.Empty, True)
         AddEntry(StringTable.GetString(1027733968), CType(0, Category2), True, True, CType(0, [Variant]), Nothing, String.Empty)
         ' The difficulty is read again from Form1 for each block. All blocks only agree if
@@ -142,7 +138,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Fills the secondary menu and resets CurrentTopic, CurrentAuthorKey and CurrentAuthor as the main menu does.
+    ''' Loads topic e and resets CurrentTopic, CurrentAuthorKey and CurrentAuthor as LoadTopic14 does.
     ''' Every author here is passed Category 0. Author and hero calls are the same at every level:
     ''' 12 RegisterAuthor and 4 RegisterHero. Only three entries depend on difficulty, so there are
     ''' 30 AddEntry calls below the advanced level and 33 at it.

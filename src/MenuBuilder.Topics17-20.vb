@@ -5,18 +5,14 @@ Option Infer Off
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' Builds the start menu for level e. CurrentTopic, CurrentAuthorKey and CurrentAuthor are reset before any
-    ''' registration, as in the other Build methods. Worked count: 9 authors at basic difficulty and
+    ''' Loads topic e. CurrentTopic, CurrentAuthorKey and CurrentAuthor are reset before any
+    ''' registration, as in the other loaders. Worked count: 9 authors at basic difficulty and
     ''' 14 at advanced, because five guarded blocks each add one author.
     ''' </summary>
     Public Sub LoadTopic20(ByVal e As Integer)
-        ' CShort enforces the Short range: e = 7 gives 7, while e = 40000 throws an
-        ' OverflowException before anything is registered. The other Build methods convert the
-        ' same way.
         CurrentTopic = CShort(e)
-        ' This is reset to an empty string, not Nothing.
         CurrentAuthorKey = String.Empty
-        ' Every Build method sets this to -1 before any entry is added.
+        ' Every loader sets this to -1 before any entry is added.
         CurrentAuthor = -1
         ' This author is registered unconditionally, so the menu has at least one author at any
         ' difficulty.
@@ -124,7 +120,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the options menu for level e. Unlike the other three menus, which use Category.a
+    ''' Loads topic e. Unlike the other three topics here, which use Category.a
     ''' only, it mixes Category values d, f, e, j, l, c, m and b. Worked count: 13 authors at basic
     ''' difficulty and 19 at advanced.
     ''' </summary>
@@ -215,7 +211,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the level menu for level e. Worked count: 10 authors at basic difficulty and 12 at
+    ''' Loads topic e. Worked count: 10 authors at basic difficulty and 12 at
     ''' advanced.
     ''' </summary>
     Public Sub LoadTopic18(ByVal e As Integer)
@@ -303,7 +299,7 @@ Partial Public NotInheritable Class MenuBuilder
     End Sub
 
     ''' <summary>
-    ''' Builds the results menu for level e, with every entry under Category2.c. Worked count: 10
+    ''' Loads topic e, with every entry under Category2.c. Worked count: 10
     ''' authors at basic difficulty and 13 at advanced, added by three guarded blocks.
     ''' </summary>
     Public Sub LoadTopic17(ByVal e As Integer)

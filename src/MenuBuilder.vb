@@ -1,31 +1,26 @@
 Partial Public NotInheritable Class MenuBuilder
 
     ''' <summary>
-    ''' This is cleared to String.Empty at the start of each builder. Nothing else in this class
+    ''' This is cleared to String.Empty at the start of each loader. Nothing else in this class
     ''' sets it.
     ''' </summary>
     Public CurrentAuthorKey As String
     ''' <summary>
-    ''' Both builders set this to -1 before adding anything. It is Short, so the values it can hold
-    ''' are limited to that range.
+    ''' The 1-based position of the author registered last; each loader sets it to -1 first.
     ''' </summary>
     Public CurrentAuthor As Short
     ''' <summary>
-    ''' This holds the builder's argument e after CShort, so it keeps the last value passed to
-    ''' either builder.
+    ''' The topic being loaded: the loader's argument e.
     ''' </summary>
     Public CurrentTopic As Short
 
     ''' <summary>
-    ''' This builds both scenes of the main script. CurrentTopic takes e, CurrentAuthorKey is cleared and CurrentAuthor
-    ''' is set to -1 before any speaker, line or choice is added. Those three fields are set only at
-    ''' the top, so anything that changes them during the build keeps the change until the next call
-    ''' to a builder.
+    ''' Loads topic e in two parts, the second after a Reset call. CurrentTopic takes e,
+    ''' CurrentAuthorKey is cleared and CurrentAuthor is set to -1 before any author, work or question
+    ''' is added. Those three fields are set only at the top, so anything that changes them during the
+    ''' load keeps the change until the next call to a loader.
     ''' </summary>
     Public Sub LoadTopic25(ByVal e As Integer)
-        ' CShort needs e to fit in a Short, from -32768 to 32767. A value such as 40000 throws
-        ' OverflowException here, before CurrentAuthorKey and CurrentAuthor are reset and before any speaker
-        ' or line is added.
         CurrentTopic = CShort(e)
         CurrentAuthorKey = String.Empty
         CurrentAuthor = -1
@@ -286,8 +281,6 @@ Partial Public NotInheritable Class MenuBuilder
     ''' makes no Reset call. Everything added here forms one continuous sequence.
     ''' </summary>
     Public Sub LoadTopic06(ByVal e As Integer)
-        ' The same narrowing applies as in LoadTopic25. A value of e outside the Short range
-        ' throws before any field is changed.
         CurrentTopic = CShort(e)
         CurrentAuthorKey = String.Empty
         CurrentAuthor = -1
