@@ -188,7 +188,7 @@ Partial Public Class Form1
                     gr.DrawString(_resultSummary.TimeText, fnt, Brushes.DarkOrange, ClientSize.Width - textSize.Width - 30.0F, ClientSize.Height - 80)
                 End If
 
-                ' The result image is skipped while the answer is locked.
+                ' The question text is drawn unless the answer is locked.
                 If _isAnswerLocked = False And _questions.Count > 0 Then DrawQuestionText(gr)
 
                 Dim topicFont As New System.Drawing.Font(_buttonFamily, 17 + _buttonSizeOffset, FontStyle.Italic)
@@ -342,8 +342,6 @@ Partial Public Class Form1
         _isReviewMode = False
         ResetClock()
         ResetScroll(False, False)
-        ' Both arrays are sized to exactly one entry per question. With _questionCount = 0 they
-        ' become empty arrays.
         ReDim _answers(_questionCount - 1)
         ReDim _questionCorrect(_questionCount - 1)
         For i As Short = 0 To CShort(_answers.Length - 1)

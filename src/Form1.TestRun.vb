@@ -122,8 +122,7 @@ Partial Public Class Form1
                 Next
 
                 Randomize()
-                ' Example: 10 expected choices with 3 wrong give 100 * 7 / 10 = 70.0; "/" works in
-                ' Double and the result is rounded to one decimal.
+                ' Example: 10 expected choices with 3 wrong give 100 * 7 / 10 = 70.0.
                 successRate = Math.Round(100 * (totalAnswers - wrongCount) / totalAnswers, 1)
 
                 _resultSummary.ScoreText = StringTable.GetString(1027668771) & CStr(totalAnswers - wrongCount) & StringTable.GetString(1027668788) & CStr(totalAnswers)

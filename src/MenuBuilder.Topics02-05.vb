@@ -11,7 +11,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' Položky zapsané předchozím tématem nepatří k otázkám níže, které se ptají z kontextu.
         Pending.Clear()
 
-        ' This entry and those at 31 and 47 pass False as the fourth argument, where every other
+        ' This entry and two more below pass False as the fourth argument, where every other
         ' entry in the class passes True.
         AddEntry(StringTable.GetString(1027629643), Category2.Primary, True, False, [Variant].Default, Nothing, String.Empty)
         ' The mistakes registered below follow this question in call order. Moving the question
@@ -45,8 +45,8 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027629413), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An advanced-only entry under the author registered at 34. At other difficulties this
-        ' author gets only the entry at 36.
+        ' An advanced-only entry under the author registered above. At other difficulties this
+        ' author gets only the entry above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then AddEntry(StringTable.GetString(1027629378), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
         ' The author and its entries sit in one If block, so the whole group is added or skipped
@@ -64,7 +64,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027632890), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' The second argument uses the same string resource as the one at 65. Editing that string
+        ' The second argument uses the same string resource as the author above. Editing that string
         ' changes both authors.
         RegisterAuthor(StringTable.GetString(1027632933), StringTable.GetString(1027632924), Category.General, Gender.Male, String.Empty, True)
 
@@ -80,13 +80,13 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027632291), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
 
-        ' Shares its second string resource with the author at 53.
+        ' Shares its second string resource with the author above.
         RegisterAuthor(StringTable.GetString(1027632358), StringTable.GetString(1027632924), Category.General, Gender.Male, String.Empty, True)
 
         AddEntry(StringTable.GetString(1027632378), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027632435), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' Four extra entries under the author at 65, added only at advanced difficulty. At other
+        ' Four extra entries under the author above, added only at advanced difficulty. At other
         ' difficulties that author keeps just the two entries above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027632406), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
@@ -103,7 +103,7 @@ Partial Public NotInheritable Class MenuBuilder
         ' its own entry, so either can be moved without splitting a pair.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterAuthor(StringTable.GetString(1027631636), StringTable.GetString(1027631699), Category.General, Gender.Male, String.Empty, True)
-            ' This string resource is also used by the entry at 323 in LoadTopic04.
+            ' This string resource is also used by an entry in LoadTopic04.
             AddEntry(StringTable.GetString(1027652592), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027631756), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027635019), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An advanced-only second entry under the author at 115.
+        ' An advanced-only second entry under the author above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027635112), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
@@ -159,7 +159,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027634185), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An advanced-only entry under the author at 127. The advanced author right after it is a
+        ' An advanced-only entry under the author above. The advanced author right after it is a
         ' separate group.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027634201), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
@@ -177,7 +177,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027634486), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An advanced-only third entry under the author at 141.
+        ' An advanced-only third entry under the author above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027634449), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
@@ -212,7 +212,7 @@ Partial Public NotInheritable Class MenuBuilder
             RegisterAuthor(StringTable.GetString(1027633819), StringTable.GetString(1027633901), Category.General, Gender.Male, String.Empty, True)
             AddEntry(StringTable.GetString(1027633863), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
             ' This question is added only at advanced difficulty, together with its author and
-            ' entry. At other difficulties the lesson has only the questions at 151 and 227.
+            ' entry. At other difficulties the topic has only the two questions outside this block.
             AddQuestion(StringTable.GetString(1027633930), ChoiceKind.Author, True, Nothing, False)
         End If
 
@@ -226,7 +226,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterAuthor(StringTable.GetString(1027622381), StringTable.GetString(1027622347), Category.General, Gender.Male, String.Empty, True)
 
         ' From here to 217, all entries use Category2.Tertiary. They are added at every difficulty
-        ' and follow the author at 187.
+        ' and follow the author above.
         AddEntry(StringTable.GetString(1027621408), Category2.Tertiary, True, True, [Variant].Default, Nothing, String.Empty)
 
         AddEntry(StringTable.GetString(1027634135), Category2.Tertiary, True, True, [Variant].Default, Nothing, String.Empty)
@@ -290,8 +290,8 @@ Partial Public NotInheritable Class MenuBuilder
         End If
 
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
-            ' An advanced-only author with no entry of its own. The next entry, at 248, follows
-            ' the author at 246.
+            ' An advanced-only author with no entry of its own. The next entry follows
+            ' the author before it.
             RegisterAuthor(StringTable.GetString(1027633381), StringTable.GetString(1027633350), Category.General, Gender.Male, String.Empty, True)
         End If
 
@@ -307,7 +307,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             ' An advanced-only Poetry author with False and no entry. At other difficulties the
-            ' Poetry author at 259 comes right after the author at 251.
+            ' Poetry author comes right after the author above.
             RegisterAuthor(StringTable.GetString(1027633499), StringTable.GetString(1027633580), Category.Poetry, Gender.Male, String.Empty, False)
         End If
 
@@ -323,7 +323,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027636973), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An advanced-only second entry under the author at 267.
+        ' An advanced-only second entry under the author above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027636943), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
@@ -346,7 +346,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027636314), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
 
-        ' The authors at 292, 295 and 298 all pass False. Only the one at 298 is followed by an
+        ' The three authors below all pass False. Only the last of them is followed by an
         ' entry.
         RegisterAuthor(StringTable.GetString(1027636401), StringTable.GetString(1027636368), Category.General, Gender.Male, String.Empty, False)
 
@@ -365,7 +365,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027636596), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' An advanced-only second entry under the author at 304.
+        ' An advanced-only second entry under the author above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027636713), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
@@ -381,7 +381,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         RegisterAuthor(StringTable.GetString(1027636054), StringTable.GetString(1027636097), Category.General, Gender.Male, String.Empty, True)
 
-        ' Reuses the string resource of the advanced entry at 83 in LoadTopic03.
+        ' Reuses the string resource of an advanced entry in LoadTopic03.
         AddEntry(StringTable.GetString(1027652592), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
         ' Two advanced-only authors, both with False and no entries.
@@ -403,7 +403,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027635565), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' The hero is registered before the question at 345 and the entries below it.
+        ' The hero is registered before the question and the entries below it.
         RegisterHero(StringTable.GetString(1027635626), StringTable.GetString(1027635587), True, True)
 
         ' A multiple-choice question. The five entries after it are added at every difficulty.
@@ -420,7 +420,7 @@ Partial Public NotInheritable Class MenuBuilder
         AddEntry(StringTable.GetString(1027606346), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
         ' Six more entries added only at advanced difficulty. At other difficulties the method
-        ' ends after the entry at 355.
+        ' ends after the entry above.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027606457), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
             AddEntry(StringTable.GetString(1027606428), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
@@ -462,7 +462,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027624776), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' The hero is registered between the author's entries at 383 to 389 and the advanced
+        ' The hero is registered between the author's entries and the advanced
         ' entries below. Keeping this order places those entries after the hero.
         RegisterHero(StringTable.GetString(1027624794), StringTable.GetString(1027624875), True, True)
 
@@ -472,7 +472,7 @@ Partial Public NotInheritable Class MenuBuilder
             AddEntry(StringTable.GetString(1027624938), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
         End If
 
-        ' A Category.Other author. Its single entry at 401 uses Category2.Tertiary.
+        ' A Category.Other author. Its single entry uses Category2.Tertiary.
         RegisterAuthor(StringTable.GetString(1027624954), StringTable.GetString(1027624910), Category.Other, Gender.Male, StringTable.GetString(1027623968), True)
 
         AddEntry(StringTable.GetString(1027623984), Category2.Tertiary, True, True, [Variant].Default, Nothing, String.Empty)
@@ -480,7 +480,7 @@ Partial Public NotInheritable Class MenuBuilder
         RegisterHero(StringTable.GetString(1027623963), StringTable.GetString(1027624041), True, True)
         RegisterHero(StringTable.GetString(1027624063), StringTable.GetString(1027624014), True, True)
 
-        ' Three more heroes at advanced difficulty. The hero at 407 uses the same string resource
+        ' Three more heroes at advanced difficulty. The first of them uses the same string resource
         ' for both names.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             RegisterHero(StringTable.GetString(1027624029), StringTable.GetString(1027624029), True, True)
@@ -551,7 +551,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         RegisterAuthor(StringTable.GetString(1027624350), StringTable.GetString(1027624441), Category.Poetry, Gender.Male, StringTable.GetString(1027624410), True)
 
-        ' Two Tertiary entries under the author at 468, added at every difficulty.
+        ' Two Tertiary entries under the author above, added at every difficulty.
         AddEntry(StringTable.GetString(1027604695), Category2.Tertiary, True, True, [Variant].Default, Nothing, String.Empty)
         AddEntry(StringTable.GetString(1027623466), Category2.Tertiary, True, True, [Variant].Default, Nothing, String.Empty)
 
@@ -568,7 +568,7 @@ Partial Public NotInheritable Class MenuBuilder
 
         AddEntry(StringTable.GetString(1027623519), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
 
-        ' Two advanced-only entries under the author at 478. They are the last items this method
+        ' Two advanced-only entries under the author above. They are the last items this method
         ' adds.
         If Form1.SET_OBTIZNOST = Gilgameš.Form1.Difficulty.pokrocila Then
             AddEntry(StringTable.GetString(1027604904), Category2.Primary, True, True, [Variant].Default, Nothing, String.Empty)
