@@ -1,5 +1,3 @@
-Imports scg = System.Collections.Generic
-
 Partial Public NotInheritable Class MenuBuilder
     Public CurrentWork As Short
     Public CurrentPlace As Short
